@@ -1,0 +1,57 @@
+Partial Class TACTIC_MAIN
+    Inherits Syncfusion.Windows.Forms.MetroForm
+
+    Friend WithEvents MultiColumnTreeView1 As Syncfusion.Windows.Forms.Tools.MultiColumnTreeView.MultiColumnTreeView
+    Private WithEvents imageList1 As System.Windows.Forms.ImageList
+    Friend WithEvents ToolStrip2 As System.Windows.Forms.ToolStrip
+    Friend WithEvents StatusStripEx1 As Syncfusion.Windows.Forms.Tools.StatusStripEx
+    Friend WithEvents TS_LBL_TACTC As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents StatusStripPanelItem1 As Syncfusion.Windows.Forms.Tools.StatusStripPanelItem
+    Friend WithEvents SearchTextBox1 As System.Windows.Forms.ToolStripTextBox
+    Private WithEvents OUTLET_MENU As ContextMenuStrip
+    Private WithEvents TSM_EDIT_TAC As ToolStripMenuItem
+    Private WithEvents TSM_CENTER_MAP As ToolStripMenuItem
+    Private WithEvents TSM_TAC_CHANGES_RPT As ToolStripMenuItem
+    Private WithEvents ToolStripMenuItem17 As ToolStripMenuItem
+    Private WithEvents ToolStripMenuItem19 As ToolStripMenuItem
+    Private WithEvents ToolStripMenuItem20 As ToolStripMenuItem
+    Private WithEvents ToolStripMenuItem21 As ToolStripMenuItem
+    Private WithEvents ToolStripMenuItem22 As ToolStripMenuItem
+    Private WithEvents ToolStripMenuItem23 As ToolStripMenuItem
+    Private WithEvents ToolStripMenuItem24 As ToolStripMenuItem
+    Private WithEvents ToolStripMenuItem25 As ToolStripMenuItem
+    Private WithEvents TSM_COPY_OUTL As ToolStripMenuItem
+    Private WithEvents TSM_Delete_OUTL As ToolStripMenuItem
+    Private WithEvents TACTIC_MENU As ContextMenuStrip
+    Private WithEvents EjecutarToolStripMenuItem As ToolStripMenuItem
+    Private WithEvents tsmDistanceOverride As ToolStripMenuItem
+    Private WithEvents ArchivoToolStripMenuItem As ToolStripMenuItem
+    Private WithEvents CambiarNombreToolStripMenuItem1 As ToolStripMenuItem
+    Private WithEvents CopiarToolStripMenuItem1 As ToolStripMenuItem
+    Private WithEvents EliminarToolStripMenuItem1 As ToolStripMenuItem
+    Private WithEvents Visualizar_Tactica As ToolStripMenuItem
+    Private WithEvents AnalizarToolStripMenuItem As ToolStripMenuItem
+    Private WithEvents ChangeFolderToolStripMenuItem As ToolStripMenuItem
+    Private WithEvents tsmTA As ToolStripMenuItem
+    Private WithEvents ViewAreaToolStripMenuItem As ToolStripMenuItem
+    Private WithEvents ViewAreaTop60ToolStripMenuItem As ToolStripMenuItem
+    Private WithEvents SaveToolStripMenuItem As ToolStripMenuItem
+    Private WithEvents ClearToolStripMenuItem As ToolStripMenuItem
+    Private WithEvents SelectedShowAndSaveTop60ToolStripMenuItem As ToolStripMenuItem
+    Private WithEvents SelectedAllAndSaveToolStripMenuItem As ToolStripMenuItem
+    Private WithEvents MarketAnalisysToolStripMenuItem As ToolStripMenuItem
+    Private WithEvents tsmDistanceFlush As ToolStripMenuItem
+    Private WithEvents menuOrderBy As ContextMenuStrip
+    Private WithEvents ToolStripMenuItem1 As ToolStripMenuItem
+    Private WithEvents OnToolStripMenuItem As ToolStripMenuItem
+    Private WithEvents OffToolStripMenuItem As ToolStripMenuItem
+    Private WithEvents PlotarEnMapaToolStripMenuItem As ToolStripMenuItem
+    Private WithEvents EjecutarToolStripMenuItem1 As ToolStripMenuItem
+    Private WithEvents LocationToolStripMenuItem As ToolStripMenuItem
+    Private WithEvents RealToolStripMenuItem As ToolStripMenuItem
+    Private WithEvents TacticSummaryToolStripMenuItem As ToolStripMenuItem
+    Private WithEvents OrderByNameToolStripMenuItem As ToolStripMenuItem
+    Private WithEvents DateToolStripMenuItem As ToolStripMenuItem
+    Private WithEvents NameToolStripMenuItem As ToolStripMenuItem
+    Private WithEvents TacticIDToolStripMenuItem As ToolStripMenuItem
+End Class
