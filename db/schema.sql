@@ -1,0 +1,1 @@
+-- The database schema (MariaDB); filled in by the schema work.

@@ -1,0 +1,10 @@
+''' <summary>Access-style helpers the program calls as Class1.X or bare.</summary>
+Public Module Class1
+
+    ''' <summary>ifNull when value is Nothing or DBNull, else value.</summary>
+    Public Function NZ(ByVal value As Object, ByVal ifNull As Object) As Object
+        If value Is Nothing OrElse IsDBNull(value) Then Return ifNull
+        Return value
+    End Function
+
+End Module
