@@ -10,9 +10,7 @@ Partial Public Module LatinAmerica
 
 #Region "Version 5 and 6 Demographics"
 
-    Private ADDRESS1_THRU_LANES, NEAR_FAR_CORNER, ACCESS_2_PRIMARY_ST, 
-            ADDRESS1_TRAFFIC, ADDRESS2_TRAFFIC, ADDRESS1_NEAR_TRAFFIC_CONTROL, ADDRESS1_BARRIER,
-            ADDRESS2_BARRIER, ADDRESS2_THRU_LANES, ADDRESS2_NEAR_TRAFFIC_CONTROL As Object
+    Private ADDRESS1_THRU_LANES As Object
 #End Region
 
 #Region "New Criteria for LAmerica"

@@ -77,7 +77,7 @@ Partial Public Module LatinAmerica
 
 
 #Region "Helpers Functions & Formulas"
-    Private Function DORVANEXRound(ByVal vVal, ByVal vDecPlaces)
+    Public Function DORVANEXRound(ByVal vVal, ByVal vDecPlaces)
 
         'Round down for less than 0.5, up for 0.5 and up, assuming 1 decimal place:
         '    Int(value + 0.5)

@@ -136,7 +136,7 @@ Partial Public Class TACTIC_MAIN
     ''' Rebuilds the whole tree from scratch. orderby is put into the SQL text as it is, so it must
     ''' be a valid ORDER BY expression on TACTIC.
     ''' </summary>
-    Private Sub Load_TREE(ByVal orderby As String)
+    Public Sub Load_TREE(ByVal orderby As String)
         Try
             '' THIS CODE IS USED TO CLEAR THE TREE AND ALL THE ITEMS OF IT
             If Me.MultiColumnTreeView1.Nodes.Count > 0 Then

@@ -29,7 +29,6 @@ Imports Syncfusion.Windows.Forms.Chart.DataBindingCollection
 
 Partial Public Module Utilities
 
-    Private Const SRCCOPY As Int32 = &HCC0020
 
 
     ''' <summary>
@@ -62,7 +61,7 @@ Partial Public Module Utilities
                 .RestoreDirectory = True
             End With
 
-            If ofd.ShowDialog() = Windows.Forms.DialogResult.OK Then
+            If ofd.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
                 Try
                     Presen.ApplyTemplate(ofd.FileName)
                 Catch ex As Exception

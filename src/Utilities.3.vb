@@ -205,7 +205,7 @@ Partial Public Module Utilities
                     Case Is > 10
                         custom_pin_Demographic = Demog_Inc_100001_200000
                 End Select
-                Dim mark_Demographic As GMapMarker = New DORVANEX.NET.BCGmapMarkerWithLabel(New PointLatLng(NZ(fila("LATY_NUM"), 0), NZ(fila("LONX_NUM"), 0)), custom_pin_Demographic, NZ(fila("HSEHLD_CNT"), ""), DisplayDemogText)
+                Dim mark_Demographic As GMapMarker = New MYBCG.NET.BCGmapMarkerWithLabel(New PointLatLng(NZ(fila("LATY_NUM"), 0), NZ(fila("LONX_NUM"), 0)), custom_pin_Demographic, NZ(fila("HSEHLD_CNT"), ""), DisplayDemogText)
                 Demographics_Overlay.Markers.Add(mark_Demographic)
 
                 ' The index only matches the marker just added if the overlay is empty when this

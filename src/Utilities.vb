@@ -102,8 +102,8 @@ Partial Public Module Utilities
         ' Forms are matched by Name and then cast, so a form of another type carrying this Name
         ' would make CType throw. Only the last matching form in OpenForms is reloaded.
         For i = My.Application.OpenForms.Count - 1 To 0 Step -1
-            If My.Application.OpenForms(i).Name = "Ejecutar_Estrategia" Then
-                Dim f = CType(My.Application.OpenForms(i), Ejecutar_Estrategia)
+            If My.Application.OpenForms(i).Name = "TACTIC_MAIN" Then
+                Dim f As Object = My.Application.OpenForms(i)
                 f.Load_Tree("TACTIC_DATE")
                 Exit For
             End If

@@ -23,6 +23,10 @@ Namespace Syncfusion.Windows.Forms.Tools
     Public Class ToolStripEx
         Inherits ToolStrip
 
+        Public Sub New()
+            MyBase.New(New ToolStripItem() {})
+        End Sub
+
         Public Property Image As Image
         Public Property Office12Mode As Boolean
         Public Property ShowCaption As Boolean
@@ -72,6 +76,12 @@ Namespace Syncfusion.Windows.Forms.Tools
                 Return CType(Control, ToolStrip).Items
             End Get
         End Property
+
+        ''' <summary>The inner strip takes the item's whole bounds.</summary>
+        Protected Overrides Sub OnBoundsChanged()
+            MyBase.OnBoundsChanged()
+            If Control.Size <> Size Then Control.Size = Size
+        End Sub
 
         Public Property BorderStyle As ToolStripBorderStyle
         Public Property GroupedButtons As Boolean
