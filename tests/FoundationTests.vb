@@ -6,6 +6,7 @@ Public Class FoundationTests
 
     <Fact>
     Public Sub BD_runs_queries_batches_and_inserts()
+        TestDb.UseTestDatabase()
         BD.QueryUpdate("DROP TABLE IF EXISTS T_BD; CREATE TABLE T_BD (ID INT PRIMARY KEY, NAME VARCHAR(20));")
         BD.QueryInsert("INSERT INTO T_BD VALUES (1,'A'),(2,'B'),(3,'C');")
         Assert.Equal(3L, CLng(BD.queryDataTable("SELECT COUNT(*) FROM T_BD").Rows(0)(0)))
@@ -16,7 +17,7 @@ Public Class FoundationTests
         row("ID") = 4 : row("NAME") = "D"
         ds.Tables(0).Rows.Add(row)
         Assert.Equal(1, BD.QueryDelete("DELETE FROM T_BD WHERE ID=1"))
-        Assert.Equal("dranenix", BD.getname())
+        Assert.Equal(TestDb.Name, BD.getname())
         BD.QueryUpdate("DROP TABLE T_BD")
     End Sub
 
