@@ -14,18 +14,18 @@ Public Module BD
         Return cn
     End Function
 
-    ''' <summary>Runs a query (or a batch that ends in one) and returns its rows.</summary>
-    Public Function queryDataTable(ByVal sql As String) As DataTable
-        Return queryDataSet(sql).Tables(0)
+    ''' <summary>Runs a query (or a batch that ends in one) and returns its rows; values fill @p0, @p1, ...</summary>
+    Public Function queryDataTable(ByVal sql As String, ParamArray values() As Object) As DataTable
+        Return queryDataSet(sql, values).Tables(0)
     End Function
 
     Public Function QueryView(ByVal sql As String) As DataTable
         Return queryDataTable(sql)
     End Function
 
-    Public Function queryDataSet(ByVal sql As String) As DataSet
+    Public Function queryDataSet(ByVal sql As String, ParamArray values() As Object) As DataSet
         Dim ds As New DataSet
-        Using cn = Connect(), da As New MySqlDataAdapter(sql, cn)
+        Using cn = Connect(), da As New MySqlDataAdapter(Command(sql, cn, values))
             da.Fill(ds)
         End Using
         If ds.Tables.Count = 0 Then ds.Tables.Add()
@@ -33,10 +33,18 @@ Public Module BD
     End Function
 
     ''' <summary>Runs a statement that returns no rows; gives the number of rows it touched.</summary>
-    Public Function QueryUpdate(ByVal sql As String) As Integer
-        Using cn = Connect(), cmd As New MySqlCommand(sql, cn)
+    Public Function QueryUpdate(ByVal sql As String, ParamArray values() As Object) As Integer
+        Using cn = Connect(), cmd = Command(sql, cn, values)
             Return cmd.ExecuteNonQuery()
         End Using
+    End Function
+
+    Private Function Command(ByVal sql As String, ByVal cn As MySqlConnection, ByVal values() As Object) As MySqlCommand
+        Dim cmd As New MySqlCommand(sql, cn)
+        For i = 0 To values.Length - 1
+            cmd.Parameters.AddWithValue("@p" & i, values(i))
+        Next
+        Return cmd
     End Function
 
     Public Function QueryInsert(ByVal sql As String) As Integer
