@@ -23,18 +23,18 @@ Public Module Modelo
             ShowStep(bar, label, 1, If(es, "Preparando datos...", "Preparing data..."))
             ' Calc_LA_Scores reads VVSR_PROCESSING by outlet only, so the table holds this tactic alone.
             BD.QueryDelete("Delete From VVSR_PROCESSING;")
-            BD.QueryDelete("Delete From VVSR_TAC Where TACTIC_ID=" & tacticId & ";")
-            BD.QueryInsert("Insert Into VVSR_PROCESSING Select " & tacticId & ", v.OUTL_ID, v.Ref_Prod, o.OUTL_NAME, v.BR_NAME, 0, o.TYPE_OF_OPERATION, o.LATY_NUM, o.LONX_NUM, " &
+            BD.QueryUpdate("Delete From VVSR_TAC Where TACTIC_ID=@p0;", tacticId)
+            BD.QueryUpdate("Insert Into VVSR_PROCESSING Select @p0, v.OUTL_ID, v.Ref_Prod, o.OUTL_NAME, v.BR_NAME, 0, o.TYPE_OF_OPERATION, o.LATY_NUM, o.LONX_NUM, " &
                            "v.Survey_Vol, v.Mass_0, v.DMD_SCR, v.Traffic_SCR, v.Fac_SCR, v.Merch_SCR, v.Price_SCR, v.AREA_SCR, v.Oper_SCR, v.BA_SCR, v.BC_SCR, " &
                            "v.LOC_VOL, v.FL_VOL, v.BRD_VOL, v.PRICE_VOL, v.OPER_VOL, v.CALC_VOL, v.CALC_VOL, 0 From VVSR v Inner Join OUTL o On o.OUTL_ID=v.OUTL_ID " &
-                           "Where v.OUTL_ID Not In (Select OUTL_ID From OUTL_TAC Where TAC_TYPE=3 And TACTIC_ID=" & tacticId & ");")
+                           "Where v.OUTL_ID Not In (Select OUTL_ID From OUTL_TAC Where TAC_TYPE=3 And TACTIC_ID=@p0);", tacticId)
             ' Altered and new outlets: a row per modeled product, with the tactic's name, place and type; a new outlet
             ' takes the brand score its brand holds in VVSR.
-            BD.QueryInsert("Insert Into VVSR_PROCESSING (TACTIC_ID, OUTL_ID, Ref_Prod, OUTL_NAME, BR_NAME, TAC_TYPE, TYPE_OF_OPERATION, LATY_NUM, LONX_NUM, Survey_Vol, BA_SCR) " &
+            BD.QueryUpdate("Insert Into VVSR_PROCESSING (TACTIC_ID, OUTL_ID, Ref_Prod, OUTL_NAME, BR_NAME, TAC_TYPE, TYPE_OF_OPERATION, LATY_NUM, LONX_NUM, Survey_Vol, BA_SCR) " &
                            "Select o.TACTIC_ID, o.OUTL_ID, p.Ref_Prod, o.OUTL_NAME, o.P1_BR_NAME, o.TAC_TYPE, o.TYPE_OF_OPERATION, o.LATY_NUM, o.LONX_NUM, 0, " &
                            "(Select Max(b.BA_SCR) From VVSR b Where b.BR_NAME=o.P1_BR_NAME And b.Ref_Prod=p.Ref_Prod) From OUTL_TAC o Inner Join PRODS p On p.modeled=1 " &
-                           "Where o.TAC_TYPE In (1,2) And o.TACTIC_ID=" & tacticId & " On Duplicate Key Update OUTL_NAME=o.OUTL_NAME, TAC_TYPE=o.TAC_TYPE, " &
-                           "TYPE_OF_OPERATION=o.TYPE_OF_OPERATION, LATY_NUM=o.LATY_NUM, LONX_NUM=o.LONX_NUM;")
+                           "Where o.TAC_TYPE In (1,2) And o.TACTIC_ID=@p0 On Duplicate Key Update OUTL_NAME=o.OUTL_NAME, TAC_TYPE=o.TAC_TYPE, " &
+                           "TYPE_OF_OPERATION=o.TYPE_OF_OPERATION, LATY_NUM=o.LATY_NUM, LONX_NUM=o.LONX_NUM;", tacticId)
 
             ShowStep(bar, label, 2, If(es, "Calculando puntajes...", "Calculating scores..."))
             BD.erroresCount = 0
@@ -44,16 +44,11 @@ Public Module Modelo
             ShowStep(bar, label, 3, If(es, "Calculando volúmenes...", "Calculating volumes..."))
             CalcVolumes(tacticId, atcf)
 
-            BD.QueryUpdate("Update TACTIC Set RAN=1, RUN_ERROR='' Where TACTIC_ID=" & tacticId & ";")
+            BD.QueryUpdate("Update TACTIC Set RAN=1, RUN_ERROR='' Where TACTIC_ID=@p0;", tacticId)
             ShowStep(bar, label, 4, If(es, "Ejecución terminada", "Execution finished"))
             ok = True
         Catch ex As Exception
-            Using cn As New MySql.Data.MySqlClient.MySqlConnection(My.Settings.DRANENIXConnectionString),
-                  cmd As New MySql.Data.MySqlClient.MySqlCommand("Update TACTIC Set RAN=0, RUN_ERROR=@err Where TACTIC_ID=" & tacticId & ";", cn)
-                cmd.Parameters.AddWithValue("@err", Left(ex.Message, 1000))
-                cn.Open()
-                cmd.ExecuteNonQuery()
-            End Using
+            BD.QueryUpdate("Update TACTIC Set RAN=0, RUN_ERROR=@p1 Where TACTIC_ID=@p0;", tacticId, Left(ex.Message, 1000))
             label.Text = ex.Message
         End Try
         If Not isBatch Then BD.QueryUpdate("update SETTINGS set RUNNNG_TACTIC=0")
@@ -74,17 +69,17 @@ Public Module Modelo
     ''' Outlets outside every set keep their base volume; a closed outlet keeps a row with no volume after the tactic.
     ''' </summary>
     Private Sub CalcVolumes(ByVal tacticId As Integer, ByVal atcf As Integer)
-        Dim res = BD.queryDataTable("Select * From VVSR_PROCESSING Where TACTIC_ID=" & tacticId & " Union All Select o.TACTIC_ID, v.OUTL_ID, v.Ref_Prod, o.OUTL_NAME, v.BR_NAME, 3, " &
+        Dim res = BD.queryDataTable("Select * From VVSR_PROCESSING Where TACTIC_ID=@p0 Union All Select o.TACTIC_ID, v.OUTL_ID, v.Ref_Prod, o.OUTL_NAME, v.BR_NAME, 3, " &
                                     "o.TYPE_OF_OPERATION, o.LATY_NUM, o.LONX_NUM, v.Survey_Vol, v.Mass_0, v.DMD_SCR, v.Traffic_SCR, v.Fac_SCR, v.Merch_SCR, v.Price_SCR, v.AREA_SCR, " &
-                                    "v.Oper_SCR, v.BA_SCR, v.BC_SCR, 0, 0, 0, 0, 0, 0, 0, 0 From VVSR v Inner Join OUTL_TAC o On o.OUTL_ID=v.OUTL_ID And o.TAC_TYPE=3 And o.TACTIC_ID=" & tacticId & ";")
+                                    "v.Oper_SCR, v.BA_SCR, v.BC_SCR, 0, 0, 0, 0, 0, 0, 0, 0 From VVSR v Inner Join OUTL_TAC o On o.OUTL_ID=v.OUTL_ID And o.TAC_TYPE=3 And o.TACTIC_ID=@p0;", tacticId)
         Dim base = BD.queryDataTable("Select * From VVSR;")
         ' Distances from the changed outlets: the tactic's own CR rows stand in for the base rows of the same pair.
-        Dim cr = BD.queryDataTable("Select c.FR_OUTL_ID, c.TO_OUTL_ID, c.ATCF From CR c Where c.FR_OUTL_ID In (Select OUTL_ID From OUTL_TAC Where TAC_TYPE In (1,2,3) And TACTIC_ID=" & tacticId & ") " &
-                                   "And (c.TACTIC_ID=" & tacticId & " Or (c.TACTIC_ID=0 And Not Exists (Select 1 From CR x Where x.FR_OUTL_ID=c.FR_OUTL_ID And x.TO_OUTL_ID=c.TO_OUTL_ID And x.TACTIC_ID=" & tacticId & ")));")
+        Dim cr = BD.queryDataTable("Select c.FR_OUTL_ID, c.TO_OUTL_ID, c.ATCF From CR c Where c.FR_OUTL_ID In (Select OUTL_ID From OUTL_TAC Where TAC_TYPE In (1,2,3) And TACTIC_ID=@p0) " &
+                                   "And (c.TACTIC_ID=@p0 Or (c.TACTIC_ID=0 And Not Exists (Select 1 From CR x Where x.FR_OUTL_ID=c.FR_OUTL_ID And x.TO_OUTL_ID=c.TO_OUTL_ID And x.TACTIC_ID=@p0)));", tacticId)
 
         ' One set per changed outlet (itself and the outlets within atcf); sets that share an outlet are joined.
         Dim sets As New List(Of HashSet(Of Integer))
-        For Each c As DataRow In BD.queryDataTable("Select OUTL_ID From OUTL_TAC Where TAC_TYPE In (1,2,3) And TACTIC_ID=" & tacticId & ";").Rows
+        For Each c As DataRow In BD.queryDataTable("Select OUTL_ID From OUTL_TAC Where TAC_TYPE In (1,2,3) And TACTIC_ID=@p0;", tacticId).Rows
             Dim s As New HashSet(Of Integer) From {CInt(c("OUTL_ID"))}
             For Each d As DataRow In cr.Select("FR_OUTL_ID=" & c("OUTL_ID") & " And ATCF<=" & atcf)
                 s.Add(CInt(d("TO_OUTL_ID")))
