@@ -368,10 +368,8 @@ Partial Public Class TACTIC_MAIN
 
     Private Sub ToolStripMenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem2.Click
         Try
-            With New frm_Quad_Rank_List()
-                ' An empty second argument passes no extra filter. The active tactic id is sent as
-                ' text.
-                .ini(CStr(Local_Active_TACTIC_ID), "", _myBCGmap)
+            With New FrmQuadList()
+                .ini(FrmQuadList.Quad_Rank_SQL, "Quad Position List", _myBCGmap, Local_Active_TACTIC_ID)
                 .Show()
             End With
         Catch ex As Exception

@@ -486,10 +486,9 @@ Partial Public Class TACTIC_MAIN
 
     Private Sub QuadToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles QuadToolStripMenuItem.Click
         Try
-            Dim Frm As New frmQuad1
+            Dim Frm As New frmQuadAllBrands
             With Frm
-                .INI(_myBCGmap)
-                .is_a_Tactic = Local_Active_TACTIC_ID
+                .ini_(_myBCGmap, Local_Active_TACTIC_ID)
                 .Show()
             End With
 

@@ -25,6 +25,7 @@ Public Class frmQuadAllBrands
     Public Sub ini_(ByVal mymap As GMap.NET.WindowsForms.GMapControl, ByVal Tac_id As Integer)
         myBCGmap = mymap
         _Tactic_id = Tac_id
+        Vol_To_Use = If(Tac_id = 0, "CALC_VOL", "CALC_AFT_CIERRE")
 
     End Sub
     ''' <summary>
@@ -51,9 +52,8 @@ Public Class frmQuadAllBrands
 
     Public Sub doIt()
         Try
-        ' Vol_To_Use is fixed when the form is built: CALC_VOL when Active_TACTIC_ID is 0,
-        ' otherwise CALC_AFT_CIERRE. It is only recomputed when empty, so a later change of
-        ' Active_TACTIC_ID does not switch columns on an open form.
+        ' Vol_To_Use follows the tactic given to ini_: CALC_VOL for tactic 0, otherwise
+        ' CALC_AFT_CIERRE (a tactic's CALC_VOL is the base volume).
         If Vol_To_Use.Length = 0 Then
             Vol_To_Use = If(Active_TACTIC_ID = 0, "CALC_VOL", "CALC_AFT_CIERRE")
         End If
