@@ -46,25 +46,25 @@ Partial Public Module LatinAmerica
                     TrafficScr = Utilities.limit_Var_Range(P1VS7_VAR_SCR_Result())
                     ' Each update is keyed by outlet, tactic and Ref_Prod 1 to 4. The brand name
                     ' is escaped and then wrapped in double quotes.
-                    BD.QueryUpdate("Update VVSR_PROCESSING set Fac_Scr =" & FacScr & ", Merch_SCR=" & MerchScr & ", Price_SCR=" & PriceScr & ", Traffic_SCR=" & TrafficScr & ", Survey_Vol=" & drVarScr("P1_VOL") & ", Br_Name=""" & MySqlHelper.EscapeString(drVarScr("P1_BR_NAME").ToString()) & """ where ((OUTL_ID=" & drVarScr("OUTL_ID") & ") And (Ref_Prod=1) AND (TACTIC_ID=" & MyTacticID & "));")
+                    BD.QueryUpdate("Update VVSR_PROCESSING set Fac_Scr =" & FacScr & ", Merch_SCR=" & MerchScr & ", Price_SCR=" & PriceScr & ", Traffic_SCR=" & TrafficScr & ", Survey_Vol=" & NZ(drVarScr("P1_VOL"), "NULL") & ", Br_Name=""" & MySqlHelper.EscapeString(drVarScr("P1_BR_NAME").ToString()) & """ where ((OUTL_ID=" & drVarScr("OUTL_ID") & ") And (Ref_Prod=1) AND (TACTIC_ID=" & MyTacticID & "));")
 
                     FacScr = Utilities.limit_Var_Range(P2VS4_VAR_SCR_Result())
                     MerchScr = Utilities.limit_Var_Range(P2VS5_VAR_SCR_Result())
                     PriceScr = Utilities.limit_Var_Range(P2VS6_VAR_SCR_Result())
                     TrafficScr = Utilities.limit_Var_Range(P2VS7_VAR_SCR_Result())
-                    BD.QueryUpdate("Update VVSR_PROCESSING set Fac_Scr =" & FacScr & ", Merch_SCR=" & MerchScr & ", Price_SCR=" & PriceScr & ", Traffic_SCR=" & TrafficScr & ", Survey_Vol=" & drVarScr("P2_VOL") & ", Br_Name=""" & MySqlHelper.EscapeString(drVarScr("P2_BR_NAME").ToString()) & """ where ((OUTL_ID=" & drVarScr("OUTL_ID") & ") And (Ref_Prod=2) AND (TACTIC_ID=" & MyTacticID & "));")
+                    BD.QueryUpdate("Update VVSR_PROCESSING set Fac_Scr =" & FacScr & ", Merch_SCR=" & MerchScr & ", Price_SCR=" & PriceScr & ", Traffic_SCR=" & TrafficScr & ", Survey_Vol=" & NZ(drVarScr("P2_VOL"), "NULL") & ", Br_Name=""" & MySqlHelper.EscapeString(drVarScr("P2_BR_NAME").ToString()) & """ where ((OUTL_ID=" & drVarScr("OUTL_ID") & ") And (Ref_Prod=2) AND (TACTIC_ID=" & MyTacticID & "));")
 
                     FacScr = Utilities.limit_Var_Range(P3VS4_VAR_SCR_Result())
                     MerchScr = Utilities.limit_Var_Range(P3VS5_VAR_SCR_Result())
                     PriceScr = Utilities.limit_Var_Range(P3VS6_VAR_SCR_Result())
                     TrafficScr = Utilities.limit_Var_Range(P3VS7_VAR_SCR_Result())
-                    BD.QueryUpdate("Update VVSR_PROCESSING set Fac_Scr =" & FacScr & ", Merch_SCR=" & MerchScr & ", Price_SCR=" & PriceScr & ", Traffic_SCR=" & TrafficScr & ", Survey_Vol=" & drVarScr("P3_VOL") & ", Br_Name=""" & MySqlHelper.EscapeString(drVarScr("P3_BR_NAME").ToString()) & """ where ((OUTL_ID=" & drVarScr("OUTL_ID") & ") And (Ref_Prod=3) AND (TACTIC_ID=" & MyTacticID & "));")
+                    BD.QueryUpdate("Update VVSR_PROCESSING set Fac_Scr =" & FacScr & ", Merch_SCR=" & MerchScr & ", Price_SCR=" & PriceScr & ", Traffic_SCR=" & TrafficScr & ", Survey_Vol=" & NZ(drVarScr("P3_VOL"), "NULL") & ", Br_Name=""" & MySqlHelper.EscapeString(drVarScr("P3_BR_NAME").ToString()) & """ where ((OUTL_ID=" & drVarScr("OUTL_ID") & ") And (Ref_Prod=3) AND (TACTIC_ID=" & MyTacticID & "));")
 
                     FacScr = Utilities.limit_Var_Range(P4VS4_VAR_SCR_Result())
                     MerchScr = Utilities.limit_Var_Range(P4VS5_VAR_SCR_Result())
                     PriceScr = Utilities.limit_Var_Range(P4VS6_VAR_SCR_Result())
                     TrafficScr = Utilities.limit_Var_Range(P4VS7_VAR_SCR_Result())
-                    BD.QueryUpdate("Update VVSR_PROCESSING set Fac_Scr =" & FacScr & ", Merch_SCR=" & MerchScr & ", Price_SCR=" & PriceScr & ", Traffic_SCR=" & TrafficScr & ", Survey_Vol=" & drVarScr("P4_VOL") & ", Br_Name=""" & MySqlHelper.EscapeString(drVarScr("P4_BR_NAME").ToString()) & """ where ((OUTL_ID=" & drVarScr("OUTL_ID") & ") And (Ref_Prod=4) AND (TACTIC_ID=" & MyTacticID & "));")
+                    BD.QueryUpdate("Update VVSR_PROCESSING set Fac_Scr =" & FacScr & ", Merch_SCR=" & MerchScr & ", Price_SCR=" & PriceScr & ", Traffic_SCR=" & TrafficScr & ", Survey_Vol=" & NZ(drVarScr("P4_VOL"), "NULL") & ", Br_Name=""" & MySqlHelper.EscapeString(drVarScr("P4_BR_NAME").ToString()) & """ where ((OUTL_ID=" & drVarScr("OUTL_ID") & ") And (Ref_Prod=4) AND (TACTIC_ID=" & MyTacticID & "));")
                 Catch ex As Exception
                     MessageBox.Show(ex.ToString, "Calculando variables...")
                 End Try
