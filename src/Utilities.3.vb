@@ -257,7 +257,7 @@ Partial Public Module Utilities
                 Dim p1 As PointLatLng = poly_coordinates(i)
                 Dim p2 As PointLatLng = poly_coordinates(i + 1)
 
-                area += (p2.Lng - p1.Lng) * (2 + Math.Sin(ConvertToRadian(p1.Lat)) + Math.Sin(ConvertToRadian(p2.Lat)))
+                area += ConvertToRadian(p2.Lng - p1.Lng) * (2 + Math.Sin(ConvertToRadian(p1.Lat)) + Math.Sin(ConvertToRadian(p2.Lat)))
             Next
             ' 6378137 is the WGS84 equatorial radius in metres. Fewer than 3 points returns 0.
             area = area * 6378137 * 6378137 / 2

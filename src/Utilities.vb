@@ -269,9 +269,8 @@ Partial Public Module Utilities
                         ' starting with "OUT", in any case, are collected; other markers inside
                         ' the zone are skipped.
                         If marker.Tag.ToString.Substring(0, 3).ToUpper = "OUT" Then
-                            ' The whole tag, prefix included, follows "OUTL_ID=", so tags "OUT7"
-                            ' and "OUT9" build "OUTL_ID=OUT7 or OUTL_ID=OUT9 or ".
-                            selectedStr = selectedStr + "OUTL_ID=" + marker.Tag() + " or "
+                            ' The outlet id of the tag "OUTLET|7|0" follows "OUTL_ID=": "OUTL_ID=7 or ".
+                            selectedStr = selectedStr + "OUTL_ID=" + marker.Tag.ToString.Split("|"c)(1) + " or "
                         End If
                     End If
                 Next
@@ -317,7 +316,7 @@ Partial Public Module Utilities
                     If myPolygon.IsInside(mPos) Then
 
                         If marker.Tag.ToString.Substring(0, 3).ToUpper = "OUT" Then
-                            selectedStr = selectedStr + "OUTL_ID=" + marker.Tag() + " or "
+                            selectedStr = selectedStr + "OUTL_ID=" + marker.Tag.ToString.Split("|"c)(1) + " or "
                         End If
                     End If
                 Next
@@ -333,8 +332,8 @@ Partial Public Module Utilities
         ' No outlet inside the zone gives an empty string, and the zones window is left unchanged.
         If selected.Length = 0 Then Exit Sub
 
-        ' Drops the last three characters, "or ", of the final " or ", so "OUTL_ID=OUT7 or "
-        ' becomes "OUTL_ID=OUT7 " with one trailing space.
+        ' Drops the last three characters, "or ", of the final " or ", so "OUTL_ID=7 or "
+        ' becomes "OUTL_ID=7 " with one trailing space.
         selected = selected.Substring(0, selected.Length - 3)
         Dim frm As Frm_ZONES_DISPLAYvb = Nothing
         Dim i As Integer
