@@ -113,7 +113,7 @@ Public Class Frm_Overlay_Control
                 Me.DataGridView1.Rows(j).Cells(5).Value = i
                 j += 1
             End If
-            If myBCGmap.Overlays(i).Id = "TMP_LAYER_Overlay" Then
+            If myBCGmap.Overlays(i).Id = TMP_LAYER_Overlay.Id Then
                 Me.DataGridView1.Rows.Add()
                 Me.DataGridView1.Rows(j).Cells(0).Value = myBCGmap.Overlays(i).Id
                 Me.DataGridView1.Rows(j).Cells(1).Value = "Markers"

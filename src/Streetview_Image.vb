@@ -39,7 +39,7 @@ Public Class Streetview_Image
         Pitch.Text = -1
         ' The first request uses a fixed fov of 120 and heading of 151.78, not the heading placed
         ' in WidthRotation. Re-Draw then uses the text box values.
-        Dim url As String = "https://maps.googleapis.com/maps/api/streetview?size=1024x1024&location=" & txtLat.Text & "," & txtlon.Text & "&fov=120&heading=151.78&pitch=" & Pitch.Text
+        Dim url As String = My.Settings.StreetView_URL & "?size=1024x1024&location=" & txtLat.Text & "," & txtlon.Text & "&fov=120&heading=151.78&pitch=" & Pitch.Text
         LoadWebImageToPictureBox(ImageControl2, url)
         nextPhoto()
     End Sub
@@ -116,7 +116,7 @@ Public Class Streetview_Image
     End Sub
 
     Private Sub Redraw_Click(sender As Object, e As EventArgs) Handles Redraw.Click
-        Dim url As String = "https://maps.googleapis.com/maps/api/streetview?size=1024x1024&location=" & txtLat.Text & "," & txtlon.Text & "&fov=" & TextBox2.Text & "&heading=" & WidthRotation.Text & "&pitch=" & Pitch.Text
+        Dim url As String = My.Settings.StreetView_URL & "?size=1024x1024&location=" & txtLat.Text & "," & txtlon.Text & "&fov=" & TextBox2.Text & "&heading=" & WidthRotation.Text & "&pitch=" & Pitch.Text
         LoadWebImageToPictureBox(ImageControl2, url)
     End Sub
 
@@ -124,14 +124,14 @@ Public Class Streetview_Image
         ' The heading is not wrapped. With the default of 100, eleven left clicks give -10, and
         ' that value is sent as it stands. Non-numeric text throws here.
         WidthRotation.Text = CInt(WidthRotation.Text) - 10
-        Dim url As String = "https://maps.googleapis.com/maps/api/streetview?size=1024x1024&location=" & txtLat.Text & "," & txtlon.Text & "&fov=" & TextBox2.Text & "&heading=" & WidthRotation.Text & "&pitch=" & Pitch.Text
+        Dim url As String = My.Settings.StreetView_URL & "?size=1024x1024&location=" & txtLat.Text & "," & txtlon.Text & "&fov=" & TextBox2.Text & "&heading=" & WidthRotation.Text & "&pitch=" & Pitch.Text
         LoadWebImageToPictureBox(ImageControl2, url)
     End Sub
 
     Private Sub RotateRight_Click(sender As Object, e As EventArgs) Handles RotateRight.Click
 
         WidthRotation.Text = CInt(WidthRotation.Text) + 10
-        Dim url As String = "https://maps.googleapis.com/maps/api/streetview?size=1024x1024&location=" & txtLat.Text & "," & txtlon.Text & "&fov=" & TextBox2.Text & "&heading=" & WidthRotation.Text & "&pitch=" & Pitch.Text
+        Dim url As String = My.Settings.StreetView_URL & "?size=1024x1024&location=" & txtLat.Text & "," & txtlon.Text & "&fov=" & TextBox2.Text & "&heading=" & WidthRotation.Text & "&pitch=" & Pitch.Text
         LoadWebImageToPictureBox(ImageControl2, url)
     End Sub
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles butImport.Click
@@ -255,25 +255,25 @@ Public Class Streetview_Image
         ' degree, which is roughly 11 m of latitude. The text is converted to a number and written
         ' back.
         txtLat.Text += 0.0001
-        Dim url As String = "https://maps.googleapis.com/maps/api/streetview?size=1024x1024&location=" & txtLat.Text & "," & txtlon.Text & "&fov=" & TextBox2.Text & "&heading=" & WidthRotation.Text & "&pitch=" & Pitch.Text
+        Dim url As String = My.Settings.StreetView_URL & "?size=1024x1024&location=" & txtLat.Text & "," & txtlon.Text & "&fov=" & TextBox2.Text & "&heading=" & WidthRotation.Text & "&pitch=" & Pitch.Text
         LoadWebImageToPictureBox(ImageControl2, url)
     End Sub
 
     Private Sub butMoveLeft_Click(sender As Object, e As EventArgs) Handles butMoveLeft.Click
         txtLat.Text -= 0.0001
-        Dim url As String = "https://maps.googleapis.com/maps/api/streetview?size=1024x1024&location=" & txtLat.Text & "," & txtlon.Text & "&fov=" & TextBox2.Text & "&heading=" & WidthRotation.Text & "&pitch=" & Pitch.Text
+        Dim url As String = My.Settings.StreetView_URL & "?size=1024x1024&location=" & txtLat.Text & "," & txtlon.Text & "&fov=" & TextBox2.Text & "&heading=" & WidthRotation.Text & "&pitch=" & Pitch.Text
         LoadWebImageToPictureBox(ImageControl2, url)
     End Sub
 
     Private Sub butMoveUp_Click(sender As Object, e As EventArgs) Handles butMoveUp.Click
         txtlon.Text -= 0.0001
-        Dim url As String = "https://maps.googleapis.com/maps/api/streetview?size=1024x1024&location=" & txtLat.Text & "," & txtlon.Text & "&fov=" & TextBox2.Text & "&heading=" & WidthRotation.Text & "&pitch=" & Pitch.Text
+        Dim url As String = My.Settings.StreetView_URL & "?size=1024x1024&location=" & txtLat.Text & "," & txtlon.Text & "&fov=" & TextBox2.Text & "&heading=" & WidthRotation.Text & "&pitch=" & Pitch.Text
         LoadWebImageToPictureBox(ImageControl2, url)
     End Sub
 
     Private Sub butMoveDown_Click(sender As Object, e As EventArgs) Handles butMoveDown.Click
         txtlon.Text += 0.0001
-        Dim url As String = "https://maps.googleapis.com/maps/api/streetview?size=1024x1024&location=" & txtLat.Text & "," & txtlon.Text & "&fov=" & TextBox2.Text & "&heading=" & WidthRotation.Text & "&pitch=" & Pitch.Text
+        Dim url As String = My.Settings.StreetView_URL & "?size=1024x1024&location=" & txtLat.Text & "," & txtlon.Text & "&fov=" & TextBox2.Text & "&heading=" & WidthRotation.Text & "&pitch=" & Pitch.Text
         LoadWebImageToPictureBox(ImageControl2, url)
     End Sub
 

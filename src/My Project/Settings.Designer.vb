@@ -255,6 +255,17 @@ Namespace My
             End Set
         End Property
 
+        <Global.System.Configuration.UserScopedSettingAttribute(),
+         Global.System.Configuration.DefaultSettingValueAttribute("https://maps.googleapis.com/maps/api/streetview")>
+        Public Property StreetView_URL() As String
+            Get
+                Return CType(Me("StreetView_URL"), String)
+            End Get
+            Set(ByVal value As String)
+                Me("StreetView_URL") = value
+            End Set
+        End Property
+
     End Class
 
     <Global.Microsoft.VisualBasic.HideModuleName()>

@@ -1,0 +1,98 @@
+Imports System.IO
+Imports StreetView
+
+Public Class StreetViewAndLayersTests
+
+    ''' <summary>Points the program at the Street View stand-in, opens the main window on outlet 101 and clicks Street
+    ''' View (a message box that Load shows is answered by the caller's DialogAnswerer).</summary>
+    Private Shared Function OpenStreetView(main As frmDORVANEXMain, server As StreetViewServer) As Streetview_Image
+        DRANENIX.My.Settings.StreetView_URL = server.Address
+        main.Show()
+        Application.DoEvents()
+        main.TS_CBO_EDS.ComboBox.SelectedValue = "101"
+        main.TSB_StreetView.PerformClick()
+        Application.DoEvents()
+        Return Application.OpenForms.OfType(Of Streetview_Image)().Single()
+    End Function
+
+    Private Shared Sub AssertNear(expected As Color, actual As Color)
+        Assert.True({CInt(expected.R) - actual.R, CInt(expected.G) - actual.G, CInt(expected.B) - actual.B}.All(Function(d) Math.Abs(d) <= 8), $"{expected} ~ {actual}")
+    End Sub
+
+    <Fact>
+    Public Sub Street_view_shows_the_outlets_picture_turns_and_imports_it_as_the_next_photo()
+        TestDb.Reset()
+        Dim url = DRANENIX.My.Settings.StreetView_URL
+        Dim photo = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Photos", "101A.JPG")
+        Try
+            Using server As New StreetViewServer(), main As New frmDORVANEXMain, sv = OpenStreetView(main, server)
+                Assert.Equal({"?size=1024x1024&location=4.8121,-75.6893&fov=120&heading=151.78&pitch=-1"}, server.Requests)
+                Dim picture = CType(sv.ImageControl2.Image, Bitmap)
+                Assert.Equal(New Size(1024, 1024), picture.Size)
+                AssertNear(StreetViewServer.Background(151.78), picture.GetPixel(5, 5))
+                Assert.Equal("101A", sv.txtfile.Text)
+
+                sv.RotateRight.PerformClick()
+                Assert.Contains("&heading=110&", server.Requests.Last())
+                AssertNear(StreetViewServer.Background(110), CType(sv.ImageControl2.Image, Bitmap).GetPixel(5, 5))
+
+                DRANENIX.My.Settings.SettingPermissFolder = Photos_Dir
+                Using answer As New DialogAnswerer("OK")
+                    sv.butImport.PerformClick()
+                End Using
+                Using saved = Image.FromFile(photo)
+                    Assert.Equal(New Size(768, 768), saved.Size)
+                End Using
+                Assert.Equal("101B", sv.txtfile.Text)
+            End Using
+        Finally
+            File.Delete(photo)
+            DRANENIX.My.Settings.SettingPermissFolder = ""
+            DRANENIX.My.Settings.StreetView_URL = url
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Street_view_without_an_upload_path_asks_for_it_and_loads_nothing()
+        TestDb.Reset()
+        BD.QueryUpdate("Update SETTINGS Set PHOTOS_UPLOAD_PATH=''")
+        Dim url = DRANENIX.My.Settings.StreetView_URL
+        Try
+            Using server As New StreetViewServer(), main As New frmDORVANEXMain, answer As New DialogAnswerer("OK"), sv = OpenStreetView(main, server)
+                Assert.Single(answer.Seen)      ' "Please set the default path"
+                Assert.Empty(server.Requests)
+                Assert.Null(sv.ImageControl2.Image)
+                Assert.Equal("", sv.txtLat.Text)
+            End Using
+        Finally
+            DRANENIX.My.Settings.StreetView_URL = url
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Layers_lists_the_overlays_loads_traffic_when_ticked_and_clears_a_layer()
+        TestDb.Reset()
+        Using main As New frmDORVANEXMain
+            main.Show()
+            Application.DoEvents()
+            main.TSB_Layers.PerformClick()
+            Application.DoEvents()
+            Using layers = Application.OpenForms.OfType(Of Frm_Overlay_Control)().Single()
+                Dim grid = layers.DataGridView1
+                Assert.Equal({"markers 12", "traffic 0", "demographics 0", "tmp_Layer 0", "objectsSquare 12"}, grid.Rows.Cast(Of DataGridViewRow)().Select(Function(r) $"{r.Cells(0).Value} {r.Cells(4).Value}"))
+
+                grid.Rows(1).Cells(2).Value = False
+                grid.Rows(1).Cells(2).Value = True      ' traffic ticked
+                Assert.Equal(6, Traffic_Overlay.Markers.Count)
+                Assert.Same(main.GMapControl1, Traffic_Overlay.Control)
+                Assert.True(Traffic_Overlay.IsVisibile)
+
+                ' The Clear button of the traffic row.
+                GetType(DataGridView).GetMethod("OnCellContentClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, {New DataGridViewCellEventArgs(3, 1)})
+                Assert.Empty(Traffic_Overlay.Markers)
+                Assert.Equal("traffic 0", $"{grid.Rows(1).Cells(0).Value} {grid.Rows(1).Cells(4).Value}")
+            End Using
+        End Using
+    End Sub
+
+End Class
