@@ -127,6 +127,7 @@ Public Class UtilitiesTests
         Logos_Dir = TempFolder("TrafficSmall.png", "TrafficSmall2.png", "TrafficSmall3.png", "TrafficSmall4.png", "pop.png",
                                "blue.png", "gray_small.png", "green.png", "yellow.png", "orange.png", "red.png", "black_small.png")
         _AppID = 1
+        Language = "English"
         Dim map = ShowMap()
         Load_or_Display_Traffic()
         Assert.Equal(6, Traffic_Overlay.Markers.Count)
@@ -274,6 +275,7 @@ Public Class UtilitiesTests
     <Fact>
     Public Sub DB_helpers_tell_columns_and_survey_choices()
         TestDb.Reset()
+        Language = "English"
         Assert.True(Field_Exits_in_Table("OUTL", "P1_VOL"))
         Assert.False(Field_Exits_in_Table("OUTL", "P9_VOL"))
         Assert.Equal({"None", "Inferior", "< Avg", "Avg", "> Avg", "Superior"}, DirectCast(DLookup_Array("VISIBILITY_RATING"), String()))
