@@ -6,6 +6,8 @@ Imports Syncfusion.Windows.Forms.Grid.Grouping
 Public Class frm_TacticReportSyncNew
     Dim filter As GridHelperClasses.GridOffice2007Filter
     Public _TACTIC_ID As Integer
+    Public _ImageList As ImageList
+    Public _MyMap As GMap.NET.WindowsForms.GMapControl
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         GridGroupingControl2.Table.ExpandAllRecords()
