@@ -1,22 +1,11 @@
 ''' <summary>
-''' What the tactic result forms share: the product and tactic choosers, and tables of VVSR_TAC (the model's results
-''' per tactic, outlet and product) with their headers through Translated_Str.
+''' What the tactic result forms share: their choosers, and tables of VVSR_TAC (the model's results per tactic, outlet
+''' and product) with their headers through Translated_Str.
 ''' </summary>
 Public Module TacticReports
 
-    ''' <summary>Fills a chooser with the modeled products, picks Active_Product and calls onChange when the choice changes.</summary>
-    Public Sub FillProducts(ByVal cbo As ToolStripComboBox, ByVal onChange As Action)
-        Chooser(cbo, BD.queryDataTable("Select Ref_Prod, PROD_NAME From PRODS Where modeled=1 Order by Ref_Prod;"), CStr(Active_Product), onChange)
-    End Sub
-
-    ''' <summary>Fills two choosers with the tactics that have results: A picks the base (0), B the last one.</summary>
-    Public Sub FillRunTactics(ByVal cboA As ToolStripComboBox, ByVal cboB As ToolStripComboBox, ByVal onChange As Action)
-        Dim tb = BD.queryDataTable("Select TACTIC_ID, TACTIC_DESC From TACTIC Where TACTIC_ID In (Select TACTIC_ID From VVSR_TAC) Order by TACTIC_ID;")
-        Chooser(cboA, tb, "0", onChange)
-        Chooser(cboB, tb, CStr(NZ(tb.Compute("Max(TACTIC_ID)", ""), 0)), onChange)
-    End Sub
-
-    Private Sub Chooser(ByVal cbo As ToolStripComboBox, ByVal tb As DataTable, ByVal selected As String, ByVal onChange As Action)
+    ''' <summary>Fills a chooser with the rows (id, text) of tb, picks the one of id selected and calls onChange when the choice changes.</summary>
+    Public Sub Chooser(ByVal cbo As ToolStripComboBox, ByVal tb As DataTable, ByVal selected As String, ByVal onChange As Action)
         FillComboBox(cbo.ComboBox, tb, False)
         cbo.ComboBox.SelectedValue = selected
         AddHandler cbo.SelectedIndexChanged, Sub() onChange()

@@ -8,7 +8,6 @@ Imports GMap.NET.WindowsForms
 ''' </summary>
 Public Class frmViewTactic
     Private _map As GMapControl
-    Private _tacticId As Integer
     Private _alpha As Integer
 
     Public Sub _INI(ByVal map As GMapControl, ByVal tacticId As Integer, Optional ByVal alpha As Integer = 255)
@@ -17,15 +16,9 @@ Public Class frmViewTactic
         _alpha = alpha
     End Sub
 
-    Private Sub frmViewTactic_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        DORVANEX_background(Me, "")
-        FillProducts(TS_cbo_Products, AddressOf Fill_Grid)
-        Fill_Grid()
-    End Sub
-
-    Private Sub Fill_Grid()
+    Protected Overrides Sub Fill_Grid()
         Dim t = Report_Table("Select OUTL_ID, OUTL_NAME As Name, BR_NAME As Brand, CALC_VOL As `Base Volume`, CALC_AFT_CIERRE As `Tactic Volume`, DIFF As Diff, LATY_NUM, LONX_NUM " &
-                             "From VVSR_TAC Where TACTIC_ID=@p0 And Ref_Prod=@p1 Order by OUTL_ID;", _tacticId, Chosen(TS_cbo_Products))
+                             "From VVSR_TAC Where TACTIC_ID=@p0 And Ref_Prod=@p1 Order by OUTL_ID;", _tacticId, Product)
         DataGridView1.DataSource = t
         objectsSquare.Markers.Clear()
         For Each r As DataRow In t.Rows

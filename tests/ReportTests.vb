@@ -28,6 +28,10 @@ Public Class ReportTests
         Return frm
     End Function
 
+    Private Shared Function Data(ByVal grid As Object) As DataTable
+        Return grid.DataSource
+    End Function
+
     Private Shared Function Column(ByVal t As DataTable, ByVal i As Integer) As Object()
         Return t.Rows.Cast(Of DataRow).Select(Function(r) r(i)).ToArray()
     End Function
@@ -38,7 +42,7 @@ Public Class ReportTests
             frm._INI(main.GMapControl1, 1, 255)
             Shown(frm)
             Dim expected = Rows("Select OUTL_ID, DIFF From VVSR_TAC Where TACTIC_ID=1 And Ref_Prod=1 Order by OUTL_ID")
-            Dim t = CType(frm.DataGridView1.DataSource, DataTable)
+            Dim t = Data(frm.DataGridView1)
             Assert.Equal(Column(expected, 0), Column(t, 0))
             Assert.Equal(Column(expected, 1), Column(t, 5))
             Assert.Equal(13, objectsSquare.Markers.Count)
@@ -46,7 +50,7 @@ Public Class ReportTests
         End Using
         Using frm = New frmViewTactic
             frm._INI(New GMap.NET.WindowsForms.GMapControl, 2, 255)
-            Assert.Equal(0, CType(Shown(frm).DataGridView1.DataSource, DataTable).Rows.Count)
+            Assert.Equal(0, Data(Shown(frm).DataGridView1).Rows.Count)
         End Using
     End Sub
 
@@ -58,13 +62,95 @@ Public Class ReportTests
             Active_TACTIC_ID = 0
             Using frm = Application.OpenForms.OfType(Of frm_TacticReportSyncNew).Single()
                 Application.DoEvents()
-                Dim t = CType(frm.GridGroupingControl2.DataSource, DataTable)
+                Dim t = Data(frm.GridGroupingControl2)
                 Assert.Equal(Column(Rows("Select DIFF From VVSR_TAC Where TACTIC_ID=1 And DIFF>0 Order by BR_NAME, OUTL_ID"), 0), Column(t, 12))
                 Assert.Same(main.GMapControl1, frm._MyMap)
             End Using
         End Using
         Using frm = New frm_TacticReportSyncNew With {._TACTIC_ID = CObj("2")}
-            Assert.Equal(0, CType(Shown(frm).GridGroupingControl2.DataSource, DataTable).Rows.Count)
+            Assert.Equal(0, Data(Shown(frm).GridGroupingControl2).Rows.Count)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Tactic_Impact_Report_groups_the_moved_outlets_by_brand_with_logos()
+        Using main = Run_Tactic_1(), frm = New frm_TACTIC_SYNFUSION
+            frm._INI(main.GMapControl1, 1, 255, photoList)
+            Shown(frm)
+            Dim t = Data(frm.GridGroupingControl1)
+            Assert.Equal(Column(Rows("Select DIFF From VVSR_TAC Where TACTIC_ID=1 And Ref_Prod=1 And DIFF<>0 Order by BR_NAME, DIFF"), 0), Column(t, 5))
+            Dim andina = frm.ListView1.Items(0)
+            Assert.Equal("ANDINA: " & CDbl(Rows("Select Sum(DIFF) From VVSR_TAC Where TACTIC_ID=1 And Ref_Prod=1 And BR_NAME='ANDINA'").Rows(0)(0)).ToString("#,##0"), andina.Text)
+            Assert.Equal(Key_Num("ANDINA", 1), andina.ImageIndex)
+        End Using
+        Using frm = New frm_TACTIC_SYNFUSION
+            frm._INI(Nothing, 2, 255, photoList)
+            Assert.Equal(0, Data(Shown(frm).GridGroupingControl1).Rows.Count)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Shares_Report_gives_each_brand_share_before_and_with_the_tactic()
+        Using main = Run_Tactic_1(), frm = New Frm_TACTIC_SHARES
+            frm.INI(main.GMapControl1, 1, 255, photoList)
+            Shown(frm)
+            Dim t = Data(frm.DataGridView1)
+            Dim expected = Rows("Select BR_NAME, Sum(CALC_VOL), Sum(CALC_AFT_CIERRE), 100*Sum(CALC_AFT_CIERRE)/(Select Sum(CALC_AFT_CIERRE) From VVSR_TAC Where TACTIC_ID=1 And Ref_Prod=1) " &
+                                "From VVSR_TAC Where TACTIC_ID=1 And Ref_Prod=1 Group by BR_NAME Order by BR_NAME")
+            Assert.Equal(Column(expected, 1), Column(t, 1))
+            Assert.Equal(Column(expected, 2), Column(t, 3))
+            Assert.Equal(CDbl(expected.Rows(0)(3)), CDbl(t.Rows(0)(4)), 6)
+            Assert.Equal(2, frm.ZedGraphControl1.GraphPane.CurveList.Count)
+        End Using
+        Using frm = New Frm_TACTIC_SHARES
+            frm.INI(Nothing, 2, 255, photoList)
+            Assert.Equal(0, Data(Shown(frm).DataGridView1).Rows.Count)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Compare_two_tactics_sets_each_outlet_volume_side_by_side()
+        Using main = Run_Tactic_1(), frm = Shown(New frmCompare2tactics)
+            Assert.Equal({"Base", "Nueva EDS Av. 30 de Agosto"}, frm.TS_cbo_TacticB.Items.Cast(Of DataRowView).Select(Function(r) r(1)).ToArray())
+            Dim t = Data(frm.DataGridView1)
+            Dim expected = Rows("Select b.OUTL_ID, Coalesce(a.CALC_AFT_CIERRE, 0), b.CALC_AFT_CIERRE From VVSR_TAC b Left Join VVSR_TAC a On a.TACTIC_ID=0 And a.OUTL_ID=b.OUTL_ID And a.Ref_Prod=1 " &
+                                "Where b.TACTIC_ID=1 And b.Ref_Prod=1 Order by b.OUTL_ID")
+            For i = 0 To 2
+                Assert.Equal(Column(expected, i), Column(t, {0, 3, 4}(i)))
+            Next
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Compare_shares_sets_each_brand_share_under_two_tactics_side_by_side()
+        Using main = Run_Tactic_1(), frm = New Frm_Shares_Compare_SF
+            frm._ImageList = photoList
+            Shown(frm)
+            Dim t = Data(frm.DataGridView1)
+            Assert.Equal(Column(Rows("Select Sum(CALC_AFT_CIERRE) From VVSR_TAC Where TACTIC_ID=0 And Ref_Prod=1 Group by BR_NAME Order by BR_NAME"), 0), Column(t, 1))
+            Assert.Equal(Column(Rows("Select Sum(CALC_AFT_CIERRE) From VVSR_TAC Where TACTIC_ID=1 And Ref_Prod=1 Group by BR_NAME Order by BR_NAME"), 0), Column(t, 3))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Query_Outlet_Data_lists_the_tactic_outlets_and_centres_the_map_on_the_chosen_one()
+        Using main = Run_Tactic_1(), frm = New Frm_Query_Tactic With {._TACTIC_ID = CObj("1"), ._ImageList = photoList, ._MyMap = main.GMapControl1}
+            Shown(frm)
+            Assert.Equal(New Object() {104, 113}, Data(frm.DataGridView1).Rows.Cast(Of DataRow).Select(Function(r) r("OUTL_ID")).ToArray())
+            frm.DataGridView1.CurrentCell = frm.DataGridView1.Rows(1).Cells(0)
+            Assert.Equal(New GMap.NET.PointLatLng(4.8052, -75.7003), main.GMapControl1.Position)
+        End Using
+        Using frm = New Frm_Query_Tactic With {._TACTIC_ID = CObj("0"), ._MyMap = New GMap.NET.WindowsForms.GMapControl}
+            Assert.Equal(12, Data(Shown(frm).DataGridView1).Rows.Count)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Classification_groups_the_outlets_by_type_of_operation()
+        Using main = Run_Tactic_1(), frm = Shown(New NP_Classification)
+            Dim t = Data(frm.GridGroupingControl1)
+            Assert.Equal(12, t.Rows.Count)
+            Assert.Equal({"COCO", "COCO", "CODO"}, Column(t, 0).Take(3).ToArray())
         End Using
     End Sub
 
