@@ -64,7 +64,7 @@ Public Class frm_TacticReportSyncNew
 
 
         Dim summaryColDesc As GridSummaryColumnDescriptor
-        summaryColDesc = New GridSummaryColumnDescriptor("Diff", SummaryType.DoubleAggregate, "Diff", "{Sum:##,###}")
+        summaryColDesc = New GridSummaryColumnDescriptor("Diff", SummaryType.DoubleAggregate, "Tac Diff", "{Sum:##,###}")
         summaryColDesc.Appearance.AnyCell.HorizontalAlignment = GridHorizontalAlignment.Center
 
         ' Add Summary

@@ -3,18 +3,15 @@ Imports DRANENIX.MYBCG.NET
 ''' <summary>The tactic result forms, opened as TACTIC_MAIN's buttons open them, on sample tactic 1 after its run.</summary>
 Public Class ReportTests
 
-    ''' <summary>Tactic 1's results as the model writes them: every outlet of the base, the new build 113 taking
-    ''' a tenth of the volume of 103, 104 and 108.</summary>
+    ''' <summary>The main window on the sample, tactic 1 run as TACTIC_MAIN's Run button runs it (after the base is scored
+    ''' as the program scores it).</summary>
     Private Shared Function Run_Tactic_1() As frmDORVANEXMain
         TestDb.Reset()
-        BD.QueryUpdate("Insert Into VVSR_TAC (TACTIC_ID, OUTL_ID, Ref_Prod, OUTL_NAME, BR_NAME, TAC_TYPE, TYPE_OF_OPERATION, LATY_NUM, LONX_NUM, LOC_VOL, FL_VOL, BRD_VOL, PRICE_VOL, OPER_VOL, CALC_VOL, CALC_AFT_CIERRE) " &
-                       "Select 1, OUTL_ID, Ref_Prod, OUTL_NAME, BR_NAME, TAC_TYPE, TYPE_OF_OPERATION, LATY_NUM, LONX_NUM, LOC_VOL, FL_VOL, BRD_VOL, PRICE_VOL, OPER_VOL, CALC_VOL, Round(CALC_VOL * If(OUTL_ID In (103, 104, 108), 0.9, 1)) From VVSR_TAC Where TACTIC_ID=0;" &
-                       "Insert Into VVSR_TAC (TACTIC_ID, OUTL_ID, Ref_Prod, OUTL_NAME, BR_NAME, TAC_TYPE, TYPE_OF_OPERATION, LATY_NUM, LONX_NUM, LOC_VOL, FL_VOL, BRD_VOL, PRICE_VOL, OPER_VOL, CALC_VOL, CALC_AFT_CIERRE) " &
-                       "Select 1, 113, Ref_Prod, 'Andina Nueva Av. 30 de Agosto', 'ANDINA', 2, 1, 4.8052, -75.7003, 30000, 32000, 33000, 34000, 35000, 0, Sum(CALC_VOL - CALC_AFT_CIERRE) From VVSR_TAC Where TACTIC_ID=1 Group by Ref_Prod;" &
-                       "Update VVSR_TAC Set DIFF = CALC_AFT_CIERRE - CALC_VOL Where TACTIC_ID=1;")
+        LatinAmerica.Calc_LA_Scores_Updates()
         Dim main As New frmDORVANEXMain
         main.Show()
         Application.DoEvents()
+        Assert.True(Modelo.Run_INI_Convenience_ratings(main, New ToolStripProgressBar, New ToolStripStatusLabel, 1, False, CInt(DRANENIX.My.Settings.ATCF), Language))
         Return main
     End Function
 
@@ -45,8 +42,8 @@ Public Class ReportTests
             Dim t = Data(frm.DataGridView1)
             Assert.Equal(Column(expected, 0), Column(t, 0))
             Assert.Equal(Column(expected, 1), Column(t, 5))
-            Assert.Equal(13, objectsSquare.Markers.Count)
-            Assert.Equal({1, 1, 1, 2}, objectsSquare.Markers.Cast(Of BGGmapMarkerRect).Where(Function(m) m.Color_Tranp_Code > 0).Select(Function(m) m.Color_Tranp_Code).ToArray())
+            ' Green (2) where the tactic adds volume, red (1) where it takes some.
+            Assert.Equal(Column(expected, 1).Select(Function(d) If(d > 0, 2, If(d < 0, 1, 0))).ToArray(), objectsSquare.Markers.Cast(Of BGGmapMarkerRect).Select(Function(m) m.Color_Tranp_Code).ToArray())
         End Using
         Using frm = New frmViewTactic
             frm._INI(New GMap.NET.WindowsForms.GMapControl, 2, 255)
@@ -65,6 +62,10 @@ Public Class ReportTests
                 Dim t = Data(frm.GridGroupingControl2)
                 Assert.Equal(Column(Rows("Select DIFF From VVSR_TAC Where TACTIC_ID=1 And DIFF>0 Order by BR_NAME, OUTL_ID"), 0), Column(t, 12))
                 Assert.Same(main.GMapControl1, frm._MyMap)
+                ' The total row under the table sums the tactic's differences.
+                Dim grid = CType(frm.GridGroupingControl2.Controls(0), DataGridView)
+                Dim total = CDbl(Rows("Select Sum(DIFF) From VVSR_TAC Where TACTIC_ID=1 And DIFF>0").Rows(0)(0))
+                Assert.Equal(total.ToString("##,###", Globalization.CultureInfo.InvariantCulture), grid.Rows(grid.RowCount - 1).Cells("Tac Diff").Value)
             End Using
         End Using
         Using frm = New frm_TacticReportSyncNew With {._TACTIC_ID = CObj("2")}
