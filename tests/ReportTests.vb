@@ -2,6 +2,12 @@ Imports DRANENIX.MYBCG.NET
 
 ''' <summary>The tactic result forms, opened as TACTIC_MAIN's buttons open them, on sample tactic 1 after its run.</summary>
 Public Class ReportTests
+    Implements IDisposable
+
+    ''' <summary>The main window's start-up sets the market's language (Spanish); the other tests take the default.</summary>
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Language = "English"
+    End Sub
 
     ''' <summary>The main window on the sample, tactic 1 run as TACTIC_MAIN's Run button runs it (after the base is scored
     ''' as the program scores it).</summary>
