@@ -6,6 +6,8 @@ Imports Syncfusion.Windows.Forms.Grid.Grouping
 Public Class frm_TacticReportSyncNew
     Dim filter As GridHelperClasses.GridOffice2007Filter
     Public _TACTIC_ID As Integer
+    Public _ImageList As ImageList
+    Public _MyMap As GMap.NET.WindowsForms.GMapControl
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         GridGroupingControl2.Table.ExpandAllRecords()
@@ -62,7 +64,7 @@ Public Class frm_TacticReportSyncNew
 
 
         Dim summaryColDesc As GridSummaryColumnDescriptor
-        summaryColDesc = New GridSummaryColumnDescriptor("Diff", SummaryType.DoubleAggregate, "Diff", "{Sum:##,###}")
+        summaryColDesc = New GridSummaryColumnDescriptor("Diff", SummaryType.DoubleAggregate, "Tac Diff", "{Sum:##,###}")
         summaryColDesc.Appearance.AnyCell.HorizontalAlignment = GridHorizontalAlignment.Center
 
         ' Add Summary
