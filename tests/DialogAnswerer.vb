@@ -18,7 +18,9 @@ Public Class DialogAnswerer
     Private Sub Answer(sender As Object, e As EventArgs) Handles _timer.Tick
         For Each f In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal AndAlso x.Visible).ToList()
             Dim all = Descendants(f).ToList()
-            Seen.Add(String.Join(" | ", all.OfType(Of Label).Select(Function(l) l.Text).Concat({f.Text})))
+            ' Mono's message box draws its text itself and keeps it in a private field.
+            Dim boxText = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)?.GetValue(f)
+            Seen.Add(String.Join(" | ", all.OfType(Of Label).Select(Function(l) l.Text).Concat({f.Text, CStr(boxText)})))
             Dim choice = If(_answers.Count > 0, _answers.Dequeue(), "OK")
             If choice.StartsWith("text:") Then
                 Dim box = all.OfType(Of TextBox).FirstOrDefault()

@@ -59,7 +59,7 @@ Public Class StreetViewAndLayersTests
         Dim url = DRANENIX.My.Settings.StreetView_URL
         Try
             Using server As New StreetViewServer(), main As New frmDORVANEXMain, answer As New DialogAnswerer("OK"), sv = OpenStreetView(main, server)
-                Assert.Single(answer.Seen)      ' "Please set the default path"
+                Assert.Contains("Please set the default path", Assert.Single(answer.Seen))
                 Assert.Empty(server.Requests)
                 Assert.Null(sv.ImageControl2.Image)
                 Assert.Equal("", sv.txtLat.Text)
