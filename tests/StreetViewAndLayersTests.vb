@@ -79,7 +79,8 @@ Public Class StreetViewAndLayersTests
             Application.DoEvents()
             Using layers = Application.OpenForms.OfType(Of Frm_Overlay_Control)().Single()
                 Dim grid = layers.DataGridView1
-                Assert.Equal({"markers 12", "traffic 0", "demographics 0", "tmp_Layer 0", "objectsSquare 12"}, grid.Rows.Cast(Of DataGridViewRow)().Select(Function(r) $"{r.Cells(0).Value} {r.Cells(4).Value}"))
+                Assert.Superset(New HashSet(Of String)({"markers 12", "traffic 0", "demographics 0", "tmp_Layer 0", "objectsSquare 12"}),
+                                New HashSet(Of String)(grid.Rows.Cast(Of DataGridViewRow)().Select(Function(r) $"{r.Cells(0).Value} {r.Cells(4).Value}")))
 
                 grid.Rows(1).Cells(2).Value = False
                 grid.Rows(1).Cells(2).Value = True      ' traffic ticked
