@@ -27,7 +27,7 @@ Partial Public Class OUTLET_REVIEW
     Private Sub Outlet_Viewer_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' PowerPoint export is offered only to the DORVANEX user.
         If Not ApplicationEmpresaUser = "DORVANEX" Then PowerPointToolStripMenuItem.Visible = False
-        If Language = "SPANISH" Then RefreshToolStripMenuItem.Text = "Funciones" Else RefreshToolStripMenuItem.Text = "Functions"
+        If Language = "SPANISH" Then FunctionsToolStripMenuItem.Text = "Funciones" Else FunctionsToolStripMenuItem.Text = "Functions"
 
         ' Set the maximum, minimum, increment and decimalplaces values
         LA_SIZE.Maximum = 1000
@@ -76,7 +76,7 @@ Partial Public Class OUTLET_REVIEW
         FillComboBox(cbo_Product, BD.queryDataTable("Select Ref_Prod, Abreviacion  From PRODS Where modeled=1"), False, "")
         ' Product must be chosen before Bind_Brand_Combo runs below, since that method reads this
         ' value and exits when it is missing.
-        cbo_Product.SelectedValue = 1
+        cbo_Product.SelectedValue = "1"
 
         ' ------------------ Adjust the DataGridView Control --------------------------------------------------------------------
         With DataGridView1
@@ -101,6 +101,9 @@ Partial Public Class OUTLET_REVIEW
         ' Order matters: product, then brand or zone manager, then the outlet list.
         Bind_Brand_Combo()
         Load_ID_Combo()
+        ' The caller's outlet is shown; unselecting first makes choosing it show it even when it is already the first.
+        Cbo_OUTL_ID.SelectedIndex = -1
+        Cbo_OUTL_ID.SelectedValue = CStr(myOutlID)
         ' Highlighted only when the grid has more than ten columns.
         If DataGridView1.Columns.Count > 10 Then DataGridView1.Columns(2).HeaderCell.Style.BackColor = Color.MediumSeaGreen 'Para la info EDS
         pd = New PrintDocument

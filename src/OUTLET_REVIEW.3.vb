@@ -41,11 +41,11 @@ Partial Public Class OUTLET_REVIEW
 
 #Region "Zedgraph"
 
-    Private Sub CreateGraphOLD(ByVal zg1 As ZedGraphControl)
+    Friend Shared Sub CreateGraphOLD(ByVal zg1 As ZedGraphControl, ByVal outlID As Object)
         ' While the combo is being bound, SelectedValue can briefly be a DataRowView rather than
         ' the ID, so nothing is drawn until a real value arrives.
-        If TypeOf (Cbo_OUTL_ID.SelectedValue) Is DataRowView Then Exit Sub
-        If Cbo_OUTL_ID.SelectedValue Is Nothing Then Exit Sub
+        If TypeOf (outlID) Is DataRowView Then Exit Sub
+        If outlID Is Nothing Then Exit Sub
         Dim queryDS, tsDS As New DataSet
         Dim CuerySaeaa As String
         Dim TS, clientCode As String
@@ -53,7 +53,7 @@ Partial Public Class OUTLET_REVIEW
         With zg1.GraphPane
             .CurveList.Clear()
             .GraphObjList.Clear()
-            Dim dtClient As DataTable = BD.queryDataTable("Select " & If(Model = "JPCST", "CLNT_OUTL_ID", "CLIENT_ID") & " From OUTL Where OUTL_ID =" & Cbo_OUTL_ID.SelectedValue.ToString)
+            Dim dtClient As DataTable = BD.queryDataTable("Select " & If(Model = "JPCST", "CLNT_OUTL_ID", "CLIENT_ID") & " From OUTL Where OUTL_ID =" & outlID.ToString)
             If dtClient.Rows.Count > 0 Then
                 clientCode = dtClient.Rows(0)(0).ToString
             Else
@@ -77,10 +77,9 @@ Partial Public Class OUTLET_REVIEW
             Dim LT_dt As New DataTable 'filtro de variables
             ' Only products with a calculated volume above zero are charted, ordered by Ref_Prod,
             ' so the bar groups follow product order.
-            CuerySaeaa = "Select Loc_Vol,FL_Vol, BRD_Vol, Price_Vol, OPer_Vol, Calc_Vol, Ref_Prod  from VVSR_TAC where OUTL_ID=" & Cbo_OUTL_ID.SelectedValue & " And TACTIC_ID=" & Active_TACTIC_ID & "  And CALC_VOL>0 Order by Ref_Prod;"
+            CuerySaeaa = "Select Loc_Vol,FL_Vol, BRD_Vol, Price_Vol, OPer_Vol, Calc_Vol, Ref_Prod  from VVSR_TAC where OUTL_ID=" & outlID & " And TACTIC_ID=" & Active_TACTIC_ID & "  And CALC_VOL>0 Order by Ref_Prod;"
             LT_dt = BD.queryDataTable(CuerySaeaa)
 
-            Dim firstRow As DataRow = LT_dt.Rows(0)
             Dim LOC_VOL_Points(LT_dt.Rows.Count - 1) As Double
             Dim FL_VOL_Points(LT_dt.Rows.Count - 1) As Double
             Dim BRD_VOL_Points(LT_dt.Rows.Count - 1) As Double
@@ -200,7 +199,7 @@ Partial Public Class OUTLET_REVIEW
         If PictureBox1.Image IsNot Nothing Then
             PictureBox1.Image = System.Drawing.Image.FromFile(Logos_Dir & "DORVANEX1.JPG")
         End If
-        MsgBox("No Picture available for outlet " & myOutlID)
+        MsgBox("No Picture available for outlet " & Cbo_OUTL_ID.SelectedValue)
     End Sub
 
     Private Sub EDS_ID_SelectedValueChanged(sender As Object, e As System.EventArgs) Handles Cbo_OUTL_ID.SelectedValueChanged
@@ -209,6 +208,7 @@ Partial Public Class OUTLET_REVIEW
         Cursor.Current = Cursors.WaitCursor
 
         If cbo_Product.SelectedIndex = -1 Then Exit Sub
+        CreateGraphOLD(zg1, Cbo_OUTL_ID.SelectedValue)
         If RadioButton1.Checked Then
             Load_List()
         Else

@@ -44,7 +44,7 @@ Partial Public Class OUTLET_REVIEW
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
     ''' <remarks></remarks>
-    Private Sub ToolStripButton2_Click(sender As Object, e As EventArgs) Handles btn_center_map.Click
+    Private Sub ToolStripButton2_Click(sender As Object, e As EventArgs) Handles btn_center_map.Click, MapToolStripMenuItem.Click
         Dim pDT As New DataTable
         Dim pDR As DataRow
         Dim SQL As String = "SELECT LONX_NUM, LATY_NUM from OUTL where OUTL_ID= " & myOutlID.ToString & ";"
