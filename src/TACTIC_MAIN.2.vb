@@ -13,9 +13,9 @@ Partial Public Class TACTIC_MAIN
 
     ''' <summary>
     ''' Chosen once when the form is constructed, so a later language change leaves these labels as
-    ''' they are; any value other than "SPANISH" gets the English labels.
+    ''' they are; any language other than Spanish (in any case) gets the English labels.
     ''' </summary>
-    Dim Tac_Des() As String = If(Utilities.Language = "SPANISH", {"Base", "Cambio", "Nueva Estación", "Cierre"}, {"Base", "Alter", "NB", "Closure"})
+    Dim Tac_Des() As String = If(Utilities.Language.ToUpper = "SPANISH", {"Base", "Cambio", "Nueva Estación", "Cierre"}, {"Base", "Alter", "NB", "Closure"})
     Dim Local_Active_TACTIC_ID As Integer = 0
     Dim Local_Estacion As Integer = 0
     Dim root As New Syncfusion.Windows.Forms.Tools.MultiColumnTreeView.TreeNodeAdv

@@ -399,9 +399,9 @@ Partial Public Class TACTIC_MAIN
             Local_Active_TACTIC_ID = RclikedNode.Tag
             ' Paste is offered only while StoreCopiedtoClipboard is set.
             If StoreCopiedtoClipboard = True Then
-                Me.TACTIC_MENU.Items("PASTE_TSM").Visible = True
+                Me.TACTIC_MENU.Items("Paste_TSM").Visible = True
             Else
-                Me.TACTIC_MENU.Items("PASTE_TSM").Visible = False
+                Me.TACTIC_MENU.Items("Paste_TSM").Visible = False
             End If
 
             Nodetodelete = RclikedNode

@@ -17,8 +17,7 @@ Partial Public Class TACTIC_MAIN
             If node.Checked And node.Level = 5 Then
                 gTacticCheckNodeWhere = gTacticCheckNodeWhere & node.Tag & ", "
                 Dim table4 As DataTable
-                ' Rows(0) below throws if VVSR_TAC has no row for this outlet and parent pair.
-                table4 = BD.queryDataTable("Select OUTL_ID, LATY_NUM, LONX_NUM FROM VVSR_TAC Where OUTL_ID=" & node.Tag & " And TACTIC_ID= " & node.Parent.Tag & ";")
+                table4 = BD.queryDataTable("Select OUTL_ID, LATY_NUM, LONX_NUM FROM OUTL_TAC Where OUTL_ID=" & node.Tag & " And TACTIC_ID= " & node.Parent.Tag & ";")
                 ' CheckedNodest_dt must already exist with four columns in this order, or Rows.Add
                 ' fails.
                 CheckedNodest_dt.Rows.Add(New Object() {node.Tag, node.Parent.Tag, table4.Rows(0)("LATY_NUM"), table4.Rows(0)("LONX_NUM")})
@@ -48,8 +47,8 @@ Partial Public Class TACTIC_MAIN
                 MsgBox("No nodes selected")
                 Return
             End If
-            ' Drops the trailing two-character separator before closing the list, e.g. " (12, 15,
-            ' " becomes " (12, 15)".
+            ' Drops the trailing two-character separator before closing the list, e.g. " ( TACTIC_ID =
+            ' 12 Or TACTIC_ID = 15 Or" becomes " ( TACTIC_ID = 12 Or TACTIC_ID = 15 )".
             gTacticCheckNodeWhere = gTacticCheckNodeWhere.Substring(0, gTacticCheckNodeWhere.Length - 2)
             gTacticCheckNodeWhere = gTacticCheckNodeWhere & ")"
             Try

@@ -521,7 +521,7 @@ Partial Public Class TACTIC_MAIN
         End If
 
         Try
-            Dim frmRep = New frm_TacticReportSyncGapAnalysis
+            Dim frmRep = New frm_TacticReportSyncNew
             With frmRep
                 ._TACTIC_ID = MultiColumnTreeView1.SelectedNode.Tag
                 ._ImageList = _imagelist

@@ -43,7 +43,7 @@ Partial Public Class TACTIC_MAIN
             End If
 
             Dim dt As New DataTable
-            Dim SaveFrm As New Save_Merged_Tacs_Frm
+            Dim SaveFrm As New Frm_Save_Merged_Tactics
             SaveFrm.ShowDialog(Me)
             If NB_Cancel_Early = True Then
                 Return

@@ -2,7 +2,6 @@ Imports System.ComponentModel
 Imports Syncfusion.Windows.Forms.Tools.MultiColumnTreeView
 Imports System.Windows.Forms
 
-<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class TACTIC_MAIN
     Inherits Syncfusion.Windows.Forms.MetroForm
 

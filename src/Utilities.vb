@@ -103,8 +103,7 @@ Partial Public Module Utilities
         ' would make CType throw. Only the last matching form in OpenForms is reloaded.
         For i = My.Application.OpenForms.Count - 1 To 0 Step -1
             If My.Application.OpenForms(i).Name = "TACTIC_MAIN" Then
-                Dim f As Object = My.Application.OpenForms(i)
-                f.Load_Tree("TACTIC_DATE")
+                CType(My.Application.OpenForms(i), TACTIC_MAIN).Load_TREE("TACTIC_DATE")
                 Exit For
             End If
         Next
@@ -458,6 +457,7 @@ Partial Public Module Utilities
             combo.ComboBox.DropDownWidth = newWidth + 2
         End If
     End Sub
+    <System.Runtime.CompilerServices.Extension>
     Public Sub FillComboBox(ByVal Combo As System.Windows.Forms.ComboBox, ByVal tb As System.Data.DataTable, ByVal FirstEmpty As Boolean, Optional ByVal Text As String = "")
 
         'Fills a combobox using a view as its source of data

@@ -19,7 +19,7 @@ Public Class frmMigrate
     ''' created.
     ''' </summary>
     Dim Tac_Des() As String = _
-                If(LANGUAGE = "SPANISH", New String() {"Base", "Cambio", "Nueva Estación", "Cierre"}, New String() {"Base", "Alter", "NB", "Closure"})
+                If(LANGUAGE.ToUpper = "SPANISH", New String() {"Base", "Cambio", "Nueva Estación", "Cierre"}, New String() {"Base", "Alter", "NB", "Closure"})
     Private _from_BD As String
     Private Local_Active_TACTIC_ID As Integer = 0
     Private Local_Estacion As Integer = 0

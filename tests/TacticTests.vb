@@ -1,0 +1,232 @@
+Imports System.Reflection
+Imports GMap.NET
+Imports Syncfusion.Windows.Forms.Tools.MultiColumnTreeView
+
+''' <summary>The tactic manager (TACTIC_MAIN) opened from the main window's Tactics button, on the sample market.</summary>
+Public Class TacticTests
+
+    Private Shared Function OpenTactics(ByVal main As frmDORVANEXMain) As TACTIC_MAIN
+        main.Show()
+        Application.DoEvents()
+        main.TSB_Tactics.PerformClick()
+        Application.DoEvents()
+        Return Application.OpenForms.OfType(Of TACTIC_MAIN).Last()
+    End Function
+
+    Private Shared Function Nodes(ByVal tactics As TACTIC_MAIN) As IEnumerable(Of TreeNodeAdv)
+        Dim all As New List(Of TreeNodeAdv)
+        Dim walk As Action(Of TreeNodeAdvCollection) = Sub(ns)
+                                                          all.AddRange(ns)
+                                                          For Each n In ns : walk(n.Nodes) : Next
+                                                      End Sub
+        walk(tactics.MultiColumnTreeView1.Nodes)
+        Return all
+    End Function
+
+    Private Shared Function Tactic(ByVal tactics As TACTIC_MAIN, ByVal id As Integer) As TreeNodeAdv
+        Return Nodes(tactics).Single(Function(n) n.Level = 4 AndAlso CInt(n.Tag) = id)
+    End Function
+
+    Private Shared Function Outlet(ByVal tactics As TACTIC_MAIN, ByVal tacticId As Integer, ByVal outletId As Integer) As TreeNodeAdv
+        Return Tactic(tactics, tacticId).Nodes.Single(Function(n) n.Text = CStr(outletId))
+    End Function
+
+    ''' <summary>Right-clicks the node's row in the tree and clicks the item of the menu the tree then offers.</summary>
+    Private Shared Sub RightClick(ByVal tactics As TACTIC_MAIN, ByVal node As TreeNodeAdv, ByVal item As String)
+        Dim tree = tactics.MultiColumnTreeView1
+        Dim p = node.Parent
+        While p IsNot Nothing
+            p.Expanded = True
+            p = p.Parent
+        End While
+        Dim y = Enumerable.Range(0, 3000).First(Function(i) tree.GetNodeAtPoint(New Point(5, i)) Is node)
+        GetType(Control).GetMethod("OnMouseDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(tree, {New MouseEventArgs(MouseButtons.Right, 1, 5, y, 0)})
+        MenuItem(tree.ContextMenuStrip.Items, item).PerformClick()
+        Application.DoEvents()
+    End Sub
+
+    Private Shared Function MenuItem(ByVal items As ToolStripItemCollection, ByVal name As String) As ToolStripItem
+        For Each i As ToolStripItem In items
+            If i.Name = name Then Return i
+            Dim sub_ = If(TypeOf i Is ToolStripMenuItem, MenuItem(CType(i, ToolStripMenuItem).DropDownItems, name), Nothing)
+            If sub_ IsNot Nothing Then Return sub_
+        Next
+        Return Nothing
+    End Function
+
+    ''' <summary>The tactic of this name holds these outlets, in the database and in the tree; gives its id.</summary>
+    Private Shared Function TacticOutlets(ByVal tactics As TACTIC_MAIN, ByVal name As String, ParamArray outlets() As Integer) As Integer
+        Dim id = CInt(Value("Select TACTIC_ID From TACTIC Where TACTIC_DESC=@p0", name))
+        Assert.Equal(outlets, BD.queryDataTable("Select OUTL_ID From OUTL_TAC Where TACTIC_ID=@p0 Order By OUTL_ID", id).Rows.Cast(Of DataRow).Select(Function(r) CInt(r(0))))
+        Assert.Equal(outlets, Tactic(tactics, id).Nodes.Select(Function(n) CInt(n.Text)).OrderBy(Function(o) o))
+        Return id
+    End Function
+
+    Private Shared Function Value(ByVal sql As String, ParamArray values() As Object) As Object
+        Return BD.queryDataTable(sql, values).Rows(0)(0)
+    End Function
+
+    <Fact>
+    Public Sub Tree_shows_the_sample_folders_tactics_and_outlets()
+        TestDb.Reset()
+        BD.QueryUpdate("Update OUTL_TAC Set QC_ERRORS=2 Where TACTIC_ID=1 And OUTL_ID=104")
+        Using main As New frmDORVANEXMain, tactics = OpenTactics(main)
+            Dim market = tactics.MultiColumnTreeView1.Nodes.Single()
+            Assert.Equal("Colombia - Pereira", market.Text)
+            Dim pereira = market.Nodes.Single()
+            Assert.Equal({"Pereira", "Expansion", "Red actual"}, {pereira.Text, pereira.Nodes(0).Text, pereira.Nodes(1).Text})
+            Assert.Equal({"Nueva EDS Av. 30 de Agosto", "Cierre Ruta Alamos"}, {Tactic(tactics, 1).Text, Tactic(tactics, 2).Text})
+            Assert.Same(pereira.Nodes(1), Tactic(tactics, 2).Parent)
+            Assert.Equal({"104", "113"}, Tactic(tactics, 1).Nodes.Select(Function(n) n.Text).OrderBy(Function(t) t))
+            Assert.Equal({"104", "Ruta Cuba", "Cambio", "Nueva EDS Av. 30 de Agosto", "2 QC error(s) and/or warning(s) found"},
+                         Outlet(tactics, 1, 104).SubItems.Select(Function(s) s.Text))
+            Assert.Equal({0}, Outlet(tactics, 1, 104).RightImageIndices)
+            Assert.Equal(1, tactics.MultiColumnTreeView1.RightImageList.Images.Count)
+            Assert.Equal("Cierre", Outlet(tactics, 2, 107).SubItems(2).Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Search_highlights_the_tactic_whose_name_matches()
+        TestDb.Reset()
+        Using main As New frmDORVANEXMain, tactics = OpenTactics(main)
+            RightClick(tactics, tactics.MultiColumnTreeView1.Nodes(0), "SearchToolStripMenuItem")
+            Assert.True(tactics.SearchTextBox1.Visible)
+            tactics.SearchTextBox1.Text = "alamos"
+            tactics.Search_TS_BTN.PerformClick()
+            Assert.Same(Tactic(tactics, 2), tactics.MultiColumnTreeView1.SelectedNode)
+            Assert.Equal(Color.Orange, Tactic(tactics, 2).NodeStyle.Background.BackColor)
+            Assert.Equal(Color.AliceBlue, Tactic(tactics, 1).NodeStyle.Background.BackColor)
+            Assert.True(Tactic(tactics, 2).Parent.Expanded)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Run_writes_the_results_through_the_model_and_releases_the_lock_while_a_held_lock_refuses_a_run()
+        TestDb.Reset()
+        Using main As New frmDORVANEXMain, tactics = OpenTactics(main), answers As New DialogAnswerer("Yes")
+            tactics.MultiColumnTreeView1.SelectedNode = Tactic(tactics, 1)
+            tactics.ToolStrip2.Items("Ejecutar_Tactic_TSB").PerformClick()
+            Assert.Equal(1, CInt(Value("Select RAN From TACTIC Where TACTIC_ID=1")))
+            Assert.True(CInt(Value("Select Count(*) From VVSR_TAC Where TACTIC_ID=1 And OUTL_ID=113")) > 0)
+            Assert.Equal(0, CInt(Value("Select RUNNNG_TACTIC From SETTINGS")))
+        End Using
+        BD.QueryUpdate("Update SETTINGS Set RUNNNG_TACTIC=1")
+        Using main As New frmDORVANEXMain, tactics = OpenTactics(main), answers As New DialogAnswerer("Yes", "OK")
+            tactics.MultiColumnTreeView1.SelectedNode = Tactic(tactics, 2)
+            tactics.ToolStrip2.Items("Ejecutar_Tactic_TSB").PerformClick()
+            Assert.Equal(2, answers.Seen.Count)     ' the confirmation, then the refusal
+            Assert.Equal(0, CInt(Value("Select Count(*) From VVSR_TAC Where TACTIC_ID=2")))
+            Assert.Equal(1, CInt(Value("Select RUNNNG_TACTIC From SETTINGS")))
+            Assert.Equal(0, CInt(Value("Select RAN From TACTIC Where TACTIC_ID=2")))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Outlet_menu_shows_the_changes_copies_the_outlet_to_a_new_tactic_and_deletes_it()
+        TestDb.Reset()
+        Using main As New frmDORVANEXMain, tactics = OpenTactics(main), answers As New DialogAnswerer("OK", "text:Copia Ruta Cuba", "", "Yes")
+            RightClick(tactics, Outlet(tactics, 1, 104), "TSM_TAC_CHANGES_RPT")
+            Assert.Equal({"Tactic Changes - 104 / Nueva EDS Av. 30 de Agosto"}, answers.Seen)
+            RightClick(tactics, Outlet(tactics, 1, 104), "TSM_COPY_OUTL")
+            Dim id = TacticOutlets(tactics, "Copia Ruta Cuba", 104)
+            Assert.Equal(14800, CInt(Value("Select GAS_ATTD_GRD1_PRICE From OUTL_TAC Where TACTIC_ID=@p0 And OUTL_ID=104", id)))
+            BD.QueryUpdate("Update TACTIC Set RAN=1 Where TACTIC_ID=1")
+            RightClick(tactics, Outlet(tactics, 1, 104), "TSM_Delete_OUTL")
+            Assert.Equal(0, CInt(Value("Select Count(*) From OUTL_TAC Where TACTIC_ID=1 And OUTL_ID=104")))
+            Assert.Equal(0, CInt(Value("Select RAN From TACTIC Where TACTIC_ID=1")))
+            Assert.Equal({"113"}, Tactic(tactics, 1).Nodes.Select(Function(n) n.Text))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Tactic_menu_renames_moves_copies_pastes_and_deletes_a_tactic()
+        TestDb.Reset()
+        Using main As New frmDORVANEXMain, tactics = OpenTactics(main),
+              answers As New DialogAnswerer("text:Nueva EDS Calle 50", "OK", "text:Pereira 2024", "OK", "text:Nuevas", "OK", "Yes")
+            RightClick(tactics, Tactic(tactics, 1), "CambiarNombreToolStripMenuItem1")
+            Assert.Equal("Nueva EDS Calle 50", Tactic(tactics, 1).Text)
+            RightClick(tactics, Tactic(tactics, 1), "ChangeFolderToolStripMenuItem")
+            Assert.Equal({"Pereira 2024", "Nuevas"}, {Tactic(tactics, 1).Parent.Parent.Text, Tactic(tactics, 1).Parent.Text})
+
+            RightClick(tactics, Tactic(tactics, 2), "CopiarToolStripMenuItem1")
+            RightClick(tactics, Tactic(tactics, 1), "Paste_TSM")
+            Assert.Equal({"104", "107", "113"}, Tactic(tactics, 1).Nodes.Select(Function(n) n.Text).OrderBy(Function(t) t))
+            Assert.Equal(3, CInt(Value("Select TAC_TYPE From OUTL_TAC Where TACTIC_ID=1 And OUTL_ID=107")))
+
+            RightClick(tactics, Tactic(tactics, 2), "EliminarToolStripMenuItem1")
+            Assert.Equal(0, CInt(Value("Select Count(*) From TACTIC Where TACTIC_ID=2")) + CInt(Value("Select Count(*) From OUTL_TAC Where TACTIC_ID=2")))
+            Assert.DoesNotContain(Nodes(tactics), Function(n) n.Level = 4 AndAlso CInt(n.Tag) = 2)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Merge_puts_the_checked_outlets_into_a_new_tactic()
+        TestDb.Reset()
+        Using main As New frmDORVANEXMain, tactics = OpenTactics(main),
+              answers As New DialogAnswerer("Yes", "text:Expansion y cierre", "Choose Tactic", "OK")
+            Outlet(tactics, 1, 113).Checked = True
+            Tactic(tactics, 2).Checked = True
+            RightClick(tactics, tactics.MultiColumnTreeView1.Nodes(0), "MergeSelectedToolStripMenuItem")
+            TacticOutlets(tactics, "Expansion y cierre", 107, 113)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Trade_area_definition_saves_an_area_polygon_around_the_tactic_outlet()
+        TestDb.Reset()
+        Using main As New frmDORVANEXMain, tactics = OpenTactics(main), answers As New DialogAnswerer("text:80", "OK", "OK")
+            tactics.MultiColumnTreeView1.SelectedNode = Tactic(tactics, 2)
+            tactics.ToolStrip2.Items("ToolStripButton4").PerformClick()
+            Dim area = BD.queryDataTable("Select a.AREA_ID, a.TACTIC_ID, a.LEVEL1, ST_Contains(a.BOUNDS, Point(o.LATY_NUM, o.LONX_NUM)) " &
+                                         "From AREAS a Join OUTL o On o.OUTL_ID=a.OUTL_ID Where a.OUTL_ID=107").Rows.Cast(Of DataRow).Single()
+            Assert.Equal({2, 2, 1}, {CInt(area(0)), CInt(area(1)), CInt(area(3))})
+            Assert.Equal("Trade Areas", area(2))
+            Assert.True(CInt(Value("Select Count(*) From AREAS_COORDINATES Where AREA_ID=2")) >= 4)
+            polygons.Polygons.Clear()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Migrate_copies_a_tactic_from_the_other_schema()
+        Dim source = TestDb.Name & "_src"
+        TestDb.UseTestDatabase(source)
+        TestDb.RunScript("db/schema.sql")
+        TestDb.RunScript("tests/data/migrate_source.sql")
+        TestDb.Reset()
+        BD.QueryUpdate("Update SETTINGS Set MIGRATE_TACTIC_FROM=@p0", source)
+        Using main As New frmDORVANEXMain, tactics = OpenTactics(main), timer As New Timer With {.Interval = 200}
+            AddHandler timer.Tick, Sub()
+                                       Dim migrate = Application.OpenForms.OfType(Of frmMigrate).FirstOrDefault()
+                                       If migrate Is Nothing Then Return
+                                       timer.Stop()
+                                       Dim tactic = migrate.MultiColumnTreeView1.Nodes(0).Nodes(0).Nodes(0).Nodes(0)
+                                       Assert.Equal("Cambio", tactic.Nodes(0).SubItems(2).Text)
+                                       tactic.Checked = True
+                                       migrate.cboFolder.Text = "Migradas"
+                                       ' answers "Tactics have been moved..." and closes the migrate window
+                                       Using New DialogAnswerer()
+                                           migrate.Button5.PerformClick()
+                                       End Using
+                                   End Sub
+            timer.Start()
+            RightClick(tactics, tactics.MultiColumnTreeView1.Nodes(0), "MigrateSelectedToolStripMenuItem")
+            Dim id = TacticOutlets(tactics, "Remodelacion Petrosur Av. del Rio", 102, 120)
+            Assert.Equal("Migradas", Value("Select Level1 From TACTIC Where TACTIC_ID=@p0", id))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Visualize_puts_the_tactic_outlets_on_the_main_map()
+        TestDb.Reset()
+        Using main As New frmDORVANEXMain, tactics = OpenTactics(main)
+            RightClick(tactics, Tactic(tactics, 1), "Visualizar_Tactica")
+            Assert.Equal("Nueva EDS Av. 30 de Agosto", main.TS_TXT_ACTIVE_CASE.Text)
+            Assert.Equal(13, Outlet_Overlay.Markers.Count)
+            Assert.True(Outlet_Overlay.Markers.Any(Function(m) m.Position.Equals(New PointLatLng(4.8052, -75.7003))))
+            Dim first = BD.queryDataTable("Select LATY_NUM, LONX_NUM From OUTL_TAC Where TACTIC_ID=1 Limit 1").Rows(0)
+            Assert.Equal(New PointLatLng(first(0), first(1)), main.GMapControl1.Position)
+        End Using
+    End Sub
+
+End Class
