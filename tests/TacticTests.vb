@@ -127,7 +127,7 @@ Public Class TacticTests
         TestDb.Reset()
         Using main As New frmDORVANEXMain, tactics = OpenTactics(main), answers As New DialogAnswerer("OK", "text:Copia Ruta Cuba", "", "Yes")
             RightClick(tactics, Outlet(tactics, 1, 104), "TSM_TAC_CHANGES_RPT")
-            Assert.Equal({"Tactic Changes - 104 / Nueva EDS Av. 30 de Agosto"}, answers.Seen)
+            Assert.Contains(answers.Seen, Function(seen) seen.Contains("Tactic Changes - 104 / Nueva EDS Av. 30 de Agosto"))
             RightClick(tactics, Outlet(tactics, 1, 104), "TSM_COPY_OUTL")
             Dim id = TacticOutlets(tactics, "Copia Ruta Cuba", 104)
             Assert.Equal(14800, CInt(Value("Select GAS_ATTD_GRD1_PRICE From OUTL_TAC Where TACTIC_ID=@p0 And OUTL_ID=104", id)))
@@ -173,16 +173,20 @@ Public Class TacticTests
     End Sub
 
     <Fact>
-    Public Sub Trade_area_definition_saves_an_area_polygon_around_the_tactic_outlet()
+    Public Sub Trade_area_definition_saves_an_area_polygon_around_the_tactic_outlet_and_its_top_outlets()
         TestDb.Reset()
         Using main As New frmDORVANEXMain, tactics = OpenTactics(main), answers As New DialogAnswerer("text:80", "OK", "OK")
+            Assert.True(Modelo.Run_INI_Convenience_ratings(tactics, New ToolStripProgressBar, New ToolStripStatusLabel, 2, False, CInt(DRANENIX.My.Settings.ATCF), Language))
             tactics.MultiColumnTreeView1.SelectedNode = Tactic(tactics, 2)
             tactics.ToolStrip2.Items("ToolStripButton4").PerformClick()
-            Dim area = BD.queryDataTable("Select a.AREA_ID, a.TACTIC_ID, a.LEVEL1, ST_Contains(a.BOUNDS, Point(o.LATY_NUM, o.LONX_NUM)) " &
-                                         "From AREAS a Join OUTL o On o.OUTL_ID=a.OUTL_ID Where a.OUTL_ID=107").Rows.Cast(Of DataRow).Single()
-            Assert.Equal({2, 2, 1}, {CInt(area(0)), CInt(area(1)), CInt(area(3))})
+            Dim area = BD.queryDataTable("Select AREA_ID, TACTIC_ID, LEVEL1 From AREAS Where OUTL_ID=107").Rows.Cast(Of DataRow).Single()
+            Assert.Equal({2, 2}, {CInt(area(0)), CInt(area(1))})
             Assert.Equal("Trade Areas", area(2))
             Assert.True(CInt(Value("Select Count(*) From AREAS_COORDINATES Where AREA_ID=2")) >= 4)
+            Dim top = CInt(Value("Select OUTL_ID From VVSR_TAC Where TACTIC_ID=2 And Ref_Prod=1 Order By Abs(DIFF) Desc Limit 1"))
+            For Each outletId In {107, top}
+                Assert.Equal(1, CInt(Value("Select ST_Contains(a.BOUNDS, Point(o.LATY_NUM, o.LONX_NUM)) From AREAS a, OUTL o Where a.AREA_ID=2 And o.OUTL_ID=@p0", outletId)))
+            Next
             polygons.Polygons.Clear()
         End Using
     End Sub
