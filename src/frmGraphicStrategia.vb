@@ -13,11 +13,11 @@ Public Class frmGraphicStrategia
         DORVANEX_background(Me, "")
     End Sub
 
-    ''' <param name="where">"tactic_id=N", or the checked tactics as a list " (N, M)".</param>
+    ''' <param name="where">"tactic_id=N", or the checked tactics " ( TACTIC_ID = N Or TACTIC_ID = M )".</param>
     ''' <param name="volColumn">The VVSR_TAC volume charted (CALC_VOL, LOC_VOL, ...).</param>
     Public Sub setWhere(ByVal where As String, ByVal volColumn As String)
         Dim rows = BD.queryDataTable("Select TACTIC_ID, BR_NAME, SUM(" & volColumn & ") As VOL From VVSR_TAC Where Ref_Prod=@p0 And " &
-                                     FRM_NB_SUMMARY.TacticCondition(where) & " Group By TACTIC_ID, BR_NAME Order By BR_NAME;", Active_Product).Rows.Cast(Of DataRow)()
+                                     where & " Group By TACTIC_ID, BR_NAME Order By BR_NAME;", Active_Product).Rows.Cast(Of DataRow)()
         Dim brands = rows.Select(Function(r) CStr(NZ(r("BR_NAME"), ""))).Distinct().ToArray()
         Dim pane = zgc.GraphPane
         pane.CurveList.Clear()

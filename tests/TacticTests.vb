@@ -5,7 +5,7 @@ Imports Syncfusion.Windows.Forms.Tools.MultiColumnTreeView
 ''' <summary>The tactic manager (TACTIC_MAIN) opened from the main window's Tactics button, on the sample market.</summary>
 Public Class TacticTests
 
-    Private Shared Function OpenTactics(ByVal main As frmDORVANEXMain) As TACTIC_MAIN
+    Friend Shared Function OpenTactics(ByVal main As frmDORVANEXMain) As TACTIC_MAIN
         main.Show()
         Application.DoEvents()
         main.TSB_Tactics.PerformClick()
@@ -13,7 +13,7 @@ Public Class TacticTests
         Return Application.OpenForms.OfType(Of TACTIC_MAIN).Last()
     End Function
 
-    Private Shared Function Nodes(ByVal tactics As TACTIC_MAIN) As IEnumerable(Of TreeNodeAdv)
+    Friend Shared Function Nodes(ByVal tactics As TACTIC_MAIN) As IEnumerable(Of TreeNodeAdv)
         Dim all As New List(Of TreeNodeAdv)
         Dim walk As Action(Of TreeNodeAdvCollection) = Sub(ns)
                                                           all.AddRange(ns)
@@ -23,16 +23,16 @@ Public Class TacticTests
         Return all
     End Function
 
-    Private Shared Function Tactic(ByVal tactics As TACTIC_MAIN, ByVal id As Integer) As TreeNodeAdv
+    Friend Shared Function Tactic(ByVal tactics As TACTIC_MAIN, ByVal id As Integer) As TreeNodeAdv
         Return Nodes(tactics).Single(Function(n) n.Level = 4 AndAlso CInt(n.Tag) = id)
     End Function
 
-    Private Shared Function Outlet(ByVal tactics As TACTIC_MAIN, ByVal tacticId As Integer, ByVal outletId As Integer) As TreeNodeAdv
+    Friend Shared Function Outlet(ByVal tactics As TACTIC_MAIN, ByVal tacticId As Integer, ByVal outletId As Integer) As TreeNodeAdv
         Return Tactic(tactics, tacticId).Nodes.Single(Function(n) n.Text = CStr(outletId))
     End Function
 
     ''' <summary>Right-clicks the node's row in the tree and clicks the item of the menu the tree then offers.</summary>
-    Private Shared Sub RightClick(ByVal tactics As TACTIC_MAIN, ByVal node As TreeNodeAdv, ByVal item As String)
+    Friend Shared Sub RightClick(ByVal tactics As TACTIC_MAIN, ByVal node As TreeNodeAdv, ByVal item As String)
         Dim tree = tactics.MultiColumnTreeView1
         Dim p = node.Parent
         While p IsNot Nothing
@@ -62,7 +62,7 @@ Public Class TacticTests
         Return id
     End Function
 
-    Private Shared Function Value(ByVal sql As String, ParamArray values() As Object) As Object
+    Friend Shared Function Value(ByVal sql As String, ParamArray values() As Object) As Object
         Return BD.queryDataTable(sql, values).Rows(0)(0)
     End Function
 
