@@ -1,19 +1,12 @@
+Imports TT = DRANENIX.Tests.TacticTests
+
 ''' <summary>Quad analysis: frmQuadAllBrands from the main window with its outlet lists, and the Quad menu forms of
-''' TACTIC_MAIN called as its menu items call them.</summary>
+''' TACTIC_MAIN opened from its tactic menu on sample tactic 1 run from the tree.</summary>
 Public Class QuadTests
 
-    ''' <summary>The main window shown on the sample data; with tactic1, tactic 1's results as a run leaves them (CALC_VOL
-    ''' the base volume, CALC_AFT_CIERRE the volume after the tactic; the new build 113 takes volume from 103).</summary>
-    Private Shared Function MainWindow(Optional ByVal tactic1 As Boolean = False) As frmDORVANEXMain
+    ''' <summary>The main window shown on the sample data.</summary>
+    Private Shared Function MainWindow() As frmDORVANEXMain
         TestDb.Reset()
-        If tactic1 Then
-            BD.QueryUpdate("Insert Into VVSR_TAC (TACTIC_ID, OUTL_ID, Ref_Prod, OUTL_NAME, BR_NAME, LATY_NUM, LONX_NUM, LOC_VOL, CALC_VOL, CALC_AFT_CIERRE)" &
-                           " Select 1, OUTL_ID, Ref_Prod, OUTL_NAME, BR_NAME, LATY_NUM, LONX_NUM, LOC_VOL, CALC_VOL," &
-                           " CALC_VOL - If(OUTL_ID = 103, If(Ref_Prod = 1, 50000, 14000), 0) From VVSR_TAC Where TACTIC_ID = 0;" &
-                           " Insert Into VVSR_TAC (TACTIC_ID, OUTL_ID, Ref_Prod, OUTL_NAME, BR_NAME, TAC_TYPE, LATY_NUM, LONX_NUM, LOC_VOL, CALC_VOL, CALC_AFT_CIERRE) Values" &
-                           " (1, 113, 1, 'Andina Nueva Av. 30 de Agosto', 'ANDINA', 2, 4.8052, -75.7003, 90000, 0, 80000)," &
-                           " (1, 113, 2, 'Andina Nueva Av. 30 de Agosto', 'ANDINA', 2, 4.8052, -75.7003, 45000, 0, 20000);")
-        End If
         Dim main As New frmDORVANEXMain
         main.Show()
         Application.DoEvents()
@@ -61,17 +54,15 @@ Public Class QuadTests
 
     <Fact>
     Public Sub Quad_menu_shows_a_run_tactic_with_its_new_build_in_its_quadrant()
-        Using main = MainWindow(True)
-            Using Frm As New frmQuadAllBrands
-                With Frm
-                    .ini_(main.GMapControl1, 1)
-                    .Show()
-                End With
-                Frm.Run_btn.PerformClick()
-                Frm.Button2.PerformClick()
-                Using list = Application.OpenForms.OfType(Of FrmQuadList).Single()
+        TestDb.Reset()
+        Using main As New frmDORVANEXMain, tactics = TT.RunTactic1(main)
+            TT.RightClick(tactics, TT.Tactic(tactics, 1), "QuadToolStripMenuItem")
+            Using quad = TT.Opened(Of frmQuadAllBrands)()
+                quad.Run_btn.PerformClick()
+                quad.Button1.PerformClick()
+                Using list = TT.Opened(Of FrmQuadList)()
                     Dim row = CType(list.DataGridView1.DataSource, DataTable).Select("OUTL_ID = 113").Single()
-                    Assert.Equal(80000.0, CDbl(row("Volume")))
+                    Assert.Equal(CDbl(TT.Value("Select CALC_AFT_CIERRE From VVSR_TAC Where TACTIC_ID=1 And Ref_Prod=1 And OUTL_ID=113")), CDbl(row("Volume")), 3)
                 End Using
             End Using
         End Using
@@ -79,21 +70,16 @@ Public Class QuadTests
 
     <Fact>
     Public Sub New_Quad_plots_each_outlet_in_its_quadrant_with_the_cut_offs()
-        Using main = MainWindow(True)
-            Dim newFormQuad = New Frm_Smart_Quad
-            AREA_ID = 0
-            With newFormQuad
-                .Quadini(2, AREA_ID, 0)
-                .iniMap(main.GMapControl1)
-                .iniTACTIC(1)
-                .Show()
-            End With
-            Using newFormQuad
+        TestDb.Reset()
+        Using main As New frmDORVANEXMain, tactics = TT.RunTactic1(main)
+            TT.RightClick(tactics, TT.Tactic(tactics, 1), "NewQuadToolStripMenuItem")
+            Using newFormQuad = TT.Opened(Of Frm_Smart_Quad)()
                 Dim curves = newFormQuad.ZedGraphControl1.GraphPane.CurveList
-                Dim quadrant = curves("High Potential / Low Performance")
+                Dim quadrant = curves("Low Potential / High Performance")
                 Assert.Contains(113, Enumerable.Range(0, quadrant.NPts).Select(Function(i) CInt(quadrant(i).Tag)))
-                Assert.Equal(353000 / 11, curves("Performance cut-off")(0).Y, 6)
-                Assert.Equal(11, curves.Take(4).Sum(Function(c) c.NPts))
+                Dim sold = BD.queryDataTable("Select Avg(CALC_AFT_CIERRE), Count(*) From VVSR_TAC Where TACTIC_ID=1 And Ref_Prod=2 And CALC_AFT_CIERRE>0").Rows(0)
+                Assert.Equal(CDbl(sold(0)), curves("Performance cut-off")(0).Y, 6)
+                Assert.Equal(CInt(sold(1)), curves.Take(4).Sum(Function(c) c.NPts))
             End Using
         End Using
     End Sub
@@ -112,18 +98,16 @@ Public Class QuadTests
 
     <Fact>
     Public Sub Quad_position_list_ranks_the_tactic_outlets_with_their_quadrant()
-        Using main = MainWindow(True)
-            With New FrmQuadList()
-                .ini(FrmQuadList.Quad_Rank_SQL, "Quad Position List", main.GMapControl1, 1)
-                .Show()
-            End With
-            Using list = Application.OpenForms.OfType(Of FrmQuadList).Single()
-                Dim rows = CType(list.DataGridView1.DataSource, DataTable).Rows
-                Assert.Equal(13, rows.Count)
-                Dim row = rows.Cast(Of DataRow).Single(Function(r) CInt(r("OUTL_ID")) = 113)
-                Assert.Equal("High Potential / High Performance", row("Quadrant"))
-                Assert.Equal(7L, CLng(row("Rank")))
-                Assert.Equal(101, CInt(rows(0)("OUTL_ID")))
+        TestDb.Reset()
+        Using main As New frmDORVANEXMain, tactics = TT.RunTactic1(main)
+            TT.RightClick(tactics, TT.Tactic(tactics, 1), "ToolStripMenuItem2")
+            Using list = TT.Opened(Of FrmQuadList)()
+                Dim rows = CType(list.DataGridView1.DataSource, DataTable).Rows.Cast(Of DataRow)
+                Dim byVolume = BD.queryDataTable("Select OUTL_ID, Sum(CALC_AFT_CIERRE) v From VVSR_TAC Where TACTIC_ID=1 And Ref_Prod In (1,2) Group by OUTL_ID Having v>0 Order by v Desc").Rows.Cast(Of DataRow).Select(Function(r) CInt(r(0))).ToList()
+                Assert.Equal(byVolume, rows.Select(Function(r) CInt(r("OUTL_ID"))))
+                Dim row = rows.Single(Function(r) CInt(r("OUTL_ID")) = 113)
+                Assert.Equal("Low Potential / High Performance", row("Quadrant"))
+                Assert.Equal(CLng(byVolume.IndexOf(113) + 1), CLng(row("Rank")))
             End Using
         End Using
     End Sub

@@ -1,6 +1,7 @@
 Imports DRANENIX.MYBCG.NET
+Imports TT = DRANENIX.Tests.TacticTests
 
-''' <summary>The tactic result forms, opened as TACTIC_MAIN's buttons open them, on sample tactic 1 after its run.</summary>
+''' <summary>The tactic result forms, opened from TACTIC_MAIN's tool-strip buttons on sample tactic 1 run from the tree.</summary>
 Public Class ReportTests
     Implements IDisposable
 
@@ -9,26 +10,14 @@ Public Class ReportTests
         Language = "English"
     End Sub
 
-    ''' <summary>The main window on the sample, tactic 1 run as TACTIC_MAIN's Run button runs it (after the base is scored
-    ''' as the program scores it).</summary>
-    Private Shared Function Run_Tactic_1() As frmDORVANEXMain
-        TestDb.Reset()
-        LatinAmerica.Calc_LA_Scores_Updates()
-        Dim main As New frmDORVANEXMain
-        main.Show()
-        Application.DoEvents()
-        Assert.True(Modelo.Run_INI_Convenience_ratings(main, New ToolStripProgressBar, New ToolStripStatusLabel, 1, False, CInt(DRANENIX.My.Settings.ATCF), Language))
-        Return main
+    ''' <summary>Clicks TACTIC_MAIN's button (with the node chosen in the tree) and gives the form it opens.</summary>
+    Private Shared Function Open(Of T As Form)(ByVal tactics As TACTIC_MAIN, ByVal button As String, Optional ByVal node As Syncfusion.Windows.Forms.Tools.MultiColumnTreeView.TreeNodeAdv = Nothing) As T
+        TT.Press(tactics, button, node)
+        Return TT.Opened(Of T)()
     End Function
 
     Private Shared Function Rows(ByVal sql As String, ParamArray values() As Object) As DataTable
         Return BD.queryDataTable(sql, values)
-    End Function
-
-    Private Shared Function Shown(Of T As Form)(ByVal frm As T) As T
-        frm.Show()
-        Application.DoEvents()
-        Return frm
     End Function
 
     Private Shared Function Data(ByVal grid As Object) As DataTable
@@ -41,25 +30,24 @@ Public Class ReportTests
 
     <Fact>
     Public Sub View_Results_lists_the_outlets_and_marks_them_on_the_map()
-        Using main = Run_Tactic_1(), frm = New frmViewTactic
-            frm._INI(main.GMapControl1, 1, 255)
-            Shown(frm)
+        TestDb.Reset()
+        Using main As New frmDORVANEXMain, tactics = TT.RunTactic1(main), frm = Open(Of frmViewTactic)(tactics, "TSBtn_View_results", TT.Tactic(tactics, 1))
             Dim expected = Rows("Select OUTL_ID, DIFF From VVSR_TAC Where TACTIC_ID=1 And Ref_Prod=1 Order by OUTL_ID")
             Dim t = Data(frm.DataGridView1)
             Assert.Equal(Column(expected, 0), Column(t, 0))
             Assert.Equal(Column(expected, 1), Column(t, 5))
             ' Green (2) where the tactic adds volume, red (1) where it takes some.
             Assert.Equal(Column(expected, 1).Select(Function(d) If(d > 0, 2, If(d < 0, 1, 0))).ToArray(), objectsSquare.Markers.Cast(Of BGGmapMarkerRect).Select(Function(m) m.Color_Tranp_Code).ToArray())
-        End Using
-        Using frm = New frmViewTactic
-            frm._INI(New GMap.NET.WindowsForms.GMapControl, 2, 255)
-            Assert.Equal(0, Data(Shown(frm).DataGridView1).Rows.Count)
+            Using never = Open(Of frmViewTactic)(tactics, "TSBtn_View_results", TT.Tactic(tactics, 2))
+                Assert.Equal(0, Data(never.DataGridView1).Rows.Count)
+            End Using
         End Using
     End Sub
 
     <Fact>
     Public Sub Gap_analysis_shows_the_outlets_the_active_tactic_adds_volume_to()
-        Using main = Run_Tactic_1()
+        TestDb.Reset()
+        Using main As New frmDORVANEXMain, tactics = TT.RunTactic1(main)
             Active_TACTIC_ID = 1
             main.TSB_Gaps.PerformClick()
             Active_TACTIC_ID = 0
@@ -73,34 +61,31 @@ Public Class ReportTests
                 Dim total = CDbl(Rows("Select Sum(DIFF) From VVSR_TAC Where TACTIC_ID=1 And DIFF>0").Rows(0)(0))
                 Assert.Equal(total.ToString("##,###", Globalization.CultureInfo.InvariantCulture), grid.Rows(grid.RowCount - 1).Cells("Tac Diff").Value)
             End Using
-        End Using
-        Using frm = New frm_TacticReportSyncNew With {._TACTIC_ID = CObj("2")}
-            Assert.Equal(0, Data(Shown(frm).GridGroupingControl2).Rows.Count)
+            Using never = Open(Of frm_TacticReportSyncNew)(tactics, "TS_NEW_TAC_SYNC_REPORT", TT.Tactic(tactics, 2))
+                Assert.Equal(0, Data(never.GridGroupingControl2).Rows.Count)
+            End Using
         End Using
     End Sub
 
     <Fact>
     Public Sub Tactic_Impact_Report_groups_the_moved_outlets_by_brand_with_logos()
-        Using main = Run_Tactic_1(), frm = New frm_TACTIC_SYNFUSION
-            frm._INI(main.GMapControl1, 1, 255, photoList)
-            Shown(frm)
+        TestDb.Reset()
+        Using main As New frmDORVANEXMain, tactics = TT.RunTactic1(main), frm = Open(Of frm_TACTIC_SYNFUSION)(tactics, "ToolStripButton1", TT.Tactic(tactics, 1))
             Dim t = Data(frm.GridGroupingControl1)
             Assert.Equal(Column(Rows("Select DIFF From VVSR_TAC Where TACTIC_ID=1 And Ref_Prod=1 And DIFF<>0 Order by BR_NAME, DIFF"), 0), Column(t, 5))
             Dim andina = frm.ListView1.Items(0)
             Assert.Equal("ANDINA: " & CDbl(Rows("Select Sum(DIFF) From VVSR_TAC Where TACTIC_ID=1 And Ref_Prod=1 And BR_NAME='ANDINA'").Rows(0)(0)).ToString("#,##0"), andina.Text)
             Assert.Equal(Key_Num("ANDINA", 1), andina.ImageIndex)
-        End Using
-        Using frm = New frm_TACTIC_SYNFUSION
-            frm._INI(Nothing, 2, 255, photoList)
-            Assert.Equal(0, Data(Shown(frm).GridGroupingControl1).Rows.Count)
+            Using never = Open(Of frm_TACTIC_SYNFUSION)(tactics, "ToolStripButton1", TT.Tactic(tactics, 2))
+                Assert.Equal(0, Data(never.GridGroupingControl1).Rows.Count)
+            End Using
         End Using
     End Sub
 
     <Fact>
     Public Sub Shares_Report_gives_each_brand_share_before_and_with_the_tactic()
-        Using main = Run_Tactic_1(), frm = New Frm_TACTIC_SHARES
-            frm.INI(main.GMapControl1, 1, 255, photoList)
-            Shown(frm)
+        TestDb.Reset()
+        Using main As New frmDORVANEXMain, tactics = TT.RunTactic1(main), frm = Open(Of Frm_TACTIC_SHARES)(tactics, "ToolStripButton2", TT.Tactic(tactics, 1))
             Dim t = Data(frm.DataGridView1)
             Dim expected = Rows("Select BR_NAME, Sum(CALC_VOL), Sum(CALC_AFT_CIERRE), 100*Sum(CALC_AFT_CIERRE)/(Select Sum(CALC_AFT_CIERRE) From VVSR_TAC Where TACTIC_ID=1 And Ref_Prod=1) " &
                                 "From VVSR_TAC Where TACTIC_ID=1 And Ref_Prod=1 Group by BR_NAME Order by BR_NAME")
@@ -108,16 +93,16 @@ Public Class ReportTests
             Assert.Equal(Column(expected, 2), Column(t, 3))
             Assert.Equal(CDbl(expected.Rows(0)(3)), CDbl(t.Rows(0)(4)), 6)
             Assert.Equal(2, frm.ZedGraphControl1.GraphPane.CurveList.Count)
-        End Using
-        Using frm = New Frm_TACTIC_SHARES
-            frm.INI(Nothing, 2, 255, photoList)
-            Assert.Equal(0, Data(Shown(frm).DataGridView1).Rows.Count)
+            Using never = Open(Of Frm_TACTIC_SHARES)(tactics, "ToolStripButton2", TT.Tactic(tactics, 2))
+                Assert.Equal(0, Data(never.DataGridView1).Rows.Count)
+            End Using
         End Using
     End Sub
 
     <Fact>
     Public Sub Compare_two_tactics_sets_each_outlet_volume_side_by_side()
-        Using main = Run_Tactic_1(), frm = Shown(New frmCompare2tactics)
+        TestDb.Reset()
+        Using main As New frmDORVANEXMain, tactics = TT.RunTactic1(main), frm = Open(Of frmCompare2tactics)(tactics, "TS_btn_Compare_Tacticss")
             Assert.Equal({"Base", "Nueva EDS Av. 30 de Agosto"}, frm.TS_cbo_TacticB.Items.Cast(Of DataRowView).Select(Function(r) r(1)).ToArray())
             Dim t = Data(frm.DataGridView1)
             Dim expected = Rows("Select b.OUTL_ID, Coalesce(a.CALC_AFT_CIERRE, 0), b.CALC_AFT_CIERRE From VVSR_TAC b Left Join VVSR_TAC a On a.TACTIC_ID=0 And a.OUTL_ID=b.OUTL_ID And a.Ref_Prod=1 " &
@@ -130,9 +115,8 @@ Public Class ReportTests
 
     <Fact>
     Public Sub Compare_shares_sets_each_brand_share_under_two_tactics_side_by_side()
-        Using main = Run_Tactic_1(), frm = New Frm_Shares_Compare_SF
-            frm._ImageList = photoList
-            Shown(frm)
+        TestDb.Reset()
+        Using main As New frmDORVANEXMain, tactics = TT.RunTactic1(main), frm = Open(Of Frm_Shares_Compare_SF)(tactics, "ToolStripButton6")
             Dim t = Data(frm.DataGridView1)
             Assert.Equal(Column(Rows("Select Sum(CALC_AFT_CIERRE) From VVSR_TAC Where TACTIC_ID=0 And Ref_Prod=1 Group by BR_NAME Order by BR_NAME"), 0), Column(t, 1))
             Assert.Equal(Column(Rows("Select Sum(CALC_AFT_CIERRE) From VVSR_TAC Where TACTIC_ID=1 And Ref_Prod=1 Group by BR_NAME Order by BR_NAME"), 0), Column(t, 3))
@@ -141,23 +125,28 @@ Public Class ReportTests
 
     <Fact>
     Public Sub Query_Outlet_Data_lists_the_tactic_outlets_and_centres_the_map_on_the_chosen_one()
-        Using main = Run_Tactic_1(), frm = New Frm_Query_Tactic With {._TACTIC_ID = CObj("1"), ._ImageList = photoList, ._MyMap = main.GMapControl1}
-            Shown(frm)
+        TestDb.Reset()
+        Using main As New frmDORVANEXMain, tactics = TT.RunTactic1(main), frm = Open(Of Frm_Query_Tactic)(tactics, "ToolStripButton5", TT.Tactic(tactics, 1))
             Assert.Equal(New Object() {104, 113}, Data(frm.DataGridView1).Rows.Cast(Of DataRow).Select(Function(r) r("OUTL_ID")).ToArray())
             frm.DataGridView1.CurrentCell = frm.DataGridView1.Rows(1).Cells(0)
             Assert.Equal(New GMap.NET.PointLatLng(4.8052, -75.7003), main.GMapControl1.Position)
-        End Using
-        Using frm = New Frm_Query_Tactic With {._TACTIC_ID = CObj("0"), ._MyMap = New GMap.NET.WindowsForms.GMapControl}
-            Assert.Equal(12, Data(Shown(frm).DataGridView1).Rows.Count)
+            ' The market node: tactic 0, the outlets of OUTL.
+            Using market = Open(Of Frm_Query_Tactic)(tactics, "ToolStripButton5", tactics.MultiColumnTreeView1.Nodes(0))
+                Assert.Equal(12, Data(market.DataGridView1).Rows.Count)
+            End Using
         End Using
     End Sub
 
     <Fact>
     Public Sub Classification_groups_the_outlets_by_type_of_operation()
-        Using main = Run_Tactic_1(), frm = Shown(New NP_Classification)
-            Dim t = Data(frm.GridGroupingControl1)
-            Assert.Equal(12, t.Rows.Count)
-            Assert.Equal({"COCO", "COCO", "CODO"}, Column(t, 0).Take(3).ToArray())
+        TestDb.Reset()
+        Using main As New frmDORVANEXMain, tactics = TT.OpenTactics(main)
+            tactics.ToolStrip2.Items("TS_BTN_NP_CLASS").Visible = True     ' hidden in the designer and shown by nothing
+            Using frm = Open(Of NP_Classification)(tactics, "TS_BTN_NP_CLASS")
+                Dim t = Data(frm.GridGroupingControl1)
+                Assert.Equal(12, t.Rows.Count)
+                Assert.Equal({"COCO", "COCO", "CODO"}, Column(t, 0).Take(3).ToArray())
+            End Using
         End Using
     End Sub
 

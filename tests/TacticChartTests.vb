@@ -4,26 +4,13 @@ Imports TT = DRANENIX.Tests.TacticTests
 ''' <summary>The analysis forms of TACTIC_MAIN's tactic and outlet menus, on sample tactic 1 run from the tree.</summary>
 Public Class TacticChartTests
 
-    Private Shared Function RunTactic1(ByVal main As frmDORVANEXMain) As TACTIC_MAIN
-        Dim tactics = TT.OpenTactics(main)
-        Using New DialogAnswerer("Yes")
-            tactics.MultiColumnTreeView1.SelectedNode = TT.Tactic(tactics, 1)
-            tactics.ToolStrip2.Items("Ejecutar_Tactic_TSB").PerformClick()
-        End Using
-        Return tactics
-    End Function
-
-    Private Shared Function Opened(Of T As Form)() As T
-        Return Application.OpenForms.OfType(Of T).Last()
-    End Function
-
     <Fact>
     Public Sub Analysis_menus_show_the_tactics_results()
         TestDb.Reset()
-        Using main As New frmDORVANEXMain, tactics = RunTactic1(main)
+        Using main As New frmDORVANEXMain, tactics = TT.RunTactic1(main)
             ' Real Vol: CALC_VOL by brand, one series for the tactic.
             TT.RightClick(tactics, TT.Tactic(tactics, 1), "RealVolToolStripMenuItem")
-            Dim pane = Opened(Of frmGraphicStrategia).zgc.GraphPane
+            Dim pane = TT.Opened(Of frmGraphicStrategia).zgc.GraphPane
             Dim bars = pane.CurveList.Single()
             For i = 0 To pane.XAxis.Scale.TextLabels.Length - 1
                 Assert.Equal(CDbl(TT.Value("Select SUM(CALC_VOL) From VVSR_TAC Where TACTIC_ID=1 And Ref_Prod=1 And BR_NAME=@p0", pane.XAxis.Scale.TextLabels(i))), bars.Points(i).Y, 3)
@@ -31,14 +18,14 @@ Public Class TacticChartTests
 
             ' Summary: the new build's volume, what the competitors lose and the net gain, per product.
             TT.RightClick(tactics, TT.Tactic(tactics, 1), "SummaryToolStripMenuItem")
-            Dim gas = DirectCast(Opened(Of FRM_NB_SUMMARY).DataGridView1.DataSource, DataTable).Select("Ref_Prod=1").Single()
+            Dim gas = DirectCast(TT.Opened(Of FRM_NB_SUMMARY).DataGridView1.DataSource, DataTable).Select("Ref_Prod=1").Single()
             Assert.Equal(CDbl(TT.Value("Select SUM(CALC_AFT_CIERRE) From VVSR_TAC Where TACTIC_ID=1 And Ref_Prod=1 And TAC_TYPE In (1,2)")), CDbl(gas("NB_VOL")), 3)
             Assert.True(CDbl(gas("COMPETITORS_DIFF")) < 0)
             Assert.Equal(CDbl(TT.Value("Select SUM(DIFF) From VVSR_TAC Where TACTIC_ID=1 And Ref_Prod=1")), CDbl(gas("NET_GAIN")), 3)
 
             ' Tactic Analysis: product > brand > outlet; choosing an outlet centres the main map on it.
             TT.RightClick(tactics, TT.Tactic(tactics, 1), "MarketAnalisysToolStripMenuItem")
-            Dim tree = Opened(Of TreeViewCSTtactic).TreeView1
+            Dim tree = TT.Opened(Of TreeViewCSTtactic).TreeView1
             Dim n113 = tree.Nodes.Cast(Of TreeNode).SelectMany(Function(p) p.Nodes.Cast(Of TreeNode)).SelectMany(Function(b) b.Nodes.Cast(Of TreeNode)).First(Function(o) o.Text.StartsWith("113 / "))
             tree.SelectedNode = n113
             Dim at = BD.queryDataTable("Select LATY_NUM, LONX_NUM From OUTL_TAC Where TACTIC_ID=1 And OUTL_ID=113").Rows(0)
@@ -46,7 +33,7 @@ Public Class TacticChartTests
 
             ' Benchmark Graph of outlet 113: its stage volumes beside the tactic's average.
             TT.RightClick(tactics, TT.Outlet(tactics, 1, 113), "ToolStripMenuItem17")
-            Dim curves = Opened(Of frmGraphTacticResults).zgc.GraphPane.CurveList
+            Dim curves = TT.Opened(Of frmGraphTacticResults).zgc.GraphPane.CurveList
             Assert.Equal(CDbl(TT.Value("Select CALC_AFT_CIERRE From VVSR_TAC Where TACTIC_ID=1 And Ref_Prod=1 And OUTL_ID=113")), curves(0).Points(5).Y, 3)
             Assert.Equal(CDbl(TT.Value("Select AVG(LOC_VOL) From VVSR_TAC Where TACTIC_ID=1 And Ref_Prod=1")), curves(1).Points(0).Y, 3)
         End Using

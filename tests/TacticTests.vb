@@ -13,6 +13,26 @@ Public Class TacticTests
         Return Application.OpenForms.OfType(Of TACTIC_MAIN).Last()
     End Function
 
+    ''' <summary>Runs sample tactic 1 from the tree as TACTIC_MAIN's Run button runs it.</summary>
+    Friend Shared Function RunTactic1(ByVal main As frmDORVANEXMain) As TACTIC_MAIN
+        Dim tactics = OpenTactics(main)
+        Using New DialogAnswerer("Yes")
+            Press(tactics, "Ejecutar_Tactic_TSB", Tactic(tactics, 1))
+        End Using
+        Return tactics
+    End Function
+
+    ''' <summary>Clicks TACTIC_MAIN's tool-strip button of this name, with the node (when given) chosen in the tree.</summary>
+    Friend Shared Sub Press(ByVal tactics As TACTIC_MAIN, ByVal button As String, Optional ByVal node As TreeNodeAdv = Nothing)
+        If node IsNot Nothing Then tactics.MultiColumnTreeView1.SelectedNode = node
+        tactics.ToolStrip2.Items(button).PerformClick()
+        Application.DoEvents()
+    End Sub
+
+    Friend Shared Function Opened(Of T As Form)() As T
+        Return Application.OpenForms.OfType(Of T).Last()
+    End Function
+
     Friend Shared Function Nodes(ByVal tactics As TACTIC_MAIN) As IEnumerable(Of TreeNodeAdv)
         Dim all As New List(Of TreeNodeAdv)
         Dim walk As Action(Of TreeNodeAdvCollection) = Sub(ns)
