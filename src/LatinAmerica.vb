@@ -8,7 +8,7 @@ Partial Public Module LatinAmerica
     ''' Module fields live as long as the process and are shared by every call. One call's market
     ''' row, outlet row and field values stay set until a later call overwrites them.
     ''' </summary>
-    Dim con As New OleDbConnection
+    Dim con As OleDbConnection
     Dim cmd As New OleDbCommand
     Dim da As New OleDbDataAdapter
     Dim dt As New DataTable

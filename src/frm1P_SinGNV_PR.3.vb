@@ -66,7 +66,7 @@ Partial Public Class frm1P_SinGNV_PR
             If Microsoft.VisualBasic.Left(cntl1.Tag, 1) = "#" Then
                 If cntl1.Tag.ToString.ToUpper = "#LATY_NUM" Or cntl1.Tag.ToString.ToUpper = "#LONX_NUM" Then
                     ' Coordinates keep 6 decimals instead of the whole-number format.
-                    cntl1.Text = LA_DEMAND.DORVANEXRound(NZ(dr.Item(Microsoft.VisualBasic.Right(cntl1.Tag, Len(cntl1.Tag) - 1)), 0), 6)
+                    cntl1.Text = LatinAmerica.DORVANEXRound(NZ(dr.Item(Microsoft.VisualBasic.Right(cntl1.Tag, Len(cntl1.Tag) - 1)), 0), 6)
                 Else
                     Dim dblText As Double
                     dblText = Double.Parse(NZ(dr.Item(Microsoft.VisualBasic.Right(cntl1.Tag, Len(cntl1.Tag) - 1)), 0))
