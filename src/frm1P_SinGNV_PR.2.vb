@@ -211,6 +211,9 @@ Partial Public Class frm1P_SinGNV_PR
         ' set before that call.
         Me.Text = "Atributos de la Estación - " & CStr(myOutlID)
 
+        ToolTip1.RemoveAll()
+        ToolTip1.Active = True
+
         If IS_THIS_A_TACTIC Then
             dt = BD.queryDataTable("SELECT * from OUTL_TAC Where OUTL_ID= " & myOutlID & " And Tactic_ID=" & myTacticID & ";")
             ' For tactic type 2, dt2 refers to the tactic table itself. Otherwise dt2 holds the
@@ -220,14 +223,14 @@ Partial Public Class frm1P_SinGNV_PR
             Else
                 dt2 = BD.queryDataTable("SELECT * from OUTL Where OUTL_ID= " & myOutlID)
             End If
+            dr = dt.Rows(0)
+            dr2 = dt2.Rows(0)
+            Fill_Form()
         Else
             setForm("SELECT * from OUTL Where OUTL_ID= " & myOutlID)
         End If
 
         tabComboDORVANEX = BD.QueryView("select BASE_CODE, if(" & Utilities.Language & " = '',CODE_NAME," & Utilities.Language & "),LK_GRP_NAME from LK order by BASE_CODE")
-
-        ToolTip1.RemoveAll()
-        ToolTip1.Active = True
 
         ' Translation reaches only Panel1's direct children, their group boxes, and group boxes
         ' inside nested panels. TypeName must match the exact class name, so subclasses of Label,

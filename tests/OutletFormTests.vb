@@ -1,0 +1,81 @@
+Imports System.Drawing.Printing
+
+''' <summary>The outlet survey sheet (frm1P_SinGNV_PR) on the sample market. Printing needs a printer queue (CUPS).</summary>
+Public Class OutletFormTests
+
+    ''' <summary>The sheet of an outlet opened as a caller does it, after the main window's start-up.</summary>
+    Private Shared Function OpenSheet(ByVal main As frmDORVANEXMain, ByVal outlet As Integer, Optional ByVal tactic As Integer = 0) As frm1P_SinGNV_PR
+        main.Show()
+        Application.DoEvents()
+        Dim sheet As New frm1P_SinGNV_PR
+        If tactic > 0 Then sheet.set_is_a_Tactic(tactic)
+        sheet.iniID(outlet)
+        sheet.Show()
+        Application.DoEvents()
+        Return sheet
+    End Function
+
+    <Fact>
+    Public Sub Outlet_data_shows_the_chosen_outlets_survey_values()
+        TestDb.Reset()
+        Using main As New frmDORVANEXMain
+            main.Show()
+            Application.DoEvents()
+            main.TS_CBO_EDS.ComboBox.SelectedValue = "104"
+            main.TSB_OutletData.PerformClick()
+            Application.DoEvents()
+            Using sheet = Application.OpenForms.OfType(Of frm1P_SinGNV_PR)().Single()
+                Assert.Equal("Atributos EDS: 104 / Ruta Cuba", sheet.Text)
+                Assert.Equal("Cuba", sheet.TextBox19.Text)
+                Assert.Equal("6", sheet.TextBox14.Text)
+                Assert.Equal("4.8008", sheet.TextBox4.Text)
+                Assert.True(sheet.CheckBox2.Checked)
+                Assert.False(sheet.CheckBox24.Checked)
+                Assert.Equal("DODO", sheet.RadioButtonDORVANEX38.Text)
+                Assert.True(sheet.RadioButtonDORVANEX38.Checked)
+                Assert.Equal("Islas paralelas a la calle", sheet.lblLayout0.Text)
+                Assert.True(sheet.RadioButtonDORVANEX2.Checked)
+            End Using
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Tactic_mode_marks_the_fields_the_tactic_changed()
+        TestDb.Reset()
+        Using main As New frmDORVANEXMain, sheet = OpenSheet(main, 104, 1)
+            Assert.Equal("8", sheet.TextBox14.Text)
+            Assert.Equal(Color.Chocolate, sheet.TextBox14.ForeColor)
+            Assert.Equal("6", sheet.ToolTip1.GetToolTip(sheet.TextBox14))
+            Assert.True(sheet.RadioButtonDORVANEX46.Checked)
+            Assert.Equal(Color.Chocolate, sheet.RadioButtonDORVANEX46.ForeColor)
+            Assert.NotEqual(Color.Chocolate, sheet.TextBox19.ForeColor)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Print_preview_renders_the_sheet_as_one_page()
+        TestDb.Reset()
+        Using main As New frmDORVANEXMain, sheet = OpenSheet(main, 104), answers As New DialogAnswerer()
+            Dim jobs = 0, pages = 0
+            AddHandler sheet.PrintDocument1.BeginPrint, Sub() jobs += 1
+            AddHandler sheet.PrintDocument1.PrintPage, Sub() pages += 1
+            sheet.PrintPreviewToolStripMenuItem.PerformClick()
+            Assert.True(jobs > 0)
+            Assert.Equal(jobs, pages)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Blank_form_prints_one_empty_page()
+        TestDb.Reset()
+        Using main As New frmDORVANEXMain, sheet = OpenSheet(main, 104), answers As New DialogAnswerer()
+            Dim preview As New PreviewPrintController
+            sheet.PrintDocument1.PrintController = preview
+            sheet.PrintBlankFormToolStripMenuItem.PerformClick()
+            Assert.Single(preview.GetPreviewPageInfo())
+            Assert.Equal("", sheet.TextBox19.Text)
+            Assert.False(sheet.RadioButtonDORVANEX10.Checked)
+        End Using
+    End Sub
+
+End Class
