@@ -58,7 +58,7 @@ Public Class UtilitiesTests
 
     <Fact>
     Public Sub Combo_fills_list_the_rows_of_a_table_with_an_empty_first_row()
-        TestDb.UseTestDatabase()
+        TestDb.Reset()
         Dim tb = BD.queryDataTable("Select BASE_CODE, English From LK Where LK_GRP_NAME='TYPE_OF_OPERATION' Order by BASE_CODE")
         Dim frm As New Form
         Dim cbo As New ComboBox, icon As New ComboIcon, strip As New ToolStripComboBox, adv As New Syncfusion.Windows.Forms.Tools.ToolStripComboBoxEx
