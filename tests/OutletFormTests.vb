@@ -4,11 +4,10 @@ Imports System.Drawing.Printing
 Public Class OutletFormTests
 
     ''' <summary>The sheet of an outlet opened as a caller does it, after the main window's start-up.</summary>
-    Private Shared Function OpenSheet(ByVal main As frmDORVANEXMain, ByVal outlet As Integer, Optional ByVal tactic As Integer = 0) As frm1P_SinGNV_PR
+    Private Shared Function OpenSheet(ByVal main As frmDORVANEXMain, ByVal outlet As Integer) As frm1P_SinGNV_PR
         main.Show()
         Application.DoEvents()
         Dim sheet As New frm1P_SinGNV_PR
-        If tactic > 0 Then sheet.set_is_a_Tactic(tactic)
         sheet.iniID(outlet)
         sheet.Show()
         Application.DoEvents()
@@ -42,13 +41,22 @@ Public Class OutletFormTests
     <Fact>
     Public Sub Tactic_mode_marks_the_fields_the_tactic_changed()
         TestDb.Reset()
-        Using main As New frmDORVANEXMain, sheet = OpenSheet(main, 104, 1)
-            Assert.Equal("8", sheet.TextBox14.Text)
-            Assert.Equal(Color.Chocolate, sheet.TextBox14.ForeColor)
-            Assert.Equal("6", sheet.ToolTip1.GetToolTip(sheet.TextBox14))
-            Assert.True(sheet.RadioButtonDORVANEX46.Checked)
-            Assert.Equal(Color.Chocolate, sheet.RadioButtonDORVANEX46.ForeColor)
-            Assert.NotEqual(Color.Chocolate, sheet.TextBox19.ForeColor)
+        Using main As New frmDORVANEXMain, tactics = TacticTests.OpenTactics(main)
+            ' The outlet menu's Edit opens the sheet of the outlet as the tactic has it.
+            TacticTests.RightClick(tactics, TacticTests.Outlet(tactics, 1, 104), "TSM_EDIT_TAC")
+            Using sheet = TacticTests.Opened(Of frm1P_SinGNV_PR)()
+                Assert.Equal("8", sheet.TextBox14.Text)
+                Assert.Equal(Color.Chocolate, sheet.TextBox14.ForeColor)
+                Assert.Equal("6", sheet.ToolTip1.GetToolTip(sheet.TextBox14))
+                Assert.True(sheet.RadioButtonDORVANEX46.Checked)
+                Assert.Equal(Color.Chocolate, sheet.RadioButtonDORVANEX46.ForeColor)
+                Assert.NotEqual(Color.Chocolate, sheet.TextBox19.ForeColor)
+            End Using
+            ' Tactic Review opens a sheet for each outlet of the tactic.
+            TacticTests.RightClick(tactics, TacticTests.Tactic(tactics, 1), "TacticReviewToolStripMenuItem")
+            Dim sheets = Application.OpenForms.OfType(Of frm1P_SinGNV_PR)().ToList()
+            Assert.Equal({"Atributos EDS: 104 / Ruta Cuba", "Atributos EDS: 113 / Andina Nueva Av. 30 de Agosto"}, sheets.Select(Function(s) s.Text).OrderBy(Function(t) t))
+            sheets.ForEach(Sub(s) s.Close())
         End Using
     End Sub
 
