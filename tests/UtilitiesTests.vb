@@ -185,8 +185,17 @@ Public Class UtilitiesTests
         AddHandler answer.Tick, Sub()
                                     For Each f In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal AndAlso x.Visible).ToList()
                                         Dim all = f.Controls.Cast(Of Control)
-                                        all.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = file
-                                        all.OfType(Of Button).First(Function(b) b.Text = "Open").PerformClick()
+                                        Dim name = all.OfType(Of ComboBox).FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
+                                        Dim open = all.OfType(Of Button).FirstOrDefault(Function(b) b.Text = "Open")
+                                        If name Is Nothing OrElse open Is Nothing Then
+                                            ' A message of the dialog's own, e.g. that its last folder is gone.
+                                            Dim ok = all.OfType(Of Button).FirstOrDefault()
+                                            If ok IsNot Nothing Then f.BeginInvoke(New Action(AddressOf ok.PerformClick))
+                                        Else
+                                            ' Clicked after the tick, so that a message the click shows is answered by the next one.
+                                            name.Text = file
+                                            f.BeginInvoke(New Action(AddressOf open.PerformClick))
+                                        End If
                                     Next
                                 End Sub
         answer.Start()
@@ -205,6 +214,8 @@ Public Class UtilitiesTests
             "<Placemark><name>Terminal</name><ExtendedData><SchemaData schemaUrl=""#b""><SimpleData name=""nivel_pobreza"">12</SimpleData></SchemaData></ExtendedData>" &
             "<MultiGeometry><Point><coordinates>-75.6929,4.8117,0</coordinates></Point></MultiGeometry></Placemark></Document></kml>")
         Dim map = ShowMap()
+        ' Mono's file dialog falls back to the desktop folder, and stops on a message where there is none.
+        Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.Desktop, Environment.SpecialFolderOption.DoNotVerify))
         Using AnswerFileDialog(kml)
             Load_KML(map)
         End Using
