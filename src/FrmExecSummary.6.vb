@@ -3,11 +3,20 @@ Imports ZedGraph
 Partial Public Class FrmExecSummary
     Inherits Syncfusion.Windows.Forms.MetroForm
 
+    ''' <summary>The brands' colours, read from BRAND_COLORS at the first chart (after Summary_Load has filled it).</summary>
+    Private _brandColors As Dictionary(Of String, Color)
+
     ''' <summary>A brand's colour: the COLOR (#RRGGBB) of its first BRAND_COLORS row (Summary_Load appends a red row
     ''' per brand on every load, so the first row is the one set by hand); grey for no brand or no colour.</summary>
     Private Function Brand_Color(ByVal brand As Object) As Color
-        Dim dt As DataTable = BD.queryDataTable("Select COLOR From BRAND_COLORS Where BR_NAME=@p0 And COLOR<>'' Order By ID Limit 1", If(brand, ""))
-        Return If(dt.Rows.Count = 0, Color.LightGray, ColorTranslator.FromHtml(dt.Rows(0)(0)))
+        If _brandColors Is Nothing Then
+            _brandColors = New Dictionary(Of String, Color)
+            For Each row As DataRow In BD.queryDataTable("Select BR_NAME, COLOR From BRAND_COLORS Where BR_NAME Is Not Null And COLOR<>'' Order By ID").Rows
+                If Not _brandColors.ContainsKey(row(0)) Then _brandColors.Add(row(0), ColorTranslator.FromHtml(row(1)))
+            Next
+        End If
+        Dim found As Color
+        Return If(_brandColors.TryGetValue(If(brand, "").ToString, found), found, Color.LightGray)
     End Function
 
     ''' <summary>The 13 measures in TS_CBO_VARIABLE: the value is the var_code of ByBrandQueryGenerator, the text
