@@ -24,6 +24,15 @@ Public Module Modelo
             ' Calc_LA_Scores reads VVSR_PROCESSING by outlet only, so the table holds this tactic alone.
             BD.QueryDelete("Delete From VVSR_PROCESSING;")
             BD.QueryUpdate("Delete From VVSR_TAC Where TACTIC_ID=@p0;", tacticId)
+            ' An outlet of the tactic with no CR rows (base or of this tactic), a new build, gets the tactic's rows to and
+            ' from every outlet and its own row, from the coordinates: ATCF straight-line miles, CONV_RATE 1.3 times that.
+            ' Rows already there (Distance Override's) stay.
+            BD.QueryUpdate("Insert Ignore Into CR (FR_OUTL_ID, TO_OUTL_ID, TACTIC_ID, ATCF, CONV_RATE) Select If(k.n=0, t.OUTL_ID, o.OUTL_ID), If(k.n=0, o.OUTL_ID, t.OUTL_ID), @p0, " &
+                           "Round(ST_Distance_Sphere(Point(t.LONX_NUM, t.LATY_NUM), Point(o.LONX_NUM, o.LATY_NUM)) / 1609.344, 3), " &
+                           "Round(1.3 * ST_Distance_Sphere(Point(t.LONX_NUM, t.LATY_NUM), Point(o.LONX_NUM, o.LATY_NUM)) / 1609.344, 3) " &
+                           "From OUTL_TAC t Cross Join (Select OUTL_ID, LATY_NUM, LONX_NUM From OUTL Union All Select OUTL_ID, LATY_NUM, LONX_NUM From OUTL_TAC " &
+                           "Where TACTIC_ID=@p0 And OUTL_ID Not In (Select OUTL_ID From OUTL)) o Cross Join (Select 0 As n Union Select 1) k " &
+                           "Where t.TACTIC_ID=@p0 And Not Exists (Select 1 From CR c Where c.FR_OUTL_ID=t.OUTL_ID And c.TACTIC_ID In (0, @p0));", tacticId)
             BD.QueryUpdate("Insert Into VVSR_PROCESSING Select @p0, v.OUTL_ID, v.Ref_Prod, o.OUTL_NAME, v.BR_NAME, 0, o.TYPE_OF_OPERATION, o.LATY_NUM, o.LONX_NUM, " &
                            "v.Survey_Vol, v.Mass_0, v.DMD_SCR, v.Traffic_SCR, v.Fac_SCR, v.Merch_SCR, v.Price_SCR, v.AREA_SCR, v.Oper_SCR, v.BA_SCR, v.BC_SCR, " &
                            "v.LOC_VOL, v.FL_VOL, v.BRD_VOL, v.PRICE_VOL, v.OPER_VOL, v.CALC_VOL, v.CALC_VOL, 0 From VVSR v Inner Join OUTL o On o.OUTL_ID=v.OUTL_ID " &

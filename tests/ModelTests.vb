@@ -19,6 +19,8 @@ Public Class ModelTests
     <Fact>
     Public Sub A_new_build_takes_volume_from_the_outlets_within_atcf()
         TestDb.Reset()
+        ' The new build 113 has no CR rows: the run writes them.
+        Assert.Equal(0, CInt(TacticTests.Value("Select Count(*) From CR Where FR_OUTL_ID=113")))
         ' The sample's base scores are not on the scale the program's scoring gives (it puts every price score at 10),
         ' so the base survey is scored first, as the program does, for the re-scored outlets to compare with the rest.
         LatinAmerica.Calc_LA_Scores_Updates()
@@ -30,6 +32,7 @@ Public Class ModelTests
         Assert.Equal(2, gas(113)("TAC_TYPE"))
         Assert.All({101, 102, 103, 105, 106, 107, 108}, Sub(id) Assert.True(gas(id)("DIFF") < 0))
         Assert.All(SantaRosa, Sub(id) Assert.Equal(0.0, gas(id)("DIFF")))
+        Assert.Equal(-CDbl(gas(113)("CALC_AFT_CIERRE")), Pereira.Sum(Function(id) CDbl(gas(id)("DIFF"))), 3)
         Dim total = CDbl(BD.queryDataTable("Select Sum(Survey_Vol) From VVSR Where Ref_Prod=1 And OUTL_ID In (" & String.Join(",", Pereira) & ")").Rows(0)(0))
         Assert.Equal(total, Pereira.Concat({113}).Sum(Function(id) CDbl(gas(id)("CALC_AFT_CIERRE"))), 3)
         Assert.Equal(total, Pereira.Sum(Function(id) CDbl(gas(id)("CALC_VOL"))), 3)
