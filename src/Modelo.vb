@@ -11,9 +11,10 @@ Public Module Modelo
     End Function
 
     ''' <summary>
-    ''' Runs a tactic: fills VVSR_PROCESSING, re-scores the altered and new outlets, shares the volumes out among the
-    ''' outlets within atcf of each changed outlet and writes VVSR_TAC. Marks TACTIC.RAN / RUN_ERROR; a single run
-    ''' (isBatch False) releases the run lock. True on success.
+    ''' Runs a tactic: writes the CR rows of its outlets that have none, fills VVSR_PROCESSING, re-scores the altered and
+    ''' new outlets, shares the volumes out among the competitors of each changed outlet (by the tactic's routing
+    ''' method) and writes VVSR_TAC. Marks TACTIC.RAN / RUN_ERROR; a single run (isBatch False) releases the run lock.
+    ''' True on success.
     ''' </summary>
     Public Function Run_INI_Convenience_ratings(ByVal frm As Form, ByVal bar As ToolStripProgressBar, ByVal label As ToolStripStatusLabel,
                                                 ByVal tacticId As Integer, ByVal isBatch As Boolean, ByVal atcf As Integer, ByVal language As String) As Boolean
@@ -83,15 +84,24 @@ Public Module Modelo
                                     "v.Oper_SCR, v.BA_SCR, v.BC_SCR, 0, 0, 0, 0, 0, 0, 0, 0 From VVSR v Inner Join OUTL_TAC o On o.OUTL_ID=v.OUTL_ID And o.TAC_TYPE=3 And o.TACTIC_ID=@p0;", tacticId)
         Dim base = BD.queryDataTable("Select * From VVSR;")
         ' Distances from the changed outlets: the tactic's own CR rows stand in for the base rows of the same pair.
-        Dim cr = BD.queryDataTable("Select c.FR_OUTL_ID, c.TO_OUTL_ID, c.ATCF From CR c Where c.FR_OUTL_ID In (Select OUTL_ID From OUTL_TAC Where TAC_TYPE In (1,2,3) And TACTIC_ID=@p0) " &
+        Dim cr = BD.queryDataTable("Select c.FR_OUTL_ID, c.TO_OUTL_ID, c.ATCF, c.CONV_RATE From CR c Where c.FR_OUTL_ID In (Select OUTL_ID From OUTL_TAC Where TAC_TYPE In (1,2,3) And TACTIC_ID=@p0) " &
                                    "And (c.TACTIC_ID=@p0 Or (c.TACTIC_ID=0 And Not Exists (Select 1 From CR x Where x.FR_OUTL_ID=c.FR_OUTL_ID And x.TO_OUTL_ID=c.TO_OUTL_ID And x.TACTIC_ID=@p0)));", tacticId)
 
-        ' One set per changed outlet (itself and the outlets within atcf); sets that share an outlet are joined.
+        ' The tactic's routing method (Change Routing Method) names the competitors: the outlets within atcf by the CR
+        ' column ATCF (also when empty) or CONV_RATE, or for AREAS the outlets inside the changed outlet's trade area
+        ' (AREAS.BOUNDS) where it has one, else within atcf by CONV_RATE, as FRM_Trade_AREA_VV does for TA_Source 2.
+        Dim method = CStr(BD.queryDataTable("Select ROUTING_METHOD From TACTIC Where TACTIC_ID=@p0;", tacticId).Rows(0)(0))
+        Dim col = If(method = "CONV_RATE" OrElse method = "AREAS", "CONV_RATE", "ATCF")
+
+        ' One set per changed outlet (itself and its competitors); sets that share an outlet are joined.
         Dim sets As New List(Of HashSet(Of Integer))
         For Each c As DataRow In BD.queryDataTable("Select OUTL_ID From OUTL_TAC Where TAC_TYPE In (1,2,3) And TACTIC_ID=@p0;", tacticId).Rows
             Dim s As New HashSet(Of Integer) From {CInt(c("OUTL_ID"))}
-            For Each d As DataRow In cr.Select("FR_OUTL_ID=" & c("OUTL_ID") & " And ATCF<=" & atcf)
-                s.Add(CInt(d("TO_OUTL_ID")))
+            Dim area = If(method <> "AREAS", New DataRow() {}, BD.queryDataTable("Select o.OUTL_ID As TO_OUTL_ID From AREAS a Left Join (Select OUTL_ID, LATY_NUM, LONX_NUM From VVSR_PROCESSING " &
+                "Where TACTIC_ID=@p0 Union Select OUTL_ID, LATY_NUM, LONX_NUM From OUTL_TAC Where TAC_TYPE=3 And TACTIC_ID=@p0) o On ST_Contains(a.BOUNDS, Point(o.LATY_NUM, o.LONX_NUM)) " &
+                "Where a.OUTL_ID=@p1 And a.BOUNDS Is Not Null;", tacticId, c("OUTL_ID")).Select())
+            For Each d As DataRow In If(area.Length > 0, area, cr.Select("FR_OUTL_ID=" & c("OUTL_ID") & " And " & col & "<=" & atcf))
+                If Not IsDBNull(d("TO_OUTL_ID")) Then s.Add(CInt(d("TO_OUTL_ID")))
             Next
             For Each other In sets.Where(Function(x) x.Overlaps(s)).ToList()
                 s.UnionWith(other)

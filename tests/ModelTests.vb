@@ -1,10 +1,10 @@
 ''' <summary>A tactic run through Modelo.Run_INI_Convenience_ratings, called as TACTIC_MAIN's Start_run and RunManyTactis call it.</summary>
 Public Class ModelTests
 
-    Private Function Run(ByVal tacticId As Integer, Optional ByVal isBatch As Boolean = False) As Boolean
+    Private Function Run(ByVal tacticId As Integer, Optional ByVal isBatch As Boolean = False, Optional ByVal atcf As Integer = 3) As Boolean
         BD.QueryUpdate("update SETTINGS set RUNNNG_TACTIC=1")
         Using dialogs As New DialogAnswerer()
-            Return Modelo.Run_INI_Convenience_ratings(New Form, New ToolStripProgressBar, New ToolStripStatusLabel, tacticId, isBatch, 3, "English")
+            Return Modelo.Run_INI_Convenience_ratings(New Form, New ToolStripProgressBar, New ToolStripStatusLabel, tacticId, isBatch, atcf, "English")
         End Using
     End Function
 
@@ -40,6 +40,21 @@ Public Class ModelTests
         Assert.Equal(1, tactic("RAN"))
         Assert.Equal("", tactic("RUN_ERROR"))
         Assert.Equal(0, BD.queryDataTable("Select RUNNNG_TACTIC From SETTINGS").Rows(0)(0))
+    End Sub
+
+    <Fact>
+    Public Sub The_competitors_are_taken_by_the_tactics_routing_method()
+        TestDb.Reset()
+        ' Within 2 miles of the closed 107: every Pereira outlet straight (ATCF), all but 103 and 104 by road (CONV_RATE);
+        ' 101's trade area, made 107's here, holds 101, 102, 105, 106 and 107.
+        BD.QueryUpdate("Update AREAS Set OUTL_ID=107")
+        For Each m In {"", "CONV_RATE", "AREAS"}
+            BD.QueryUpdate("Update TACTIC Set ROUTING_METHOD=@p0 Where TACTIC_ID=2", m)
+            Assert.True(Run(2, atcf:=2))
+            Dim gas = Results(2, 1)
+            Assert.Equal(If(m = "", {101, 102, 103, 104, 105, 106, 108}, If(m = "AREAS", {101, 102, 105, 106}, {101, 102, 105, 106, 108})),
+                         Pereira.Where(Function(id) gas(id)("DIFF") > 0))
+        Next
     End Sub
 
     <Fact>
