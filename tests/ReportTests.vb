@@ -31,15 +31,22 @@ Public Class ReportTests
     <Fact>
     Public Sub View_Results_lists_the_outlets_and_marks_them_on_the_map()
         TestDb.Reset()
-        Using main As New frmDORVANEXMain, tactics = TT.RunTactic1(main), frm = Open(Of frmViewTactic)(tactics, "TSBtn_View_results", TT.Tactic(tactics, 1))
-            Dim expected = Rows("Select OUTL_ID, DIFF From VVSR_TAC Where TACTIC_ID=1 And Ref_Prod=1 Order by OUTL_ID")
-            Dim t = Data(frm.DataGridView1)
-            Assert.Equal(Column(expected, 0), Column(t, 0))
-            Assert.Equal(Column(expected, 1), Column(t, 5))
-            ' Green (2) where the tactic adds volume, red (1) where it takes some.
-            Assert.Equal(Column(expected, 1).Select(Function(d) If(d > 0, 2, If(d < 0, 1, 0))).ToArray(), objectsSquare.Markers.Cast(Of BGGmapMarkerRect).Select(Function(m) m.Color_Tranp_Code).ToArray())
-            Using never = Open(Of frmViewTactic)(tactics, "TSBtn_View_results", TT.Tactic(tactics, 2))
-                Assert.Equal(0, Data(never.DataGridView1).Rows.Count)
+        Using main As New frmDORVANEXMain, tactics = TT.RunTactic1(main)
+            ' Tactic > Change Tactic Volume Limit: the outlets that change by less (105 and Santa Rosa) are left out.
+            Using New DialogAnswerer("text:10000")
+                TT.RightClick(tactics, TT.Tactic(tactics, 1), "ChangeTacticVolumeLimitToolStripMenuItem")
+            End Using
+            Using frm = Open(Of frmViewTactic)(tactics, "TSBtn_View_results", TT.Tactic(tactics, 1))
+                Dim expected = Rows("Select OUTL_ID, DIFF From VVSR_TAC Where TACTIC_ID=1 And Ref_Prod=1 And Abs(DIFF)>=10000 Order by OUTL_ID")
+                Assert.Equal(8, expected.Rows.Count)
+                Dim t = Data(frm.DataGridView1)
+                Assert.Equal(Column(expected, 0), Column(t, 0))
+                Assert.Equal(Column(expected, 1), Column(t, 5))
+                ' Green (2) where the tactic adds volume, red (1) where it takes some.
+                Assert.Equal(Column(expected, 1).Select(Function(d) If(d > 0, 2, If(d < 0, 1, 0))).ToArray(), objectsSquare.Markers.Cast(Of BGGmapMarkerRect).Select(Function(m) m.Color_Tranp_Code).ToArray())
+                Using never = Open(Of frmViewTactic)(tactics, "TSBtn_View_results", TT.Tactic(tactics, 2))
+                    Assert.Equal(0, Data(never.DataGridView1).Rows.Count)
+                End Using
             End Using
         End Using
     End Sub
