@@ -242,8 +242,8 @@ Partial Public Module LatinAmerica
                         dr(0).Item("Merch_SCR") = limit_Var_Range(P2VS5_VAR_SCR_Result)
                         dr(0).Item("Price_SCR") = limit_Var_Range(P2VS6_VAR_SCR_Result)
                         dr(0).Item("Traffic_SCR") = limit_Var_Range(P2VS7_VAR_SCR_Result)
-                        dr(0).Item("Survey_Vol") = drVarScr("P1_VOL")
-                        dr(0).Item("Br_Name") = drVarScr("P1_BR_NAME")
+                        dr(0).Item("Survey_Vol") = drVarScr("P2_VOL")
+                        dr(0).Item("Br_Name") = drVarScr("P2_BR_NAME")
                     End If
 
 #End Region
@@ -257,8 +257,8 @@ Partial Public Module LatinAmerica
                         dr(0).Item("Merch_SCR") = limit_Var_Range(P3VS5_VAR_SCR_Result)
                         dr(0).Item("Price_SCR") = limit_Var_Range(P3VS6_VAR_SCR_Result)
                         dr(0).Item("Traffic_SCR") = limit_Var_Range(P3VS7_VAR_SCR_Result)
-                        dr(0).Item("Survey_Vol") = drVarScr("P1_VOL")
-                        dr(0).Item("Br_Name") = drVarScr("P1_BR_NAME")
+                        dr(0).Item("Survey_Vol") = drVarScr("P3_VOL")
+                        dr(0).Item("Br_Name") = drVarScr("P3_BR_NAME")
                     End If
 
 #End Region
@@ -273,8 +273,8 @@ Partial Public Module LatinAmerica
                         dr(0).Item("Price_SCR") = limit_Var_Range(P4VS6_VAR_SCR_Result)
                         dr(0).Item("Traffic_SCR") = limit_Var_Range(P4VS7_VAR_SCR_Result)
 
-                        dr(0).Item("Survey_Vol") = drVarScr("P1_VOL")
-                        dr(0).Item("Br_Name") = drVarScr("P1_BR_NAME")
+                        dr(0).Item("Survey_Vol") = drVarScr("P4_VOL")
+                        dr(0).Item("Br_Name") = drVarScr("P4_BR_NAME")
 
                     End If
 

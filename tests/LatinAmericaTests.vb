@@ -86,4 +86,15 @@ Public Class LatinAmericaTests
         Next
     End Sub
 
+    <Fact>
+    Public Sub Calc_LA_Scores_gives_each_products_row_of_a_run_its_own_survey_volume_and_brand()
+        TestDb.Reset()
+        Using main As New frmDORVANEXMain, tactics = TacticTests.RunTactic1(main)
+        End Using
+        ' The altered outlet 104's diesel row: its diesel survey volume (27000), not its gasoline one (64000).
+        Dim diesel = Scores("VVSR_TAC", "TACTIC_ID=1 And OUTL_ID=104 And Ref_Prod=2").Rows(0)
+        Dim survey = BD.queryDataTable("Select P2_VOL, P2_BR_NAME From OUTL_TAC Where TACTIC_ID=1 And OUTL_ID=104").Rows(0)
+        Assert.Equal({survey(0), survey(1)}, {diesel("Survey_Vol"), diesel("BR_NAME")})
+    End Sub
+
 End Class
