@@ -9,8 +9,8 @@ Partial Public Module LatinAmerica
     ''' row, outlet row and field values stay set until a later call overwrites them.
     ''' </summary>
     Dim con As OleDbConnection
-    Dim cmd As New OleDbCommand
-    Dim da As New OleDbDataAdapter
+    Dim cmd As OleDbCommand
+    Dim da As OleDbDataAdapter
     Dim dt As New DataTable
     Dim dtMKT As New DataTable
     Dim ds As New DataSet
