@@ -16,6 +16,8 @@ Partial Public Class FrmExecSummary
         If ApplicationEmpresaUser = "DORVANEX" Then
             TS_btn_PPT.Visible = True
         End If
+        ' Mono makes a tool-strip text box as wide as its text (none here): the box keeps its designed width.
+        Min_N_OUTL.TextBox.MinimumSize = New Size(Min_N_OUTL.Size.Width, 0)
         FillStripComboBox(cbo_Product, BD.queryDataTable("Select Ref_Prod, Abreviacion  From PRODS Where modeled=1"), False, "")
         ' Requires at least one modelled product; with an empty list, setting index 0 throws.
         cbo_Product.SelectedIndex = 0

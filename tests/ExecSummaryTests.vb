@@ -71,7 +71,8 @@ Public Class ExecSummaryTests
     <Fact>
     Public Sub Type_OP_mode_groups_the_measure_by_type_of_operation()
         Using main As New frmDORVANEXMain, frm = OpenSummary(main)
-            frm.TYP_OP.PerformClick()
+            Assert.Equal(30, TacticTests.Shown(frm.Min_N_OUTL).Width)     ' the Min # Outl box, as designed
+            TacticTests.Click(frm.TYP_OP)      ' where the radio shows in its panel
             Draw(frm, 4)        ' Average Volume of gasoline
             Assert.Equal({"COCO (2)", "CODO (3)", "DODO (5)", "Otro (2)"}, frm.zg1.MasterPane.PaneList(0).XAxis.Scale.TextLabels)
             Assert.Equal({131776.5, 78205.33, 47897.8, 17670.5}, Enumerable.Range(0, 4).Select(Function(i) Math.Round(Bars(frm).Points(i).Y, 2)))

@@ -65,6 +65,29 @@ Public Class TacticTests
         Application.DoEvents()
     End Sub
 
+    ''' <summary>The part of the item that shows on the screen: inside its strip and every control around it, the window too.</summary>
+    Friend Shared Function Shown(ByVal item As ToolStripItem) As Rectangle
+        If Not item.Visible OrElse item.Placement <> ToolStripItemPlacement.Main Then Return Rectangle.Empty
+        Dim part = item.Owner.RectangleToScreen(item.Bounds)
+        Dim c As Control = item.Owner
+        While c IsNot Nothing
+            part.Intersect(c.RectangleToScreen(c.ClientRectangle))
+            c = c.Parent
+        End While
+        Return part
+    End Function
+
+    ''' <summary>Clicks the middle of the item's shown part as the mouse does: moves there, presses and releases.</summary>
+    Friend Shared Sub Click(ByVal item As ToolStripItem)
+        Dim part = Shown(item)
+        Dim p = item.Owner.PointToClient(part.Location + New Size(part.Width \ 2, part.Height \ 2))
+        For Each handler In {"OnMouseMove", "OnMouseDown", "OnMouseUp"}
+            GetType(Control).GetMethod(handler, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(item.Owner,
+                {New MouseEventArgs(If(handler = "OnMouseMove", MouseButtons.None, MouseButtons.Left), 1, p.X, p.Y, 0)})
+        Next
+        Application.DoEvents()
+    End Sub
+
     Private Shared Function MenuItem(ByVal items As ToolStripItemCollection, ByVal name As String) As ToolStripItem
         For Each i As ToolStripItem In items
             If i.Name = name Then Return i
@@ -111,9 +134,9 @@ Public Class TacticTests
         TestDb.Reset()
         Using main As New frmDORVANEXMain, tactics = OpenTactics(main)
             RightClick(tactics, tactics.MultiColumnTreeView1.Nodes(0), "SearchToolStripMenuItem")
-            Assert.True(tactics.SearchTextBox1.Visible)
+            Assert.Equal(100, Shown(tactics.SearchTextBox1).Width)     ' the whole box, as designed
             tactics.SearchTextBox1.Text = "alamos"
-            tactics.Search_TS_BTN.PerformClick()
+            Click(tactics.Search_TS_BTN)
             Assert.Same(Tactic(tactics, 2), tactics.MultiColumnTreeView1.SelectedNode)
             Assert.Equal(Color.Orange, Tactic(tactics, 2).NodeStyle.Background.BackColor)
             Assert.Equal(Color.AliceBlue, Tactic(tactics, 1).NodeStyle.Background.BackColor)

@@ -61,14 +61,17 @@ Namespace Syncfusion.Windows.Forms.Tools
 
     ''' <summary>
     ''' An item that holds other items: they live on an inner ToolStrip hosted in this item, so they
-    ''' show, take clicks and keep their state. Radio buttons among them form one group.
+    ''' show, take clicks and keep their state. Radio buttons among them form one group. The items sit
+    ''' in one row, each at its own size (a hosted box at the width the form gives it); the item is as
+    ''' wide as that row, or keeps the Size the form gives it when AutoSize is False and then clips
+    ''' what passes its edge. LayoutStyle and RowCount are kept only.
     ''' </summary>
     Public Class ToolStripPanelItem
         Inherits ToolStripControlHost
 
         Public Sub New()
-            MyBase.New(New ToolStrip() With {.GripStyle = ToolStripGripStyle.Hidden, .CanOverflow = False,
-                                             .Dock = DockStyle.None, .AutoSize = True, .Padding = New Padding(0)})
+            MyBase.New(New PanelStrip() With {.GripStyle = ToolStripGripStyle.Hidden, .CanOverflow = False,
+                                              .Dock = DockStyle.None, .AutoSize = False, .Padding = New Padding(0)})
         End Sub
 
         Public ReadOnly Property Items As ToolStripItemCollection
@@ -76,6 +79,13 @@ Namespace Syncfusion.Windows.Forms.Tools
                 Return CType(Control, ToolStrip).Items
             End Get
         End Property
+
+        Public Overrides Function GetPreferredSize(ByVal constrainingSize As Size) As Size
+            If Not AutoSize Then Return Size
+            Dim strip = CType(Control, PanelStrip)
+            Dim shown = Items.Cast(Of ToolStripItem).Where(Function(i) i.Available).Select(Function(i) strip.Fit(i) + i.Margin.Size).ToList()
+            Return New Size(shown.Sum(Function(s) s.Width), If(shown.Any(), shown.Max(Function(s) s.Height), Size.Height))
+        End Function
 
         ''' <summary>The inner strip takes the item's whole bounds.</summary>
         Protected Overrides Sub OnBoundsChanged()
@@ -89,6 +99,54 @@ Namespace Syncfusion.Windows.Forms.Tools
         Public Property RowCount As Integer
         Public Property Transparent As Boolean
         Public Property UseStandardLayout As Boolean
+
+        ''' <summary>The inner strip: its items left to right, centred in its height, at their own sizes.</summary>
+        Private Class PanelStrip
+            Inherits ToolStrip
+
+            Private ReadOnly _row As New RowLayout()
+            Private ReadOnly _fitted As New HashSet(Of ToolStripItem)
+
+            Public Sub New()
+                MyBase.New(New ToolStripItem() {})
+            End Sub
+
+            ''' <summary>
+            ''' An item's size in the row: a hosted box keeps the size the form gives it; another item with AutoSize
+            ''' takes its preferred size, with AutoSize then off (Mono would size it back by its own measure, which
+            ''' leaves out the glyph of the check box and radio button items).
+            ''' </summary>
+            Friend Function Fit(ByVal item As ToolStripItem) As Size
+                If TypeOf item IsNot ToolStripControlHost AndAlso (item.AutoSize OrElse _fitted.Contains(item)) Then
+                    _fitted.Add(item)
+                    item.AutoSize = False
+                    item.Size = item.GetPreferredSize(Size.Empty)
+                End If
+                Return item.Size
+            End Function
+
+            Public Overrides ReadOnly Property LayoutEngine As Layout.LayoutEngine
+                Get
+                    Return _row
+                End Get
+            End Property
+
+            Private Class RowLayout
+                Inherits Layout.LayoutEngine
+
+                Public Overrides Function Layout(ByVal container As Object, ByVal e As LayoutEventArgs) As Boolean
+                    Dim strip = CType(container, PanelStrip)
+                    Dim x As Integer = 0
+                    For Each item As ToolStripItem In strip.Items
+                        If Not item.Available Then Continue For
+                        Dim size = strip.Fit(item)
+                        strip.SetItemLocation(item, New Point(x + item.Margin.Left, (strip.Height - size.Height) \ 2))
+                        x += size.Width + item.Margin.Horizontal
+                    Next
+                    Return False
+                End Function
+            End Class
+        End Class
     End Class
 
     Public Class StatusStripPanelItem
