@@ -19,8 +19,9 @@ Partial Public Class FrmExecSummary
         ' Mono makes a tool-strip text box as wide as its text (none here): the box keeps its designed width.
         Min_N_OUTL.TextBox.MinimumSize = New Size(Min_N_OUTL.Size.Width, 0)
         FillStripComboBox(cbo_Product, BD.queryDataTable("Select Ref_Prod, Abreviacion  From PRODS Where modeled=1"), False, "")
-        ' Requires at least one modelled product; with an empty list, setting index 0 throws.
-        cbo_Product.SelectedIndex = 0
+        ' Requires at least one modelled product; with an empty list, setting index 0 throws. Chosen through the
+        ' ComboBox: under Mono the strip combo's own SelectedIndex writes the row's type name as its text.
+        cbo_Product.ComboBox.SelectedIndex = 0
         ' Only the first row of MKT is read, so MKT must hold at least one row.
         Survey_Date = NZ(BD.QueryView("Select SRVY_DATE From MKT;").Rows(0)(0), "")
         Dim dtProd As DataTable = BD.queryDataTable("Select CLIENT_NAME  From PRODS Where modeled=1")

@@ -29,7 +29,7 @@ Partial Public Class FrmExecSummary
             dt.Rows.Add(i, Var_Name(i))
         Next
         FillStripComboBox(TS_CBO_VARIABLE, dt, False)
-        TS_CBO_VARIABLE.SelectedIndex = 0
+        TS_CBO_VARIABLE.ComboBox.SelectedIndex = 0
     End Sub
 
     ''' <summary>Fills the pie arrays Add_Pie reads from the rows of dt (brand, value as MySQL FORMAT text such as
@@ -159,7 +159,7 @@ Partial Public Class FrmExecSummary
         Dim objPresentation = PPTApp.Presentations.Add(1)
         PPTApp.Visible = True
         For i = 0 To TS_CBO_VARIABLE.Items.Count - 1
-            TS_CBO_VARIABLE.SelectedIndex = i
+            TS_CBO_VARIABLE.ComboBox.SelectedIndex = i
             Btn_Run_Pres_Click(sender, e)
             Dim objSlide = objPresentation.Slides.Add(Index:=i + 1, Layout:=11)
             objSlide.Shapes.Title.TextFrame.TextRange.Text = Var_Name(i)

@@ -101,8 +101,7 @@ Partial Public Class OUTLET_REVIEW
         ' Order matters: product, then brand or zone manager, then the outlet list.
         Bind_Brand_Combo()
         Load_ID_Combo()
-        ' The caller's outlet is shown; unselecting first makes choosing it show it even when it is already the first.
-        Cbo_OUTL_ID.SelectedIndex = -1
+        ' The caller's outlet is shown.
         Cbo_OUTL_ID.SelectedValue = CStr(myOutlID)
         ' Highlighted only when the grid has more than ten columns.
         If DataGridView1.Columns.Count > 10 Then DataGridView1.Columns(2).HeaderCell.Style.BackColor = Color.MediumSeaGreen 'Para la info EDS

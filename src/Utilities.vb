@@ -431,9 +431,9 @@ Partial Public Module Utilities
             'Set source for the data in the ComboBox 
 
             With Combo.ComboBox
-                .DataSource = cmbData
                 .ValueMember = "ID"
                 .DisplayMember = "Display"
+                .DataSource = cmbData
             End With
         Catch x1 As Exception
             MsgBox("Failure to insert ComboBox")
@@ -509,9 +509,9 @@ Partial Public Module Utilities
             'Set source for the data in the ComboBox 
 
             With Combo
-                .DataSource = cmbData
                 .ValueMember = "ID"
                 .DisplayMember = "Display"
+                .DataSource = cmbData
             End With
         Catch x1 As Exception
             MsgBox("Failure to insert ComboBox")

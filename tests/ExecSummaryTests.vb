@@ -80,11 +80,19 @@ Public Class ExecSummaryTests
     End Sub
 
     <Fact>
+    Public Sub Combos_show_the_product_and_the_measure_by_name()
+        Using main As New frmDORVANEXMain, frm = OpenSummary(main)
+            Assert.Equal({"GAS", "Outlet Share"}, {"cbo_Product", "TS_CBO_VARIABLE"}.Select(Function(n) frm.ToolStrip1.Items(n).Text))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub PowerPoint_gets_one_slide_per_measure()
         Using main As New frmDORVANEXMain, frm = OpenSummary(main), answer As New DialogAnswerer("OK")
             frm.TS_btn_PPT.PerformClick()
             Dim deck = New DirectoryInfo(Microsoft.Office.Interop.PowerPoint.Application.Folder).GetDirectories().OrderBy(Function(d) d.CreationTimeUtc).Last()
             Assert.Equal(13, deck.GetFiles("Slide*.png").Length)
+            Assert.StartsWith("Brand Performance", frm.ToolStrip1.Items("TS_CBO_VARIABLE").Text)     ' the last measure, by name
         End Using
     End Sub
 
