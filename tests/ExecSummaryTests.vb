@@ -71,10 +71,18 @@ Public Class ExecSummaryTests
     <Fact>
     Public Sub Type_OP_mode_groups_the_measure_by_type_of_operation()
         Using main As New frmDORVANEXMain, frm = OpenSummary(main)
-            frm.TYP_OP.PerformClick()
+            Assert.Equal(30, TacticTests.Shown(frm.Min_N_OUTL).Width)     ' the Min # Outl box, as designed
+            TacticTests.Click(frm.TYP_OP)      ' where the radio shows in its panel
             Draw(frm, 4)        ' Average Volume of gasoline
             Assert.Equal({"COCO (2)", "CODO (3)", "DODO (5)", "Otro (2)"}, frm.zg1.MasterPane.PaneList(0).XAxis.Scale.TextLabels)
             Assert.Equal({131776.5, 78205.33, 47897.8, 17670.5}, Enumerable.Range(0, 4).Select(Function(i) Math.Round(Bars(frm).Points(i).Y, 2)))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Combos_show_the_product_and_the_measure_by_name()
+        Using main As New frmDORVANEXMain, frm = OpenSummary(main)
+            Assert.Equal({"GAS", "Outlet Share"}, {"cbo_Product", "TS_CBO_VARIABLE"}.Select(Function(n) frm.ToolStrip1.Items(n).Text))
         End Using
     End Sub
 
@@ -84,6 +92,7 @@ Public Class ExecSummaryTests
             frm.TS_btn_PPT.PerformClick()
             Dim deck = New DirectoryInfo(Microsoft.Office.Interop.PowerPoint.Application.Folder).GetDirectories().OrderBy(Function(d) d.CreationTimeUtc).Last()
             Assert.Equal(13, deck.GetFiles("Slide*.png").Length)
+            Assert.StartsWith("Brand Performance", frm.ToolStrip1.Items("TS_CBO_VARIABLE").Text)     ' the last measure, by name
         End Using
     End Sub
 
