@@ -1,3 +1,6 @@
+Imports System.Diagnostics
+Imports System.IO
+
 Public Class StartTests
 
     <Fact>
@@ -13,6 +16,22 @@ Public Class StartTests
             Assert.Equal("Colombia - Pereira", Market_Name)
             Assert.Equal("ANDINA.PNG", PhotoListName(Key_Num("ANDINA", 1)))
             Assert.Equal("Marca", Translated_Str("Brand"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Program_opens_the_database_its_DRANENIX_exe_config_names()
+        Dim bin = AppDomain.CurrentDomain.BaseDirectory
+        Dim dir = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "DRANENIX_config")).FullName
+        File.Copy(Path.Combine(bin, "DRANENIX.exe"), Path.Combine(dir, "DRANENIX.exe"), True)
+        File.WriteAllText(Path.Combine(dir, "DRANENIX.exe.config"),
+                          File.ReadAllText(Path.Combine(bin, "DRANENIX.exe.config")).Replace("database=dranenix;", "database=dx_absent;"))
+        Dim start As New ProcessStartInfo("mono", Path.Combine(dir, "DRANENIX.exe")) With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True}
+        start.EnvironmentVariables("MONO_PATH") = bin
+        Using program = Process.Start(start)
+            Dim output = program.StandardOutput.ReadToEndAsync(), errors = program.StandardError.ReadToEndAsync()
+            If Not program.WaitForExit(20000) Then program.Kill()
+            Assert.Contains("Unknown database 'dx_absent'", output.Result & errors.Result)
         End Using
     End Sub
 
