@@ -98,7 +98,9 @@ Partial Class frmDORVANEXMain
         '
         Me.TS_TXT_ACTIVE_CASE.Name = "TS_TXT_ACTIVE_CASE"
         Me.TS_TXT_ACTIVE_CASE.ReadOnly = True
-        Me.TS_TXT_ACTIVE_CASE.Size = New System.Drawing.Size(220, 25)
+        Me.TS_TXT_ACTIVE_CASE.Size = New System.Drawing.Size(180, 25)
+        Me.TS_TXT_ACTIVE_CASE.TextBox.MinimumSize = New System.Drawing.Size(180, 0)
+        Me.TS_TXT_ACTIVE_CASE.TextBox.MaximumSize = New System.Drawing.Size(180, 0)
         '
         'GMapControl1
         '

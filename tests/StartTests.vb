@@ -20,6 +20,25 @@ Public Class StartTests
     End Sub
 
     <Fact>
+    Public Sub Active_tactic_box_shows_the_tactic_at_start_and_after_Visualize_inside_the_window()
+        TestDb.Reset()
+        Using main As New frmDORVANEXMain
+            Dim shows = Sub(name As String)
+                            Dim box = main.TS_TXT_ACTIVE_CASE.TextBox
+                            Assert.Equal(name, box.Text)
+                            Dim seen = main.RectangleToClient(box.RectangleToScreen(box.ClientRectangle))
+                            Assert.True(main.ClientRectangle.Contains(seen) AndAlso seen.Width >= TextRenderer.MeasureText("Base", box.Font).Width, seen.ToString())
+                        End Sub
+            main.Show()
+            Application.DoEvents()
+            shows("Base")
+            Dim tactics = TacticTests.OpenTactics(main)
+            TacticTests.Press(tactics, "TSBtn_Visualize", TacticTests.Tactic(tactics, 1))
+            shows("Nueva EDS Av. 30 de Agosto")
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Program_opens_the_database_its_DRANENIX_exe_config_names()
         Dim bin = AppDomain.CurrentDomain.BaseDirectory
         Dim dir = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "DRANENIX_config")).FullName
