@@ -110,6 +110,7 @@ Partial Public Class TACTIC_MAIN
         For Each table In {"TACTIC", "OUTL_TAC", "VVSR_TAC", "VVSR_PROCESSING"}
             BD.QueryUpdate("Delete From " & table & " Where TACTIC_ID=@p0", CInt(Nodetodelete.Tag))
         Next
+        BD.QueryUpdate("Update SETTINGS Set MAIN_TACTIC_ID=0 Where MAIN_TACTIC_ID=@p0", CInt(Nodetodelete.Tag))
         Nodetodelete.Parent.Nodes.Remove(Nodetodelete)
     End Sub
 

@@ -181,6 +181,22 @@ Public Class TacticTests
     End Sub
 
     <Fact>
+    Public Sub Deleting_the_default_view_tactic_sets_the_default_view_back_to_the_base()
+        TestDb.Reset()
+        Using main As New frmDORVANEXMain, tactics = OpenTactics(main), answers As New DialogAnswerer("Yes")
+            RightClick(tactics, Tactic(tactics, 2), "SetAsDefaultViewToolStripMenuItem")
+            Assert.Equal(2, CInt(Value("Select MAIN_TACTIC_ID From SETTINGS")))
+            RightClick(tactics, Tactic(tactics, 2), "EliminarToolStripMenuItem1")
+        End Using
+        Assert.Equal(0, CInt(Value("Select MAIN_TACTIC_ID From SETTINGS")))
+        Using main As New frmDORVANEXMain
+            main.Show()
+            Application.DoEvents()
+            Assert.Equal("Base", main.TS_TXT_ACTIVE_CASE.Text)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Merge_puts_the_checked_outlets_into_a_new_tactic()
         TestDb.Reset()
         Using main As New frmDORVANEXMain, tactics = OpenTactics(main),
