@@ -64,6 +64,7 @@ Partial Public Class TACTIC_MAIN
         Dim folder As String = InputBox("Folder", "Change folder", levels("Level1"))
         If folder = "" Then Exit Sub
         Dim subfolder As String = InputBox("Subfolder", "Change folder", levels("Level2"))
+        If subfolder = "" Then Exit Sub
         BD.QueryUpdate("Update TACTIC Set Level1=@p0, Level2=@p1 Where TACTIC_ID=@p2", folder, subfolder, Local_Active_TACTIC_ID)
         Load_TREE("TACTIC_DATE")
     End Sub

@@ -181,6 +181,16 @@ Public Class TacticTests
     End Sub
 
     <Fact>
+    Public Sub Change_folder_cancelled_on_the_subfolder_box_leaves_the_tactic_where_it_was()
+        TestDb.Reset()
+        Using main As New frmDORVANEXMain, tactics = OpenTactics(main), answers As New DialogAnswerer("text:Otra", "OK", "Cancel")
+            RightClick(tactics, Tactic(tactics, 1), "ChangeFolderToolStripMenuItem")
+            Assert.Equal({"Pereira", "Expansion"}, BD.queryDataTable("Select Level1, Level2 From TACTIC Where TACTIC_ID=1").Rows(0).ItemArray)
+            Assert.Equal({"Pereira", "Expansion"}, {Tactic(tactics, 1).Parent.Parent.Text, Tactic(tactics, 1).Parent.Text})
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Deleting_the_default_view_tactic_sets_the_default_view_back_to_the_base()
         TestDb.Reset()
         Using main As New frmDORVANEXMain, tactics = OpenTactics(main), answers As New DialogAnswerer("Yes")
