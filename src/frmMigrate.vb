@@ -584,12 +584,12 @@ Public Class frmMigrate
             For Each c As DataColumn In t_.Columns
 
                 ' TACTIC_ID is never copied from the source. Every outlet row is tied to the newly
-                ' created tactic instead.
+                ' created tactic instead. ID is left out: this database numbers the rows.
                 If c.ColumnName = "TACTIC_ID" Then
                     lInsert = lInsert & "`" & c.ColumnName & "`,"
                     lValues = lValues & Tactic_id & ","
 
-                Else
+                ElseIf c.ColumnName.ToUpper <> "ID" Then
                     ' review if the column is supported
                     Dim Exist As Boolean = False
                     ' Column names are compared without regard to case, so "Outl_name" in the

@@ -3,8 +3,8 @@
 -- Load after the schema:  mariadb dranenix_src < db/schema.sql
 --                         mariadb dranenix_src < tests/data/migrate_source.sql
 -- One folder (Pereira 2023 / Remodelaciones) with one tactic of two outlets: 102 altered and a
--- new build 120. frmMigrate copies OUTL_TAC.ID as it is, so these IDs (9001, 9002) are kept
--- clear of the sample's (1..3).
+-- new build 120. Their OUTL_TAC.IDs (2, 3) are the sample's too: frmMigrate leaves ID out and the
+-- target numbers the copied rows.
 
 SET NAMES utf8mb4;
 
@@ -22,14 +22,14 @@ INSERT INTO OUTL_TAC (ID, TACTIC_ID, TACTIC_DESC, QC_ERRORS, OUTL_ID, OUTL_NAME,
   GAS_ATTD_CANOPY_FP, GAS_ATTD_PUMPS, DSL_ATTD_CANOPY_SFP, ADDRESS1_TRAFFIC, ADDRESS2_TRAFFIC,
   ACCESSIBILITY_RATING, VISIBILITY_RATING, APPEARANCE_RATING, FORECOURT_LAYOUT,
   HOURS_OPEN_MON_FRI, HOURS_OPEN_SAT, HOURS_OPEN_SUN, WSH_BAYS, WSH_VOL, WSH_FAC_TYPE, CST_STORE_TYPE) VALUES
-(9001, 7, 'Remodelacion Petrosur Av. del Rio', 0, 102, 'Petrosur Av. del Rio', 'PS-102', 1, 2,
+(2, 7, 'Remodelacion Petrosur Av. del Rio', 0, 102, 'Petrosur Av. del Rio', 'PS-102', 1, 2,
   1, 1, 4.8176, -75.6958, 'Av. del Rio', 'Av. del Río', 'Calle 8', 'Pereira', '2023-09-01',
   'PETROSUR', 1, 86000, 'PETROSUR', 1, 51000, 'PETROSUR', 1, 29000000,
   'PETROSUR', 1, 30000, 15190, 17790, 10790, 3100,
   10, 5, 4, 22000, 9900,
   5, 4, 5, 1,
   24, 24, 24, 3, 900, 2, 3),
-(9002, 7, 'Remodelacion Petrosur Av. del Rio', 1, 120, 'Petrosur Nueva Av. del Rio', 'PS-120', 2, 2,
+(3, 7, 'Remodelacion Petrosur Av. del Rio', 1, 120, 'Petrosur Nueva Av. del Rio', 'PS-120', 2, 2,
   1, 1, 4.8205, -75.7010, 'Av. del Rio', 'Av. del Río', 'Calle 4', 'Pereira', '2023-09-01',
   'PETROSUR', 1, 0, 'PETROSUR', 1, 0, 'PETROSUR', 0, NULL,
   'PETROSUR', 0, NULL, 15150, 17750, 10760, NULL,
