@@ -204,6 +204,32 @@ Public Class TacticTests
     End Sub
 
     <Fact>
+    Public Sub Change_folder_cancelled_on_the_subfolder_box_leaves_the_tactic_where_it_was()
+        TestDb.Reset()
+        Using main As New frmDORVANEXMain, tactics = OpenTactics(main), answers As New DialogAnswerer("text:Otra", "OK", "Cancel")
+            RightClick(tactics, Tactic(tactics, 1), "ChangeFolderToolStripMenuItem")
+            Assert.Equal({"Pereira", "Expansion"}, BD.queryDataTable("Select Level1, Level2 From TACTIC Where TACTIC_ID=1").Rows(0).ItemArray)
+            Assert.Equal({"Pereira", "Expansion"}, {Tactic(tactics, 1).Parent.Parent.Text, Tactic(tactics, 1).Parent.Text})
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Deleting_the_default_view_tactic_sets_the_default_view_back_to_the_base()
+        TestDb.Reset()
+        Using main As New frmDORVANEXMain, tactics = OpenTactics(main), answers As New DialogAnswerer("Yes")
+            RightClick(tactics, Tactic(tactics, 2), "SetAsDefaultViewToolStripMenuItem")
+            Assert.Equal(2, CInt(Value("Select MAIN_TACTIC_ID From SETTINGS")))
+            RightClick(tactics, Tactic(tactics, 2), "EliminarToolStripMenuItem1")
+        End Using
+        Assert.Equal(0, CInt(Value("Select MAIN_TACTIC_ID From SETTINGS")))
+        Using main As New frmDORVANEXMain
+            main.Show()
+            Application.DoEvents()
+            Assert.Equal("Base", main.TS_TXT_ACTIVE_CASE.Text)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Merge_puts_the_checked_outlets_into_a_new_tactic()
         TestDb.Reset()
         Using main As New frmDORVANEXMain, tactics = OpenTactics(main),
