@@ -157,7 +157,7 @@ Public Class FRM_Trade_AREA_VV
                             & "OUTL.GAS_OCT2_SFP AS `PSA E`, " _
                             & "LK_Acc.Spanish as Acc,LK_App.SPanish AS Apa, LK_AVis.SPanish AS Vis, " _
                             & " LK_Lot.SPanish AS Frente, LK_Dep.SPanish AS Fondo, LK_For.SPanish AS `Layout`, " _
-                            & "Round(CR." & Cual & " ,2) AS Dist " _
+                            & "Round(" & If(My.Settings.TA_UNIT = "KM", "1.609344*", "1*") & "CR." & Cual & " ,2) AS Dist " _
                             & "FROM ((VVSR_TAC INNER JOIN CR ON VVSR_TAC.OUTL_ID = CR.TO_OUTL_ID) " _
                             & "INNER JOIN PRODS ON VVSR_TAC.Ref_Prod = PRODS.Ref_Prod) " _
                             & "left join OUTL ON VVSR_TAC.OUTL_ID = OUTL.OUTL_ID " _
@@ -180,7 +180,7 @@ Public Class FRM_Trade_AREA_VV
                             & "OUTL.GAS_OCT2_SFP AS `PSA E`, " _
                             & "OUTL.Accessibility_Rating AS Acc, OUTL.Appearance_Rating AS Apa, " _
                             & " OUTL.Visibility_Rating AS Vis, OUTL.LotFront AS Frente, OUTL.LotDepth AS Fondo, OUTL.FORECOURT_LAYOUT AS `Layout`, " _
-                            & " Round(" & (If(My.Settings.TA_UNIT = "Km", My.Settings.TA_Distance / 1.609344, My.Settings.TA_Distance)) & "*CR." & Cual & " ,2) AS Dist " _
+                            & " Round(" & If(My.Settings.TA_UNIT = "KM", "1.609344", "1") & "*CR." & Cual & " ,2) AS Dist " _
                             & " FROM ((VVSR_TAC INNER JOIN CR ON VVSR_TAC.OUTL_ID = CR.TO_OUTL_ID) " _
                             & "INNER JOIN PRODS ON VVSR_TAC.Ref_Prod = PRODS.Ref_Prod) " _
                             & "left join OUTL ON VVSR_TAC.OUTL_ID = OUTL.OUTL_ID " _
@@ -191,7 +191,7 @@ Public Class FRM_Trade_AREA_VV
 
             SQLStrg(1, 3) = "SELECT 1 as `Row`, VVSR_TAC.OUTL_ID as `EDS ID`, VVSR_TAC.BR_Name AS `Brand`, VVSR_TAC.OUTL_NAME AS Name, " _
                             & "PRODS.Abreviacion AS Prod,  VVSR_TAC.CALC_VOL AS `Vol Actual`, VVSR_TAC.Fac_SCR AS `Var Fac`, " _
-                            & " Round(" & (If(My.Settings.TA_UNIT = "Km", My.Settings.TA_Distance / 1.609344, My.Settings.TA_Distance)) & "* CR." & Cual & " ,2) AS Dist " _
+                            & " Round(" & If(My.Settings.TA_UNIT = "KM", "1.609344", "1") & "* CR." & Cual & " ,2) AS Dist " _
                             & " FROM ((VVSR_TAC INNER JOIN CR ON VVSR_TAC.OUTL_ID = CR.TO_OUTL_ID) " _
                             & "INNER JOIN PRODS ON VVSR_TAC.Ref_Prod = PRODS.Ref_Prod) " _
                             & "left join OUTL ON VVSR_TAC.OUTL_ID = OUTL.OUTL_ID " _
@@ -206,7 +206,7 @@ Public Class FRM_Trade_AREA_VV
                             & "OUTL.CNG_CANOPY_SFP AS `PSA CT`, CNG_NO_CANOPY_SFP AS `PSA ST`,  " _
                             & "OUTL.GNV_Accesibilidad AS Acc, OUTL.Appearance_Rating AS Apa, " _
                             & " OUTL.Visibility_Rating AS Vis, OUTL.LotFront AS Frente, OUTL.LotDepth AS Fondo, OUTL.Disposicion_Islas_GNV AS `Layout`, " _
-                            & " Round(" & (If(My.Settings.TA_UNIT = "Km", My.Settings.TA_Distance / 1.609344, My.Settings.TA_Distance)) & "*CR." & Cual & " ,2) AS Dist " _
+                            & " Round(" & If(My.Settings.TA_UNIT = "KM", "1.609344", "1") & "*CR." & Cual & " ,2) AS Dist " _
                             & " FROM ((VVSR_TAC INNER JOIN CR ON VVSR_TAC.OUTL_ID = CR.TO_OUTL_ID) " _
                             & "INNER JOIN PRODS ON VVSR_TAC.Ref_Prod = PRODS.Ref_Prod) " _
                             & "left join OUTL ON VVSR_TAC.OUTL_ID = OUTL.OUTL_ID " _
@@ -233,7 +233,7 @@ Public Class FRM_Trade_AREA_VV
             & " LK_BSec." & Language & " AS `Separ S`, " _
             & " LK_2Prim." & Language & " as `2 Princ`, " _
             & " LK_3ST." & Language & " As `3era Cll`," _
-            & " Round(CR." & Cual & " ,2) AS Dist " _
+            & " Round(" & If(My.Settings.TA_UNIT = "KM", "1.609344*", "1*") & "CR." & Cual & " ,2) AS Dist " _
             & " FROM ((VVSR_TAC INNER JOIN CR ON VVSR_TAC.OUTL_ID = CR.TO_OUTL_ID) " _
             & "INNER JOIN PRODS ON VVSR_TAC.Ref_Prod = PRODS.Ref_Prod) " _
             & "left join OUTL ON VVSR_TAC.OUTL_ID = OUTL.OUTL_ID" _
@@ -252,7 +252,7 @@ Public Class FRM_Trade_AREA_VV
                             & "OUTL.GAS_ATTD_GRD2_PRICE AS Super, OUTL.GAS_ATTD_GRD3_PRICE AS Extra, if(isnull(OUTL.GAS_Self_GRD1_PRICE),0,OUTL.GAS_Self_GRD1_PRICE) AS `Corr AS`, " _
                             & " if(isnull(OUTL.GAS_Self_GRD2_PRICE),0,OUTL.GAS_Self_GRD2_PRICE) AS `Super AS`, " _
                             & " if(isnull(OUTL.GAS_Self_GRD3_PRICE),0,OUTL.GAS_Self_GRD3_PRICE) AS `Extra AS`, " _
-                            & " Round(CR." & Cual & " ,2) AS Dist " _
+                            & " Round(" & If(My.Settings.TA_UNIT = "KM", "1.609344*", "1*") & "CR." & Cual & " ,2) AS Dist " _
                             & " FROM ((VVSR_TAC INNER JOIN CR ON VVSR_TAC.OUTL_ID = CR.TO_OUTL_ID) " _
                             & "INNER JOIN PRODS ON VVSR_TAC.Ref_Prod = PRODS.Ref_Prod) " _
                             & "left join OUTL ON VVSR_TAC.OUTL_ID = OUTL.OUTL_ID " _
@@ -265,7 +265,7 @@ Public Class FRM_Trade_AREA_VV
             "SELECT 1 as `Row`, VVSR_TAC.OUTL_ID as `STORE ID`, VVSR_TAC.BR_Name AS `Brand`, VVSR_TAC.OUTL_NAME AS Name, PRODS.Abreviacion AS Prod,  " _
             & "VVSR_TAC.CALC_VOL AS `Vol Actual`, VVSR_TAC.Price_SCR AS `Var Price`, " _
             & " OUTL.DSL_ATTD_GRD1_PRICE AS Diesel, OUTL.DSL_SELF_GRD1_PRICE AS `Diesel AS`, " _
-            & " Round(CR." & Cual & " ,2) AS Dist " _
+            & " Round(" & If(My.Settings.TA_UNIT = "KM", "1.609344*", "1*") & "CR." & Cual & " ,2) AS Dist " _
             & " FROM ((VVSR_TAC INNER JOIN CR ON VVSR_TAC.OUTL_ID = CR.TO_OUTL_ID) " _
             & "INNER JOIN PRODS ON VVSR_TAC.Ref_Prod = PRODS.Ref_Prod) " _
             & "left join OUTL ON VVSR_TAC.OUTL_ID = OUTL.OUTL_ID " _
@@ -280,7 +280,7 @@ Public Class FRM_Trade_AREA_VV
   & " VVSR_TAC.CALC_VOL AS `Vol Actual`, VVSR_TAC.Price_SCR AS `Var Price`, OUTL.GAS_ATTD_GRD1_PRICE AS Corriente, OUTL.GAS_ATTD_GRD2_PRICE AS Super, " _
   & " OUTL.GAS_Self_GRD1_PRICE AS `Corr AS`, OUTL.GAS_Self_GRD3_PRICE AS `Super AS`, " _
  & " OUTL.DSL_ATTD_GRD1_PRICE AS ACPM, OUTL.DSL_SELF_GRD1_PRICE AS `ACPM AS`, OUTL.CNG_PRICE AS GNV,  " _
-  & "Round(CR." & Cual & " ,2) AS Dist " _
+  & "Round(" & If(My.Settings.TA_UNIT = "KM", "1.609344*", "1*") & "CR." & Cual & " ,2) AS Dist " _
    & " FROM ((VVSR_TAC INNER JOIN CR ON VVSR_TAC.OUTL_ID = CR.TO_OUTL_ID) " _
   & "INNER JOIN PRODS ON VVSR_TAC.Ref_Prod = PRODS.Ref_Prod) " _
   & "left join OUTL ON VVSR_TAC.OUTL_ID = OUTL.OUTL_ID " _
@@ -293,7 +293,7 @@ Public Class FRM_Trade_AREA_VV
             "SELECT 1 as `Row`, VVSR_TAC.OUTL_ID as `STORE ID`, VVSR_TAC.BR_Name AS `Brand`, VVSR_TAC.OUTL_NAME AS Name, PRODS.Abreviacion AS Prod, " _
   & " VVSR_TAC.CALC_VOL AS `Vol Actual`, VVSR_TAC.Price_SCR AS `Var Price`, " _
   & " OUTL.CNG_PRICE AS GNV,  " _
-  & "Round(CR." & Cual & " ,2) AS Dist " _
+  & "Round(" & If(My.Settings.TA_UNIT = "KM", "1.609344*", "1*") & "CR." & Cual & " ,2) AS Dist " _
    & " FROM ((VVSR_TAC INNER JOIN CR ON VVSR_TAC.OUTL_ID = CR.TO_OUTL_ID) " _
   & "INNER JOIN PRODS ON VVSR_TAC.Ref_Prod = PRODS.Ref_Prod) " _
   & "left join OUTL ON VVSR_TAC.OUTL_ID = OUTL.OUTL_ID " _

@@ -160,4 +160,28 @@ Public Class OutletReviewTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub Trade_area_reports_give_the_distance_in_the_general_reports_unit()
+        TestDb.Reset()
+        Using main As New frmDORVANEXMain
+            main.Show()
+            Application.DoEvents()
+            main.TS_CBO_EDS.ComboBox.SelectedValue = "103"
+            main.TSB_TradeArea.PerformClick()
+            Application.DoEvents()
+            Using frm = Application.OpenForms.OfType(Of FRM_Trade_AREA_VV).Single(), answers As New DialogAnswerer()
+                Dim dist = Function() CDbl(frm.DataGridView1.Rows.Cast(Of DataGridViewRow).Single(Function(r) "101".Equals($"{r.Cells(1).Value}")).Cells("Dist").Value)
+                Assert.Equal(2.34, dist()) ' km, as TA_UNIT says: 1.451 miles
+                For Each product In {0, 1} ' gasoline, diesel
+                    frm.Product.SelectedIndex = product
+                    For Each report In {1, 2, 3} ' Facility, Location, Price
+                        frm.Entornos.SelectedIndex = report
+                        Assert.Equal($"{product} {report} 2.34", $"{product} {report} {dist()}")
+                    Next
+                Next
+                Assert.Empty(answers.Seen)
+            End Using
+        End Using
+    End Sub
+
 End Class
