@@ -136,6 +136,8 @@ Public Class Frm_Overlay_Control
 
     Private Sub DataGridView1_CellContentClick(sender As System.Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellContentClick
         Dim dgv As DataGridView = CType(sender, DataGridView)
+        ' Mono ticks the Visible box without raising CurrentCellDirtyStateChanged: the tick is committed here.
+        If e.ColumnIndex = 2 Then dgv.EndEdit()
 
         ' If the column is not a DataGridViewButtonColumn, or the header is clicked, then do nothing.
         If Not TypeOf dgv.Columns(e.ColumnIndex) Is DataGridViewButtonColumn OrElse e.RowIndex < 0 Then

@@ -96,4 +96,35 @@ Public Class StreetViewAndLayersTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub Layers_follow_the_visible_tick_at_once()
+        TestDb.Reset()
+        Using main As New frmDORVANEXMain
+            main.Show()
+            Application.DoEvents()
+            main.TSB_Layers.PerformClick()
+            Application.DoEvents()
+            Using layers = Application.OpenForms.OfType(Of Frm_Overlay_Control)().Single()
+                Dim grid = layers.DataGridView1
+                ' A click on the layer's Visible box: the mouse goes down, clicks and goes up in the middle of it.
+                Dim tick = Sub(layer As String)
+                               Dim box = grid.GetCellDisplayRectangle(2, grid.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells(0).Value) = layer).Index, False)
+                               Dim at = New MouseEventArgs(MouseButtons.Left, 1, box.X + box.Width \ 2, box.Y + box.Height \ 2, 0)
+                               For Each m In {"OnMouseDown", "OnMouseClick", "OnMouseUp"}
+                                   GetType(Control).GetMethod(m, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, {at})
+                               Next
+                           End Sub
+                Dim redrawn = 0
+                AddHandler main.GMapControl1.Invalidated, Sub() redrawn += 1
+                tick("markers") ' unticked
+                Assert.False(main.GMapControl1.Overlays.First(Function(o) o.Id = "markers").IsVisibile)
+                Assert.NotEqual(0, redrawn)
+                tick("traffic") ' shown ticked with nothing loaded: unticked, then ticked again
+                tick("traffic")
+                Assert.Equal(6, Traffic_Overlay.Markers.Count)
+                Assert.True(Traffic_Overlay.IsVisibile)
+            End Using
+        End Using
+    End Sub
+
 End Class
