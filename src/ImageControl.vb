@@ -2,7 +2,8 @@
 ''' A picture viewer that zooms and pans (Streetview_Image shows the Street View picture in it). The picture is drawn at
 ''' ZoomFactor times its size with Origin (in drawn pixels) at the top-left corner, or stretched to the control when
 ''' StretchImageToFit. With PanMode, dragging with PanButton moves it; with ZoomOnMouseWheel, the wheel zooms;
-''' ScrollbarsVisible shows scroll bars over the drawn size. initialimage shows while Image is Nothing.
+''' ScrollbarsVisible shows scroll bars over the drawn size. initialimage shows while Image is Nothing. Not double-buffered:
+''' under Mono a double-buffered control does not get a 24-bit picture (a JPEG, as the Street View server sends) onto the screen.
 ''' </summary>
 Public Class ImageControl
     Inherits UserControl
@@ -12,10 +13,6 @@ Public Class ImageControl
     Private _stretch As Boolean
     Private _origin As Point
     Private dragFrom As Point?
-
-    Public Sub New()
-        DoubleBuffered = True
-    End Sub
 
     Public Property PanButton As MouseButtons = MouseButtons.Left
     Public Property PanMode As Boolean = True

@@ -53,6 +53,30 @@ Public Class StreetViewAndLayersTests
     End Sub
 
     <Fact>
+    Public Sub Street_view_draws_each_picture_on_the_screen_as_it_comes()
+        TestDb.Reset()
+        Dim url = DRANENIX.My.Settings.StreetView_URL
+        Try
+            Using server As New StreetViewServer(), main As New frmDORVANEXMain, sv = OpenStreetView(main, server)
+                ' What the screen shows at the picture's top-left corner, once the pending paints are done.
+                Dim onScreen = Function()
+                                   Application.DoEvents()
+                                   sv.ImageControl2.Update()
+                                   Using shot As New Bitmap(10, 10), g = Graphics.FromImage(shot)
+                                       g.CopyFromScreen(sv.ImageControl2.PointToScreen(Point.Empty), Point.Empty, shot.Size)
+                                       Return shot.GetPixel(5, 5)
+                                   End Using
+                               End Function
+                AssertNear(StreetViewServer.Background(151.78), onScreen())
+                sv.RotateRight.PerformClick()
+                AssertNear(StreetViewServer.Background(110), onScreen())
+            End Using
+        Finally
+            DRANENIX.My.Settings.StreetView_URL = url
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub Street_view_without_an_upload_path_asks_for_it_and_loads_nothing()
         TestDb.Reset()
         BD.QueryUpdate("Update SETTINGS Set PHOTOS_UPLOAD_PATH=''")
