@@ -245,6 +245,8 @@ Partial Public Class frm1P_SinGNV_PR
 
             With PrintDocument1
                 .PrinterSettings.PrintToFile = True
+                ' Asks for the file, as Windows does; Mono's default controller does not, and ends the program.
+                .PrintController = New PrintControllerWithStatusDialog(New StandardPrintController)
                 .DefaultPageSettings.PrinterResolution = .PrinterSettings.PrinterResolutions.Item(.PrinterSettings.PrinterResolutions.Count - 1)
                 .Print()
             End With

@@ -9,7 +9,8 @@ Public Class DialogAnswerer
     Private ReadOnly _answers As Queue(Of String)
     Public ReadOnly Seen As New List(Of String)
 
-    ''' <param name="answers">Button texts ("Yes", "No", "OK", "Cancel"), or "text:..." to type into the dialog first.</param>
+    ''' <param name="answers">Button texts ("Yes", "No", "OK", "Cancel", "Save"), or "text:..." to type into the dialog first (its
+    ''' text box, or a file dialog's name box).</param>
     Public Sub New(ParamArray answers() As String)
         _answers = New Queue(Of String)(answers)
         _timer.Start()
@@ -23,7 +24,7 @@ Public Class DialogAnswerer
             Seen.Add(String.Join(" | ", all.OfType(Of Label).Select(Function(l) l.Text).Concat({f.Text, CStr(boxText)})))
             Dim choice = If(_answers.Count > 0, _answers.Dequeue(), "OK")
             If choice.StartsWith("text:") Then
-                Dim box = all.OfType(Of TextBox).FirstOrDefault()
+                Dim box = If(CType(all.OfType(Of TextBox).FirstOrDefault(), Control), all.OfType(Of ComboBox).FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown))
                 If box IsNot Nothing Then box.Text = choice.Substring(5)
                 choice = If(_answers.Count > 0 AndAlso Not _answers.Peek().StartsWith("text:"), _answers.Dequeue(), "OK")
             End If

@@ -74,6 +74,20 @@ Public Class OutletFormTests
     End Sub
 
     <Fact>
+    Public Sub Print_prints_the_sheet_to_the_file_it_asks_for()
+        TestDb.Reset()
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "sheet104.ps")
+        IO.File.Delete(file)
+        Using main As New frmDORVANEXMain, sheet = OpenSheet(main, 104), answers As New DialogAnswerer("OK", "text:" & file, "Save")
+            Dim pages = 0
+            AddHandler sheet.PrintDocument1.PrintPage, Sub() pages += 1
+            sheet.PrintToolStripMenuItem.PerformClick()
+            Assert.Equal(1, pages)
+            Assert.StartsWith("%!PS", IO.File.ReadAllText(file))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Blank_form_prints_one_empty_page()
         TestDb.Reset()
         Using main As New frmDORVANEXMain, sheet = OpenSheet(main, 104), answers As New DialogAnswerer()
