@@ -88,6 +88,19 @@ Public Class OutletFormTests
     End Sub
 
     <Fact>
+    Public Sub Print_all_empty_prints_an_empty_sheet_without_an_error()
+        TestDb.Reset()
+        Using main As New frmDORVANEXMain, sheet = OpenSheet(main, 104), answers As New DialogAnswerer()
+            Dim pages = 0
+            AddHandler sheet.PrintDocument1.PrintPage, Sub() pages += 1
+            sheet.PrintAllEmptyToolStripMenuItem.PerformClick()
+            Assert.Equal(1, pages)
+            Assert.Equal("", sheet.TextBox19.Text)
+            Assert.Equal({"DRANENIX | Printed..."}, answers.Seen.Skip(1)) ' after the print dialog, no error
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Blank_form_prints_one_empty_page()
         TestDb.Reset()
         Using main As New frmDORVANEXMain, sheet = OpenSheet(main, 104), answers As New DialogAnswerer()
