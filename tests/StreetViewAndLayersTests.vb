@@ -140,13 +140,20 @@ Public Class StreetViewAndLayersTests
                            End Sub
                 Dim redrawn = 0
                 AddHandler main.GMapControl1.Invalidated, Sub() redrawn += 1
-                tick("markers") ' unticked
-                Assert.False(main.GMapControl1.Overlays.First(Function(o) o.Id = "markers").IsVisibile)
-                Assert.NotEqual(0, redrawn)
-                tick("traffic") ' shown ticked with nothing loaded: unticked, then ticked again
-                tick("traffic")
-                Assert.Equal(6, Traffic_Overlay.Markers.Count)
-                Assert.True(Traffic_Overlay.IsVisibile)
+                Try
+                    tick("markers") ' unticked
+                    Assert.False(Outlet_Overlay.IsVisibile)
+                    Assert.NotEqual(0, redrawn)
+                    tick("markers")
+                    Assert.True(Outlet_Overlay.IsVisibile)
+                    tick("traffic") ' shown ticked with nothing loaded: unticked, then ticked again
+                    tick("traffic")
+                    Assert.Equal(6, Traffic_Overlay.Markers.Count)
+                    Assert.True(Traffic_Overlay.IsVisibile)
+                Finally
+                    Outlet_Overlay.IsVisibile = True ' the overlays outlive the test
+                    Traffic_Overlay.Markers.Clear()
+                End Try
             End Using
         End Using
     End Sub
