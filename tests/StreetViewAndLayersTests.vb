@@ -53,6 +53,30 @@ Public Class StreetViewAndLayersTests
     End Sub
 
     <Fact>
+    Public Sub Street_view_draws_each_picture_on_the_screen_as_it_comes()
+        TestDb.Reset()
+        Dim url = DRANENIX.My.Settings.StreetView_URL
+        Try
+            Using server As New StreetViewServer(), main As New frmDORVANEXMain, sv = OpenStreetView(main, server)
+                ' What the screen shows at the picture's top-left corner, once the pending paints are done.
+                Dim onScreen = Function()
+                                   Application.DoEvents()
+                                   sv.ImageControl2.Update()
+                                   Using shot As New Bitmap(10, 10), g = Graphics.FromImage(shot)
+                                       g.CopyFromScreen(sv.ImageControl2.PointToScreen(Point.Empty), Point.Empty, shot.Size)
+                                       Return shot.GetPixel(5, 5)
+                                   End Using
+                               End Function
+                AssertNear(StreetViewServer.Background(151.78), onScreen())
+                sv.RotateRight.PerformClick()
+                AssertNear(StreetViewServer.Background(110), onScreen())
+            End Using
+        Finally
+            DRANENIX.My.Settings.StreetView_URL = url
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub Street_view_without_an_upload_path_asks_for_it_and_loads_nothing()
         TestDb.Reset()
         BD.QueryUpdate("Update SETTINGS Set PHOTOS_UPLOAD_PATH=''")
@@ -92,6 +116,44 @@ Public Class StreetViewAndLayersTests
                 GetType(DataGridView).GetMethod("OnCellContentClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, {New DataGridViewCellEventArgs(3, 1)})
                 Assert.Empty(Traffic_Overlay.Markers)
                 Assert.Equal("traffic 0", $"{grid.Rows(1).Cells(0).Value} {grid.Rows(1).Cells(4).Value}")
+            End Using
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Layers_follow_the_visible_tick_at_once()
+        TestDb.Reset()
+        Using main As New frmDORVANEXMain
+            main.Show()
+            Application.DoEvents()
+            main.TSB_Layers.PerformClick()
+            Application.DoEvents()
+            Using layers = Application.OpenForms.OfType(Of Frm_Overlay_Control)().Single()
+                Dim grid = layers.DataGridView1
+                ' A click on the layer's Visible box: the mouse goes down, clicks and goes up in the middle of it.
+                Dim tick = Sub(layer As String)
+                               Dim box = grid.GetCellDisplayRectangle(2, grid.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells(0).Value) = layer).Index, False)
+                               Dim at = New MouseEventArgs(MouseButtons.Left, 1, box.X + box.Width \ 2, box.Y + box.Height \ 2, 0)
+                               For Each m In {"OnMouseDown", "OnMouseClick", "OnMouseUp"}
+                                   GetType(Control).GetMethod(m, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, {at})
+                               Next
+                           End Sub
+                Dim redrawn = 0
+                AddHandler main.GMapControl1.Invalidated, Sub() redrawn += 1
+                Try
+                    tick("markers") ' unticked
+                    Assert.False(Outlet_Overlay.IsVisibile)
+                    Assert.NotEqual(0, redrawn)
+                    tick("markers")
+                    Assert.True(Outlet_Overlay.IsVisibile)
+                    tick("traffic") ' shown ticked with nothing loaded: unticked, then ticked again
+                    tick("traffic")
+                    Assert.Equal(6, Traffic_Overlay.Markers.Count)
+                    Assert.True(Traffic_Overlay.IsVisibile)
+                Finally
+                    Outlet_Overlay.IsVisibile = True ' the overlays outlive the test
+                    Traffic_Overlay.Markers.Clear()
+                End Try
             End Using
         End Using
     End Sub
