@@ -94,7 +94,7 @@ Public Class StreetViewAndLayersTests
     End Sub
 
     <Fact>
-    Public Sub Layers_lists_the_overlays_loads_traffic_when_ticked_and_clears_a_layer()
+    Public Sub Layers_lists_the_overlays_follows_the_visible_tick_at_once_and_clears_a_layer()
         TestDb.Reset()
         Using main As New frmDORVANEXMain
             main.Show()
@@ -106,30 +106,6 @@ Public Class StreetViewAndLayersTests
                 Assert.Superset(New HashSet(Of String)({"markers 12", "traffic 0", "demographics 0", "tmp_Layer 0", "objectsSquare 12"}),
                                 New HashSet(Of String)(grid.Rows.Cast(Of DataGridViewRow)().Select(Function(r) $"{r.Cells(0).Value} {r.Cells(4).Value}")))
 
-                grid.Rows(1).Cells(2).Value = False
-                grid.Rows(1).Cells(2).Value = True      ' traffic ticked
-                Assert.Equal(6, Traffic_Overlay.Markers.Count)
-                Assert.Same(main.GMapControl1, Traffic_Overlay.Control)
-                Assert.True(Traffic_Overlay.IsVisibile)
-
-                ' The Clear button of the traffic row.
-                GetType(DataGridView).GetMethod("OnCellContentClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, {New DataGridViewCellEventArgs(3, 1)})
-                Assert.Empty(Traffic_Overlay.Markers)
-                Assert.Equal("traffic 0", $"{grid.Rows(1).Cells(0).Value} {grid.Rows(1).Cells(4).Value}")
-            End Using
-        End Using
-    End Sub
-
-    <Fact>
-    Public Sub Layers_follow_the_visible_tick_at_once()
-        TestDb.Reset()
-        Using main As New frmDORVANEXMain
-            main.Show()
-            Application.DoEvents()
-            main.TSB_Layers.PerformClick()
-            Application.DoEvents()
-            Using layers = Application.OpenForms.OfType(Of Frm_Overlay_Control)().Single()
-                Dim grid = layers.DataGridView1
                 ' A click on the layer's Visible box: the mouse goes down, clicks and goes up in the middle of it.
                 Dim tick = Sub(layer As String)
                                Dim box = grid.GetCellDisplayRectangle(2, grid.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells(0).Value) = layer).Index, False)
@@ -149,7 +125,13 @@ Public Class StreetViewAndLayersTests
                     tick("traffic") ' shown ticked with nothing loaded: unticked, then ticked again
                     tick("traffic")
                     Assert.Equal(6, Traffic_Overlay.Markers.Count)
+                    Assert.Same(main.GMapControl1, Traffic_Overlay.Control)
                     Assert.True(Traffic_Overlay.IsVisibile)
+
+                    ' The Clear button of the traffic row.
+                    GetType(DataGridView).GetMethod("OnCellContentClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, {New DataGridViewCellEventArgs(3, 1)})
+                    Assert.Empty(Traffic_Overlay.Markers)
+                    Assert.Equal("traffic 0", $"{grid.Rows(1).Cells(0).Value} {grid.Rows(1).Cells(4).Value}")
                 Finally
                     Outlet_Overlay.IsVisibile = True ' the overlays outlive the test
                     Traffic_Overlay.Markers.Clear()
