@@ -231,8 +231,10 @@ Partial Public Class frm1P_SinGNV_PR
     Private Sub PrintPreviewToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrintPreviewToolStripMenuItem.Click
         Try
             dtPrintAll = New DataTable
-
+            ' Mono's preview leaves its own controller on the document; the later prints get the printer's back, as on Windows.
+            Dim controller = PrintDocument1.PrintController
             PrintPreviewDialog1.ShowDialog()
+            PrintDocument1.PrintController = controller
 
         Catch ex As Exception
             MessageBox.Show(ex.Message)

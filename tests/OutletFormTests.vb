@@ -88,17 +88,28 @@ Public Class OutletFormTests
     End Sub
 
     <Fact>
-    Public Sub Print_all_empty_prints_an_empty_sheet_without_an_error()
+    Public Sub Print_all_empty_after_a_preview_sends_one_empty_sheet_to_the_printer()
         TestDb.Reset()
         Using main As New frmDORVANEXMain, sheet = OpenSheet(main, 104), answers As New DialogAnswerer()
-            Dim pages = 0
+            sheet.PrintPreviewToolStripMenuItem.PerformClick()
+            Dim pages = 0, jobs = QueuedJobs()
             AddHandler sheet.PrintDocument1.PrintPage, Sub() pages += 1
             sheet.PrintAllEmptyToolStripMenuItem.PerformClick()
             Assert.Equal(1, pages)
+            Assert.Equal(jobs + 1, QueuedJobs())
             Assert.Equal("", sheet.TextBox19.Text)
-            Assert.Equal({"DRANENIX | Printed..."}, answers.Seen.Skip(1)) ' after the print dialog, no error
+            Assert.Equal({"DRANENIX | Printed..."}, answers.Seen.Skip(2)) ' after the preview and the print dialog, no error
         End Using
     End Sub
+
+    ''' <summary>The jobs CUPS holds or has held for the default queue.</summary>
+    Private Shared Function QueuedJobs() As Integer
+        Using lpstat = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("lpstat", "-W all -o") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+            Dim lines = lpstat.StandardOutput.ReadToEnd().Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).Length
+            lpstat.WaitForExit()
+            Return lines
+        End Using
+    End Function
 
     <Fact>
     Public Sub Blank_form_prints_one_empty_page()
