@@ -102,7 +102,7 @@ Public Class OutletFormTests
         End Using
     End Sub
 
-    ''' <summary>The jobs CUPS holds or has held for the default queue.</summary>
+    ''' <summary>The jobs CUPS holds or has held, on every queue.</summary>
     Private Shared Function QueuedJobs() As Integer
         Using lpstat = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("lpstat", "-W all -o") With {.UseShellExecute = False, .RedirectStandardOutput = True})
             Dim lines = lpstat.StandardOutput.ReadToEnd().Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).Length
