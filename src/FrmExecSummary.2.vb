@@ -10,9 +10,9 @@ Partial Public Class FrmExecSummary
     Inherits Syncfusion.Windows.Forms.MetroForm
 
     Private Sub Summary_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        ' Runs on every load: the table is created only if absent, but the insert always adds one
-        ' row per distinct non-empty BR_NAME in VVSR, each coloured '#FF0000'.
-        BD.QueryInsert("CREATE TABLE IF NOT EXISTS BRAND_COLORS (`ID` INT(11) NOT NULL AUTO_INCREMENT,`BR_NAME` VARCHAR(250) NULL DEFAULT NULL, `COLOR` VARCHAR(50) NULL DEFAULT ''," & vbTab & "PRIMARY KEY (`ID`)); Insert Into BRAND_COLORS (BR_NAME, COLOR) select DISTINCT BR_NAME,'#FF0000' as Color FROM VVSR WHERE BR_NAME <> '';")
+        ' Runs on every load: the table is created only if absent, and the insert adds one row
+        ' per distinct non-empty BR_NAME in VVSR not yet in BRAND_COLORS, each coloured '#FF0000'.
+        BD.QueryInsert("CREATE TABLE IF NOT EXISTS BRAND_COLORS (`ID` INT(11) NOT NULL AUTO_INCREMENT,`BR_NAME` VARCHAR(250) NULL DEFAULT NULL, `COLOR` VARCHAR(50) NULL DEFAULT ''," & vbTab & "PRIMARY KEY (`ID`)); Insert Into BRAND_COLORS (BR_NAME, COLOR) select DISTINCT V.BR_NAME,'#FF0000' as Color FROM VVSR V WHERE V.BR_NAME <> '' AND NOT EXISTS (SELECT 1 FROM BRAND_COLORS BC WHERE BC.BR_NAME = V.BR_NAME);")
         If ApplicationEmpresaUser = "DORVANEX" Then
             TS_btn_PPT.Visible = True
         End If

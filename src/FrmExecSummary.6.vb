@@ -6,8 +6,8 @@ Partial Public Class FrmExecSummary
     ''' <summary>The brands' colours, read from BRAND_COLORS at the first chart (after Summary_Load has filled it).</summary>
     Private _brandColors As Dictionary(Of String, Color)
 
-    ''' <summary>A brand's colour: the COLOR (#RRGGBB) of its first BRAND_COLORS row (Summary_Load appends a red row
-    ''' per brand on every load, so the first row is the one set by hand); grey for no brand or no colour.</summary>
+    ''' <summary>A brand's colour: the COLOR (#RRGGBB) of its first BRAND_COLORS row (Summary_Load adds a red row
+    ''' for each brand that has none); grey for no brand or no colour.</summary>
     Private Function Brand_Color(ByVal brand As Object) As Color
         If _brandColors Is Nothing Then
             _brandColors = New Dictionary(Of String, Color)
