@@ -35,6 +35,7 @@ Partial Public Class FrmExecSummary
         Dim Item0 As New GraphPane
 
         Item0.CurveList.Clear()
+        DisposeLogos(pane)
         pane.GraphObjList.Clear()
         Dim tempTable As New DataTable
         Dim tempRow As DataRow
@@ -44,6 +45,7 @@ Partial Public Class FrmExecSummary
             tempTable = BD.queryDataTable(Sql_Strg)
         Catch ex As Exception
             MsgBox("Error In query " & Var_Name(TS_CBO_VARIABLE.SelectedIndex))
+            Exit Sub
         End Try
 
         ' With zero rows these become zero-length arrays (upper bound -1), so the chart is drawn
@@ -229,11 +231,20 @@ Partial Public Class FrmExecSummary
 
             Return curve.Label.Text
 
+        ElseIf curve IsNot Nothing Then
+            Return curve.Points(iPt).Y.ToString()
         Else
-            Return True
+            Return String.Empty
         End If
 
     End Function
+
+    Private Sub DisposeLogos(ByVal pane As MasterPane)
+        For Each obj As GraphObj In pane.GraphObjList
+            Dim imgObj As ImageObj = TryCast(obj, ImageObj)
+            If imgObj IsNot Nothing AndAlso imgObj.Image IsNot Nothing Then imgObj.Image.Dispose()
+        Next
+    End Sub
 
 
     Private Sub Form1_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
@@ -296,6 +307,7 @@ Partial Public Class FrmExecSummary
         Dim pane As MasterPane
         pane = zgc.MasterPane
         pane.PaneList.Clear()
+        DisposeLogos(pane)
         pane.GraphObjList.Clear()
         pane.Title.IsVisible = False
 

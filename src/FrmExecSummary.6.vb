@@ -90,6 +90,7 @@ Partial Public Class FrmExecSummary
     ''' <summary>Empties the chart and gives it its title (upper case).</summary>
     Private Function New_Chart(ByVal zgc As ZedGraphControl, ByVal title As String) As MasterPane
         zgc.MasterPane.PaneList.Clear()
+        DisposeLogos(zgc.MasterPane)
         zgc.MasterPane.GraphObjList.Clear()
         zgc.MasterPane.Title.IsVisible = True
         zgc.MasterPane.Title.Text = title.ToUpper
