@@ -449,7 +449,7 @@ Partial Public Class FrmExecSummary
             Dim myPie8 As PieItem = mypane.AddPieSlice(pie_val(8), Brand_Color(Pie_Title(8)), Brand_Color(Pie_Title(8)), 10, Displacement(8), Pie_Title(8) & " - " & Format(pie_val(8), "###,###"))
             Dim myPie9 As PieItem = mypane.AddPieSlice(pie_val(9), Brand_Color(Pie_Title(9)), Brand_Color(Pie_Title(9)), 10, Displacement(9), Pie_Title(9) & " - " & Format(pie_val(9), "###,###"))
             Dim myPie10 As PieItem = mypane.AddPieSlice(pie_val(10), Brand_Color(Pie_Title(10)), Brand_Color(Pie_Title(10)), 30, Displacement(10), Pie_Title(10) & " - " & Format(pie_val(10), "###,###"))
-            Dim myPie11 As PieItem = mypane.AddPieSlice(pie_val(11), Brand_Color(Pie_Title(11)), Brand_Color(Pie_Title(0)), 30, Displacement(11), Pie_Title(11) & " - " & Format(pie_val(11), "###,###"))
+            Dim myPie11 As PieItem = mypane.AddPieSlice(pie_val(11), Brand_Color(Pie_Title(11)), Brand_Color(Pie_Title(11)), 30, Displacement(11), Pie_Title(11) & " - " & Format(pie_val(11), "###,###"))
             myPie.LabelType = PieLabelType.Name_Percent
             myPie1.LabelType = PieLabelType.Name_Percent
             myPie2.LabelType = PieLabelType.Name_Percent
