@@ -153,7 +153,7 @@ Partial Public Module LatinAmerica
                 DSL_self_sfp = 10
         End Select
         DSL_SFP_Temp = DSL_SELF_NO_CANOPY_SFP
-        SFP_Remaining = CInt(10 - DSL_SFP)
+        SFP_Remaining = CInt(10 - DSL_self_sfp)
         If SFP_Remaining = 0 Then
             DSL_SFP_Temp = 0
         Else
