@@ -16,12 +16,12 @@ Partial Public Module LatinAmerica
 
         Dim tmp
         Dim Score
-        ' Declared Integer, so the sum of weights is rounded. If it rounds to zero, the 200 /
-        ' vPriceScore_Max scaling below cannot give a usable value.
-        Dim vPriceScore_Max As Integer
-        ' Declared Integer, so each band's addition rounds the running total. For example, 40.6
-        ' then +30.7 gives 41, then 72.
-        Dim num_of_score As Integer
+        ' Declared Double, so the sum of weights keeps its fractional part for the 200 /
+        ' vPriceScore_Max scaling below.
+        Dim vPriceScore_Max As Double
+        ' Declared Double, so each band's addition keeps the running total exact. For example,
+        ' 40.6 then +30.7 gives 71.3.
+        Dim num_of_score As Double
 
         Dim vAttd_Grd1_DSL
         Dim vAttd_Grd2_DSL
@@ -112,8 +112,8 @@ Partial Public Module LatinAmerica
             Attd_Grd1_Upper = (vMKT_DSL_PRICE_ATTD_GRD1_AVG - vMKT_DSL_PRICE_ATTD_GRD1_AVG_MULTI_LO_PCT) * 0.62895
             Attd_Grd1_Base = 0
             ' Equals average * (1 - HI_PCT), so it is negative only when HI_PCT is above 1. For
-            ' example, 1.2 gives -20. The branch that divides by it is reached at parity, so it
-            ' must not be zero.
+            ' example, 1.2 gives -20. Parity is handled before the branch that divides by it, so
+            ' a zero value there is never divided by.
             Attd_Grd1_Lower = (vMKT_DSL_PRICE_ATTD_GRD1_AVG - vMKT_DSL_PRICE_ATTD_GRD1_AVG_MULTI_HI_PCT)
 
             Attd_Grd2_Upper = (vMKT_DSL_PRICE_ATTD_GRD2_AVG - vMKT_DSL_PRICE_ATTD_GRD2_AVG_MULTI_LO_PCT) * 0.62895
@@ -165,6 +165,8 @@ Partial Public Module LatinAmerica
                 ' about -0.033 * weight. The band then reduces the total.
                 If NoTileDiff < Attd_Grd1_Lower Then
                     x = 0
+                ElseIf NoTileDiff = 0 Then
+                    x = Math.Exp(ln2)
                 ElseIf NoTileDiff <= 0 Then
                     ' Maps NoTileDiff from Lower..0 onto log 0.5..log 3.2. Example: with Lower -20
                     ' and diff -10, tmp = 0.2355, so x is about 1.27.
@@ -214,6 +216,8 @@ Partial Public Module LatinAmerica
                 Dim NoTileDiff = vMKT_DSL_PRICE_ATTD_GRD2_AVG - vAttd_Grd2_DSL
                 If NoTileDiff < Attd_Grd2_Lower Then
                     x = 0
+                ElseIf NoTileDiff = 0 Then
+                    x = Math.Exp(ln2)
                 ElseIf NoTileDiff <= 0 Then
                     tmp = NoTileDiff * (ln3 - ln2) / Attd_Grd2_Lower + ln2
                     x = Math.Exp(tmp)
@@ -254,6 +258,8 @@ Partial Public Module LatinAmerica
 
                 If NoTileDiff < Self_Grd1_Lower Then
                     x = 0
+                ElseIf NoTileDiff = 0 Then
+                    x = Math.Exp(ln2)
                 ElseIf NoTileDiff <= 0 Then
                     tmp = NoTileDiff * (ln3 - ln2) / Self_Grd1_Lower + ln2
                     x = Math.Exp(tmp)
@@ -294,6 +300,8 @@ Partial Public Module LatinAmerica
 
                 If NoTileDiff < Self_Grd2_Lower Then
                     x = 0
+                ElseIf NoTileDiff = 0 Then
+                    x = Math.Exp(ln2)
                 ElseIf NoTileDiff <= 0 Then
                     tmp = NoTileDiff * (ln3 - ln2) / Self_Grd2_Lower + ln2
                     x = Math.Exp(tmp)
