@@ -254,7 +254,7 @@ Partial Public Module LatinAmerica
             tgrat1 = GAS_OCT1_SFP / tgrtot : tgrat2 = GAS_OCT2_SFP / tgrtot : tgrat3 = GAS_OCT3_SFP / tgrtot
         End If
 
-        Pos1_If3 = pos3 * tgrat1 : Pos2_If3 = pos3 * tgrat2 : Pos3_If3 = pos3 * tgrat3
+        Pos1_If3 = TempValue * tgrat1 : Pos2_If3 = TempValue * tgrat2 : Pos3_If3 = TempValue * tgrat3
         ' Each octane's share of the weighted frontage is multiplied by its product ratio and
         ' scaled by 0.01. For example, with pos3 = 70, all frontage on grade 1 and Gas_Grade1 =
         ' 100, this gives 70. Times 1.35 that is 94.5, which is under the 138.6 cap.

@@ -160,7 +160,7 @@ Partial Public Module LatinAmerica
     B22 = B20
     If B22 > 126 Then B22 = 126
 
-    B23 = B20
+    B23 = B22
     ' Scales the price-sign total by the market product ratio as a percentage. For example, 100
     ' with a ratio of 50 gives 0.01 * 100 * 50 * 1.35 = 67.5, capped at 138.6.
     B22 = 0.01 * (B23 * MKTPR)
