@@ -109,35 +109,35 @@ Partial Public Module LatinAmerica
         Dim a_SERV_RATIO_GAS_PUMPS_GRD3_SELF As Object = a_MKT_PRODUCT_RATIO_GAS_GRD3 * Self_Ratio * 0.02
 
 
-        ' a_col sums the weights of every grade the station prices, and each grade's score is
-        ' divided by it. A priced grade whose market average is 0 still adds to a_col but scores
-        ' nothing, which lowers the total.
+        ' a_col sums the weights of every grade the station prices that has a market average above
+        ' 0, and each grade's score is divided by it. A priced grade whose market average is 0
+        ' adds nothing to a_col and is not scored.
         Dim a_col As Object = 0
         Dim Suma_contribucion As Object = 0
 
         ' A price above 0 marks the grade as sold, and the same test opens the scoring block
         ' below.
-        If a_GAS_ATTD_GRD1_PRICE > 0 Then
+        If a_GAS_ATTD_GRD1_PRICE > 0 And a_MKT_GAS_PRICE_ATTD_GRD1_AVG > 0 Then
             a_col = a_col + a_SERV_RATIO_GAS_PUMPS_GRD1_ATTD
         End If
 
-        If a_GAS_ATTD_GRD2_PRICE > 0 Then
+        If a_GAS_ATTD_GRD2_PRICE > 0 And a_MKT_GAS_PRICE_ATTD_GRD2_AVG > 0 Then
             a_col = a_col + a_SERV_RATIO_GAS_PUMPS_GRD2_ATTD
         End If
 
-        If a_GAS_ATTD_GRD3_PRICE > 0 Then
+        If a_GAS_ATTD_GRD3_PRICE > 0 And a_MKT_GAS_PRICE_ATTD_GRD3_AVG > 0 Then
             a_col = a_col + a_SERV_RATIO_GAS_PUMPS_GRD3_ATTD
         End If
 
-        If a_GAS_SELF_GRD1_PRICE > 0 Then
+        If a_GAS_SELF_GRD1_PRICE > 0 And a_MKT_GAS_PRICE_SELF_GRD1_AVG > 0 Then
             a_col = a_col + a_SERV_RATIO_GAS_PUMPS_GRD1_SELF
         End If
 
-        If a_GAS_SELF_GRD2_PRICE > 0 Then
+        If a_GAS_SELF_GRD2_PRICE > 0 And a_MKT_GAS_PRICE_SELF_GRD2_AVG > 0 Then
             a_col = a_col + a_SERV_RATIO_GAS_PUMPS_GRD2_SELF
         End If
 
-        If a_GAS_SELF_GRD3_PRICE > 0 Then
+        If a_GAS_SELF_GRD3_PRICE > 0 And a_MKT_GAS_PRICE_SELF_GRD3_AVG > 0 Then
             a_col = a_col + a_SERV_RATIO_GAS_PUMPS_GRD3_SELF
         End If
 
