@@ -25,14 +25,14 @@ Partial Public Module LatinAmerica
 
         Dim a = (ProductRatio * ServiceRatio) * 0.02
 
-        Dim CNGPriceScoreTotalPoint = 0
-        Dim CNGPriceScore = 0
+        Dim CNGPriceScoreTotalPoint = 0.0
+        Dim CNGPriceScore = 0.0
 
         If CngPrice > 0 Then CNGPriceScoreTotalPoint += a
 
         If CngPrice > 0 And MktPriceAvg > 0 Then
-            Dim c = 0
-            Dim s_score = 0
+            Dim c = 0.0
+            Dim s_score = 0.0
             ' A positive msp means the site sells below the market average.
             Dim msp = MktPriceAvg - CngPrice
 
