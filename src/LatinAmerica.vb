@@ -196,7 +196,7 @@ Partial Public Module LatinAmerica
 
     ''' <summary>
     ''' Scores one outlet from the MKT market row and the outlet row passed in, and returns a grid
-    ''' of limited variable scores. Errors inside the Try are shown in a message box, not thrown. A
+    ''' of limited variable scores. Errors inside the Try are shown in a message box, then rethrown. A
     ''' failure in the MKT query or in InitGlobalVars happens before the Try and is not caught here.
     ''' </summary>
     Public Function Calc_LA_Scores_2012(ByVal My_DR_OUTL_TAC As DataRow) As Integer(,) '2007-01-11
@@ -289,10 +289,10 @@ Partial Public Module LatinAmerica
 
         Catch ex As Exception
 
-            ' The exception is shown and not rethrown. Cells filled before the failing call keep
-            ' their scores, every later cell stays 0, and the grid is still returned. Callers get
-            ' no other sign of the failure than this message box.
+            ' The exception is shown and then rethrown, so no partly filled grid is returned to
+            ' the caller.
             MessageBox.Show(ex.ToString(), "Error Calculating Variable Scores :-(...   outl id:" & My_DR_OUTL_TAC("outl_id") & " Product:" & ProdName)
+            Throw
 
         End Try
 
