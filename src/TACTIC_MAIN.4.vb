@@ -237,13 +237,13 @@ Partial Public Class TACTIC_MAIN
                         Dim DORVANEX_Level1 As New TreeNodeAdv(dr("Level1").ToString)
                         With DORVANEX_Level1
                             .Tag = dr("Level1").ToString
-                            .OpenImage = imageList1.Images(Key_Num("FOLDER", 0))
+                            .OpenImage = imageList1.Images(Key_Num("FOLDER_OPEN", 0))
                             .Height = 30
-                            .ClosedImage = imageList1.Images(Key_Num("FOLDER_OPEN", 0))
+                            .ClosedImage = imageList1.Images(Key_Num("FOLDER", 0))
                         End With
                         Me.root.Nodes.Add(DORVANEX_Level1)
                         '''ADDING THE LEVEL 2
-                        For Each dr2 As DataRow In dt_tac_level2.Select("level1='" & dr("Level1") & "'", "Level2")
+                        For Each dr2 As DataRow In dt_tac_level2.Select("level1='" & dr("Level1").ToString.Replace("'", "''") & "'", "Level2")
                             Dim DORVANEX_Level2 As New TreeNodeAdv(dr2("Level2").ToString)
                             With DORVANEX_Level2
                                 .Tag = dr2("Level2")
@@ -254,7 +254,7 @@ Partial Public Class TACTIC_MAIN
                             DORVANEX_Level1.Nodes.Add(DORVANEX_Level2)
 
                             ''' ADDING THE LEVEL 3'''''
-                            For Each dr3 As DataRow In dt_TacList.Select("level1='" & dr2("Level1") & "' and level2='" & dr2("Level2") & "'")
+                            For Each dr3 As DataRow In dt_TacList.Select("level1='" & dr2("Level1").ToString.Replace("'", "''") & "' and level2='" & dr2("Level2").ToString.Replace("'", "''") & "'")
                                 Dim DORVANEX_Level3 As New TreeNodeAdv(dr3("TACTIC_DESC").ToString)
                                 With DORVANEX_Level3
                                     .Tag = dr3("TACTIC_ID")
@@ -424,7 +424,9 @@ Partial Public Class TACTIC_MAIN
 
                 RclikedNode = MultiColumnTreeView1.GetNodeAtPoint(New Point(e.X, e.Y))
 
-                MCTV_DORVANEX_RightClick_Handle(RclikedNode)
+                If RclikedNode IsNot Nothing Then
+                    MCTV_DORVANEX_RightClick_Handle(RclikedNode)
+                End If
             End If
         Catch ex As Exception
             MsgBox(ex.Message)
