@@ -251,7 +251,7 @@ Partial Public Class TACTIC_MAIN
         Try
 
             ' The Run button is swapped for the running indicator for the length of the run. It is
-            ' swapped back at the end of the Try.
+            ' swapped back at the end of the Try, or in the Catch when an error occurs.
             Ejecutar_Tactic_TSB.Visible = False
             TS_BTN_Running.Visible = True
             If MultiColumnTreeView1.SelectedNode Is Nothing Then
@@ -299,6 +299,10 @@ Partial Public Class TACTIC_MAIN
             Ejecutar_Tactic_TSB.Visible = True
             TS_BTN_Running.Visible = False
         Catch ex As Exception
+            MyProgessBarTactic = Nothing
+            mystatusStripTactic = Nothing
+            Ejecutar_Tactic_TSB.Visible = True
+            TS_BTN_Running.Visible = False
             MsgBox(ex.Message)
         End Try
         Me.Cursor = Cursors.Default
@@ -331,6 +335,7 @@ Partial Public Class TACTIC_MAIN
             Me.Cursor = Cursors.WaitCursor
             ' This also changes the active tactic used by the summary, volume, ranking and
             ' delete-outlet actions.
+            If MultiColumnTreeView1.SelectedNode.Level <> 4 Then MsgBox("Must select a tactic node") : Exit Sub
             Local_Active_TACTIC_ID = CInt(MultiColumnTreeView1.SelectedNode.Tag)
             ' Rows(0) throws if no TACTIC row has this id. The exception is caught below.
             _mymainForm.TS_TXT_ACTIVE_CASE.Text = BD.QueryView("Select TACTIC.TACTIC_DESC From(TACTIC) Where TACTIC.TACTIC_ID=" & Local_Active_TACTIC_ID.ToString).Rows(0).Item(0).ToString
@@ -339,6 +344,8 @@ Partial Public Class TACTIC_MAIN
             Me.Cursor = Cursors.Default
         Catch ex As Exception
             MsgBox(ex.Message)
+        Finally
+            Me.Cursor = Cursors.Default
         End Try
     End Sub
 
@@ -350,13 +357,13 @@ Partial Public Class TACTIC_MAIN
             If MessageBox.Show(Me, "Are you sure you want to delete this outlet?  This action cannot be undone... ", "Deleting Tactic...", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                 Try
                     BD.QueryUpdate("Delete from OUTL_TAC Where (OUTL_ID=" & Local_Estacion & ") AND (TACTIC_ID=" & Local_Active_TACTIC_ID & ");")
+                    BD.QueryUpdate("Update TACTIC set RAN=0 where Tactic_ID=" & Local_Active_TACTIC_ID)
                 Catch ex As Exception
                     MsgBox(ex.ToString)
                 End Try
             End If
-            ' This runs even when the user answers No or the delete fails. The tactic is then
-            ' marked as not run and the tree reloads in every case.
-            BD.QueryUpdate("Update TACTIC set RAN=0 where Tactic_ID=" & Local_Active_TACTIC_ID)
+            ' The tactic is marked as not run only after a successful delete. The tree reloads
+            ' in every case.
             Load_TREE("TACTIC_DATE")
 
         Catch ex As Exception
