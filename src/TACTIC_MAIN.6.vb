@@ -72,6 +72,7 @@ Partial Public Class TACTIC_MAIN
             MultiColumnTreeView1.Refresh()
 
         Catch ex As Exception
+            MultiColumnTreeView1.EndUpdate()
             MsgBox(ex.Message)
         End Try
     End Sub
@@ -97,7 +98,7 @@ Partial Public Class TACTIC_MAIN
 
     Private Sub ToolStripButton4_Click_1(sender As System.Object, e As System.EventArgs) Handles ToolStripButton4.Click
 
-        If (MultiColumnTreeView1.SelectedNode.Tag).ToString.Length = 0 Then
+        If MultiColumnTreeView1.SelectedNode Is Nothing OrElse MultiColumnTreeView1.SelectedNode.Tag Is Nothing OrElse (MultiColumnTreeView1.SelectedNode.Tag).ToString.Length = 0 Then
             MsgBox("Must select a tactic node")
             Exit Sub
         End If
@@ -396,7 +397,7 @@ Partial Public Class TACTIC_MAIN
 
         ' seqNum keeps the hull's vertex order, starting at 1.
         For Each item As PointLatLng In poly
-            BD.QueryInsert("insert into AREAS_COORDINATES(seqNum, lat,lon,Area_ID) values (" + seqNum.ToString + "," + CStr(item.Lat) + "," + CStr(item.Lng) + "," + AreaID.ToString + ")")
+            BD.QueryInsert("insert into AREAS_COORDINATES(seqNum, lat,lon,Area_ID) values (" + seqNum.ToString + "," + item.Lat.ToString(System.Globalization.CultureInfo.InvariantCulture) + "," + item.Lng.ToString(System.Globalization.CultureInfo.InvariantCulture) + "," + AreaID.ToString + ")")
 
             seqNum += 1
         Next
@@ -409,7 +410,7 @@ Partial Public Class TACTIC_MAIN
             "Update AREAS " +
             " Set Bounds=(" +
             " Select  " +
-            " ST_PolygonFromText(concat('POLYGON((', GROUP_CONCAT(Lat , ' ' , Lon) ,'))' )" +
+            " ST_PolygonFromText(concat('POLYGON((', GROUP_CONCAT(Lat , ' ' , Lon ORDER BY seqNum) ,'))' )" +
             " )" +
             "  From(AREAS_COORDINATES) " +
             " Where(AREA_ID = @ID) " +
@@ -506,7 +507,7 @@ Partial Public Class TACTIC_MAIN
     End Sub
 
     Private Sub ToolStripButton5_Click(sender As System.Object, e As System.EventArgs) Handles TS_NEW_TAC_SYNC_REPORT.Click
-        If (MultiColumnTreeView1.SelectedNode.Tag).ToString.Length = 0 Then
+        If MultiColumnTreeView1.SelectedNode Is Nothing OrElse MultiColumnTreeView1.SelectedNode.Tag Is Nothing OrElse (MultiColumnTreeView1.SelectedNode.Tag).ToString.Length = 0 Then
             MsgBox("Must select a tactic node")
             Exit Sub
         End If
