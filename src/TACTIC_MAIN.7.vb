@@ -58,7 +58,7 @@ Partial Public Class TACTIC_MAIN
                         ' An outlet counts as already merged when its OUTL_ID is among the
                         ' destination tactic's rows read before this loop.
                         Dim drP As DataRow() = dt.Select("OUTL_ID = " & Me.CheckedNodest_dt.Rows(i).Item("Outl_ID").ToString)
-                        Dim drP2 As DataRow() = dt.Select("LATY_NUM = " & Me.CheckedNodest_dt.Rows(i).Item("LATY_NUM").ToString & " And LONX_NUM = " & Me.CheckedNodest_dt.Rows(i).Item("LONX_NUM").ToString)
+                        Dim drP2 As DataRow() = If(IsDBNull(Me.CheckedNodest_dt.Rows(i).Item("LATY_NUM")) OrElse IsDBNull(Me.CheckedNodest_dt.Rows(i).Item("LONX_NUM")), New DataRow() {}, dt.Select("LATY_NUM = " & Convert.ToString(Me.CheckedNodest_dt.Rows(i).Item("LATY_NUM"), System.Globalization.CultureInfo.InvariantCulture) & " And LONX_NUM = " & Convert.ToString(Me.CheckedNodest_dt.Rows(i).Item("LONX_NUM"), System.Globalization.CultureInfo.InvariantCulture)))
                         dtCount = BD.queryDataTable("Select * From OUTL_TAC Where OUTL_ID = " & Me.CheckedNodest_dt.Rows(i).Item("Outl_ID").ToString & " And Tactic_ID=" & Me.CheckedNodest_dt.Rows(i).Item("TACTIC_ID").ToString)
 
                         If drP.Count > 0 Then
@@ -164,6 +164,7 @@ Partial Public Class TACTIC_MAIN
                 .Show()
             End With
         Catch ee As Exception
+            MsgBox(ee.Message)
         End Try
 
     End Sub
