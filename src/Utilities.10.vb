@@ -136,7 +136,9 @@ Partial Public Module Utilities
                     Delay(3)
                     Try
                         Clipboard.Clear()
-                        Clipboard.SetImage(mymap.ToImage)
+                        Using mapImage As Image = mymap.ToImage
+                            Clipboard.SetImage(mapImage)
+                        End Using
 
                     Catch ex As Exception
                         MessageBox.Show("Image failed: " & ex.Message, "-DORVANEX-", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -368,6 +370,7 @@ Partial Public Module Utilities
         Dim bmp As New Bitmap(_form.Width, _form.Height)
         ' Captures the whole form at its outer size, including borders and title bar.
         _form.DrawToBitmap(bmp, New Rectangle(Point.Empty, _form.Size))
+        graph.Dispose()
         Return bmp
     End Function
     Function ResizeBitmap(ByVal bitmapToResize As Bitmap, ByVal width As Integer, ByVal height As Integer)
@@ -379,6 +382,7 @@ Partial Public Module Utilities
         Dim ratioY As Single = CSng(height / bitmapToResize.Height)
         g.ScaleTransform(ratioX, ratioY)
         g.DrawImage(bitmapToResize, 0, 0)
+        g.Dispose()
         Return workingBitmap
     End Function 'ResizeBitmap
 
