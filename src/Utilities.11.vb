@@ -62,7 +62,7 @@ Partial Public Module Utilities
             ' Each aN column is 1 for a selling outlet of operation type N and NULL otherwise, so
             ' SUM counts outlets per type. A brand with no outlets of a type gets NULL, which NZ
             ' turns into 0.
-            QV = "select  BR_NAME, Ref_Prod ,  Sum(a1) as '1', SUM(a2) as '2', SUM(a3) as '3', SUM(a4) as '4'" &
+            QV = "select  BR_NAME, Ref_Prod ,  Sum(a1) as '1', SUM(a2) as '2', SUM(a3) as '3', SUM(a4) as '4', SUM(`The Value`) as 'T' " &
                     "from (SELECT VVSR_TAC.BR_NAME, VVSR_TAC.Ref_Prod, if(CALC_VOL>0,1,0) AS `The Value`, " &
                     "IF(OUTL.Type_Of_Operation IN (1),if(CALC_VOL>0,1,0),Null) AS 'a1', " &
                     " IF(OUTL.TYPE_OF_OPERATION IN (2),if(CALC_VOL>0,1,0),Null) AS 'a2', " &
@@ -92,8 +92,8 @@ Partial Public Module Utilities
                         ' Types 1 to 4 go into CODO, COCO, DODO and OTHER in that order.
                         QV = " INSERT INTO TYPE_OP_DATA (Brand, Data, Product, CODO,COCO, DODO, OTHER, `Brand Total`) " & _
                                 " VALUES ('" & dr(0).ToString().Replace("\", "\\").Replace("'", "''") & "', 'Outlet Share', " & Val & " , " & _
-                                NZ(dr(2), 0) / tot_vol & ", " & NZ(dr(3), 0) / tot_vol & ", " & NZ(dr(4), 0) / tot_vol & ", " & _
-                                NZ(dr(5), 0) / tot_vol & ", " & NZ(dr(1), 0) & ") ;"
+                                SqlNum(NZ(dr(2), 0) / tot_vol) & ", " & SqlNum(NZ(dr(3), 0) / tot_vol) & ", " & SqlNum(NZ(dr(4), 0) / tot_vol) & ", " & _
+                                SqlNum(NZ(dr(5), 0) / tot_vol) & ", " & SqlNum(NZ(dr(6), 0) / tot_vol) & ") ;"
                         BD.QueryUpdate(QV)
                     End If
                 Next
@@ -106,8 +106,9 @@ Partial Public Module Utilities
                 dt.Columns.Clear()
 
 
-                ' ROUND with no digit argument turns each per-type average into a whole number.
-                QV = "Select  BR_NAME, Ref_Prod ,  Round(AVG(a1)) as '1', Round(AVG(a2)) as '2', Round(AVG(a3)) as '3', Round(AVG(a4)) as '4' " &
+                ' AVG keeps the fractional part of each per-type average.
+                QV = "Select  BR_NAME, Ref_Prod ,  AVG(a1) as '1', AVG(a2) as '2', AVG(a3) as '3', AVG(a4) as '4', AVG(`The Value`) as 'T', " &
+                 " SUM(a1) as 's1', SUM(a2) as 's2', SUM(a3) as 's3', SUM(a4) as 's4', SUM(`The Value`) as 'ST' " &
                  " from (  SELECT VVSR_TAC.BR_NAME, VVSR_TAC.Ref_Prod, " & Sql(i) & " AS `The Value`, " &
                  "     IF(OUTL.Type_Of_Operation IN (1)," & Sql(i) & ",Null) AS 'a1', " &
                  "     IF(OUTL.TYPE_OF_OPERATION IN (2)," & Sql(i) & ",Null) AS 'a2', " &
@@ -123,19 +124,19 @@ Partial Public Module Utilities
                         dr = dt.Rows(k)
                         QV = " INSERT INTO TYPE_OP_DATA (Brand, Data, Product, CODO,COCO, DODO, OTHER, `Brand Total`) " & _
                                 " VALUES ('" & dr(0).ToString().Replace("\", "\\").Replace("'", "''") & "', '" & Data(i) & "', " & Val & " , " & _
-                                NZ(dr(2), 0) & ", " & NZ(dr(3), 0) & ", " & NZ(dr(4), 0) & ", " & _
-                                NZ(dr(5), 0) & ", " & NZ(dr(1), 0) & ") ;"
+                                SqlNum(NZ(dr(2), 0)) & ", " & SqlNum(NZ(dr(3), 0)) & ", " & SqlNum(NZ(dr(4), 0)) & ", " & _
+                                SqlNum(NZ(dr(5), 0)) & ", " & SqlNum(NZ(dr(6), 0)) & ") ;"
                         BD.QueryUpdate(QV)
-                        ' Only the volume pass (i = 3) also derives Market Share and Market
-                        ' Effectiveness from the same per-type average volumes. Effectiveness
+                        ' Only the volume pass (i = 3) also derives Market Share, from the per-type
+                        ' volume sums, and Market Effectiveness, from the per-type average volumes. Effectiveness
                         ' divides by the overall mean, so a type average of 150 against a mean of
                         ' 100 gives 1.5.
                         If i = 3 Then
-                            Dim tot_vol As Integer = BD.QueryView("Select Count(Calc_VOL) From VVSR_TAC Where CALC_VOL>0 And Ref_Prod=" & Val & " And TACTIC_ID=0").Rows(0)(0)
+                            Dim tot_vol As Double = BD.QueryView("Select Sum(Calc_VOL) From VVSR_TAC Where CALC_VOL>0 And Ref_Prod=" & Val & " And TACTIC_ID=0").Rows(0)(0)
                             QV = " INSERT INTO TYPE_OP_DATA (Brand, Data, Product, CODO,COCO, DODO, OTHER, `Brand Total`) " & _
                                    " VALUES ('" & dr(0).ToString().Replace("\", "\\").Replace("'", "''") & "', 'Market Share', " & Val & " , " & _
-                                   NZ(dr(2), 0) / tot_vol & ", " & NZ(dr(3), 0) / tot_vol & ", " & NZ(dr(4), 0) / tot_vol & ", " & _
-                                   NZ(dr(5), 0) / tot_vol & ", " & NZ(dr(1), 0) & ") ;"
+                                   SqlNum(NZ(dr(7), 0) / tot_vol) & ", " & SqlNum(NZ(dr(8), 0) / tot_vol) & ", " & SqlNum(NZ(dr(9), 0) / tot_vol) & ", " & _
+                                   SqlNum(NZ(dr(10), 0) / tot_vol) & ", " & SqlNum(NZ(dr(11), 0) / tot_vol) & ") ;"
                             BD.QueryUpdate(QV)
 
                             ' Assigning to Integer rounds the average to a whole number before it
@@ -143,8 +144,8 @@ Partial Public Module Utilities
                             Dim avg_vol As Integer = BD.QueryView("Select Avg(Calc_VOL) From VVSR_TAC Where CALC_VOL>0 And Ref_Prod=" & Val & " And TACTIC_ID=0").Rows(0)(0)
                             QV = " INSERT INTO TYPE_OP_DATA (Brand, Data, Product, CODO,COCO, DODO, OTHER, `Brand Total`) " & _
                                    " VALUES ('" & dr(0).ToString().Replace("\", "\\").Replace("'", "''") & "', 'Market Effectiveness', " & Val & " , " & _
-                                   NZ(dr(2), 0) / avg_vol & ", " & NZ(dr(3), 0) / avg_vol & ", " & NZ(dr(4), 0) / avg_vol & ", " & _
-                                   NZ(dr(5), 0) / avg_vol & ", " & NZ(dr(1), 0) & ") ;"
+                                   SqlNum(NZ(dr(2), 0) / avg_vol) & ", " & SqlNum(NZ(dr(3), 0) / avg_vol) & ", " & SqlNum(NZ(dr(4), 0) / avg_vol) & ", " & _
+                                   SqlNum(NZ(dr(5), 0) / avg_vol) & ", " & SqlNum(NZ(dr(6), 0) / avg_vol) & ") ;"
                             BD.QueryUpdate(QV)
                         End If
                     Next
@@ -158,6 +159,10 @@ Partial Public Module Utilities
         MsgBox("All Tables have been populated successfully. Thanks for your patience")
         Cursor.Current = Cursors.Default
     End Sub
+
+    Private Function SqlNum(ByVal v As Object) As String
+        Return Convert.ToDouble(v).ToString(System.Globalization.CultureInfo.InvariantCulture)
+    End Function
 
 #End Region
 
