@@ -63,7 +63,7 @@ Partial Public Module Utilities
         Dim Top_OUTL As New DataTable
         Get_TopOUTL = 0
         Top_OUTL = BD.queryDataTable("SELECT Max(OUTL.OUTL_ID) AS MaxOfOUTL_ID FROM OUTL;")
-        If Top_OUTL.Rows.Count > 0 Then
+        If Top_OUTL.Rows.Count > 0 AndAlso Not IsDBNull(Top_OUTL.Rows(0).Item(0)) Then
             Get_TopOUTL = Top_OUTL.Rows(0).Item(0)
         Else
             Return 0
@@ -203,12 +203,11 @@ Partial Public Module Utilities
             Dim incValue = NZ(tablePolie.Rows(X).Item("MED_HH_INC_AMT"), 0)
 
 
-            ' Income bands are under 2 gray, 3 to 5 blue, 6 to 8 yellow, 9 to 11 orange and over
-            ' 11 red. A value of exactly 2, or a fraction between bands such as 5.5, matches no
-            ' branch, so colorPoly is not set by this chain.
-            If incValue < 2 Then colorPoly = Color.Gray _
-                Else If (incValue >= 3 AndAlso incValue <= 5) Then colorPoly = Color.Blue _
-                Else If (incValue >= 6 AndAlso incValue <= 8) Then colorPoly = Color.Yellow _
+            ' Income bands are under 3 gray, 3 up to 6 blue, 6 up to 9 yellow, 9 to 11 orange and
+            ' over 11 red. A value between two bands goes to the lower band.
+            If incValue < 3 Then colorPoly = Color.Gray _
+                Else If (incValue >= 3 AndAlso incValue < 6) Then colorPoly = Color.Blue _
+                Else If (incValue >= 6 AndAlso incValue < 9) Then colorPoly = Color.Yellow _
                 Else If (incValue >= 9 AndAlso incValue <= 11) Then colorPoly = Color.Orange _
                 Else If incValue > 11 Then colorPoly = Color.Red
 
@@ -222,8 +221,8 @@ Partial Public Module Utilities
 
             Try
 
-                ' If a point fails to parse, the loop stops there. Points read before it are kept
-                ' and still drawn. Double.Parse uses the current culture's decimal separator.
+                ' If a point fails to parse, the error is shown and the row's polygon is not drawn.
+                ' Double.Parse uses the current culture's decimal separator.
                 For z As Integer = 0 To coords.Length - 1
                     Dim p As String() = coords(z).trim().split(" ")
                     ' In the COORDS column each point is "lat lng", with the first number being
@@ -232,6 +231,8 @@ Partial Public Module Utilities
                 Next z
 
             Catch ex As Exception
+                MsgBox("Error in Draw_DMD_Polies routine: " & vbNewLine & ex.Message)
+                Continue For
             End Try
 
             Dim poly = New GMap.NET.WindowsForms.GMapPolygon(p_list, "polygon")
@@ -281,6 +282,8 @@ Partial Public Module Utilities
                 Next z
 
             Catch ex As Exception
+                MsgBox("Error in Draw_Polies routine: " & vbNewLine & ex.Message)
+                Continue For
             End Try
 
             Dim poly = New GMap.NET.WindowsForms.GMapPolygon(p_list, "polygon")
