@@ -1,4 +1,5 @@
 Imports System.IO
+Imports System.Globalization
 Imports System.Drawing.Drawing2D
 Imports MySql.Data
 Imports MySql.Data.MySqlClient
@@ -77,7 +78,7 @@ Partial Public Module Utilities
         Demographics_Overlay_areas.IsVisibile = False
 
         Dim _rowHH_INC_AMT, i, k As Integer, tb_ As DataTable, _mySql As String, arr_coord As List(Of PointLatLng), coord_str() As Object, _polygon As GMapPolygon, Color_Zone As Color
-        Dim _hatchBrush As HatchBrush, _demog_transparency As Integer
+        Dim _demog_transparency As Integer
 
         Dim square4_coords As New List(Of PointLatLng)
         ' SelectedArea.Lat is the top edge and height runs down. Corners go top-left, bottom-left,
@@ -94,8 +95,8 @@ Partial Public Module Utilities
         ' axis order.
         _mySql = "Select DMD_ID, DMD_TXT, AUTO_CNT, MED_HH_INC_AMT, POPULATION_CNT, HSEHLD_CNT, COORDS " &
              " From D_POLYGONS " &
-             "  where  ST_CONTAINS( ST_GEOMFROMTEXT('POLYGON(  (" & arr_coord(0).Lat & " " & arr_coord(0).Lng & " , " & arr_coord(1).Lat & " " & arr_coord(1).Lng &
-                 " , " & arr_coord(2).Lat & " " & arr_coord(2).Lng & " , " & arr_coord(3).Lat & " " & arr_coord(3).Lng & " , " & arr_coord(0).Lat & " " & arr_coord(0).Lng & ")   )'), " &
+             "  where  ST_CONTAINS( ST_GEOMFROMTEXT('POLYGON(  (" & arr_coord(0).Lat.ToString(CultureInfo.InvariantCulture) & " " & arr_coord(0).Lng.ToString(CultureInfo.InvariantCulture) & " , " & arr_coord(1).Lat.ToString(CultureInfo.InvariantCulture) & " " & arr_coord(1).Lng.ToString(CultureInfo.InvariantCulture) &
+                 " , " & arr_coord(2).Lat.ToString(CultureInfo.InvariantCulture) & " " & arr_coord(2).Lng.ToString(CultureInfo.InvariantCulture) & " , " & arr_coord(3).Lat.ToString(CultureInfo.InvariantCulture) & " " & arr_coord(3).Lng.ToString(CultureInfo.InvariantCulture) & " , " & arr_coord(0).Lat.ToString(CultureInfo.InvariantCulture) & " " & arr_coord(0).Lng.ToString(CultureInfo.InvariantCulture) & ")   )'), " &
                   "point( LATY_NUM, LONX_NUM)); "
         tb_ = queryDataTable(_mySql)
 
@@ -141,14 +142,12 @@ Partial Public Module Utilities
                     _demog_transparency = 35
             End Select
 
-            _hatchBrush = New HatchBrush(HatchStyle.Percent10, Color.Black, Color.FromArgb(10, Color_Zone))
-
             'make GMapPolygon
             Dim points As New List(Of PointLatLng)
             Dim strPos() As String
             ' COORDS holds "lat lng" pairs split at commas, e.g. "40.1 -74.2, 40.2 -74.3". Blank
             ' pieces are skipped.
-            coord_str = tb_.Rows(k)("COORDS").Trim.split(", ")
+            coord_str = NZ(tb_.Rows(k)("COORDS"), "").Trim.split(", ")
             Try
                 For i = 0 To coord_str.Length - 1
                     If coord_str(i).trim.ToString.Length > 0 Then
@@ -186,7 +185,7 @@ Partial Public Module Utilities
     ''' </summary>
     Public Sub Display_DEMOG_AREAS(ByVal center_point As PointLatLng, ByVal myDORVANEX As GMapControl, ByVal _myprgress As ToolStripProgressBar)
         Dim i, k As Integer, tb_ As DataTable, _mySql As String, arr_coord As List(Of PointLatLng), coord_str() As Object, _polygon As GMapPolygon, Color_Zone As Color
-        Dim _hatchBrush As HatchBrush, _demog_transparency As Integer
+        Dim _demog_transparency As Integer
 
         Demographics_Overlay_areas.IsVisibile = False
 
@@ -232,12 +231,10 @@ Partial Public Module Utilities
                     _demog_transparency = 35
             End Select
 
-
-            _hatchBrush = New HatchBrush(HatchStyle.Percent10, Color.Black, Color.FromArgb(10, Color_Zone))
             'make GMapPolygon
             Dim points As New List(Of PointLatLng)
             Dim strPos() As String
-            coord_str = tb_.Rows(k)("COORDS").Trim.split(", ")
+            coord_str = NZ(tb_.Rows(k)("COORDS"), "").Trim.split(", ")
             Try
                 For i = 0 To coord_str.Length - 1
                     If coord_str(i).trim.ToString.Length > 0 Then
@@ -293,6 +290,7 @@ Partial Public Module Utilities
                     Return True
                 End If
             Catch ex As Exception
+                WebBrowser1.Dispose()
                 Return False
             End Try
 
@@ -310,16 +308,17 @@ Partial Public Module Utilities
                         If response.StatusCode = Net.HttpStatusCode.OK Then Return True Else Return False
                     End Using
                 Catch ex As System.Net.WebException
-                    Dim httpResponse As System.Net.HttpWebResponse = ex.Response
-                    If httpResponse Is Nothing Then
-                        Return False
-                    ElseIf httpResponse.StatusCode = Net.HttpStatusCode.NotFound Then
-                        Return False
-                    Else
-                        ' Any HTTP error other than 404, such as 403 or 500, still counts as
-                        ' present. Only a missing response or a 404 means absent.
-                        Return True
-                    End If
+                    Using httpResponse As System.Net.HttpWebResponse = ex.Response
+                        If httpResponse Is Nothing Then
+                            Return False
+                        ElseIf httpResponse.StatusCode = Net.HttpStatusCode.NotFound Then
+                            Return False
+                        Else
+                            ' Any HTTP error other than 404, such as 403 or 500, still counts as
+                            ' present. Only a missing response or a 404 means absent.
+                            Return True
+                        End If
+                    End Using
                 Catch ex As Exception
                     Return False
                 End Try
