@@ -179,7 +179,7 @@ Partial Public Module Utilities
                 myLetra = ""
 
                 ' A null TAC_TYPE becomes 0 and falls into the grey "B: " case.
-                Select Case NZ(row("TAC_TYPE"), 0)
+                Select Case If(row.Table.Columns.Contains("TAC_TYPE"), NZ(row("TAC_TYPE"), 0), 0)
                     Case 1
                         myLetra = "A: "
                         colorSqr = Color.Blue
