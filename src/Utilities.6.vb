@@ -54,13 +54,13 @@ Partial Public Module Utilities
         Else
             ' For a tactic, each outlet takes its row from OUTL_TAC when that tactic has one for
             ' it, and its base OUTL row otherwise, so each outlet appears once.
-            Query_JOIN = " From (Select OUTL_ID, " & lblVar & "  From OUTL  Where OUTL_ID Not In (Select OUTL_ID from OUTL_TAC Where Tactic_ID= " & New_Tactic_id & " )  Union  Select OUTL_ID, " & lblVar & " From OUTL_TAC Where OUTL_TAC.TACTIC_ID=" & New_Tactic_id & ") AS TBL " & _
+            Query_JOIN = " From (Select OUTL_ID" & If(lblVar.Length > 0, ", " & lblVar, "") & "  From OUTL  Where OUTL_ID Not In (Select OUTL_ID from OUTL_TAC Where Tactic_ID= " & New_Tactic_id & " )  Union  Select OUTL_ID" & If(lblVar.Length > 0, ", " & lblVar, "") & " From OUTL_TAC Where OUTL_TAC.TACTIC_ID=" & New_Tactic_id & ") AS TBL " & _
             " Left Join VVSR_TAC on TBL.OUTL_ID=VVSR_TAC.OUTL_ID " & _
             " And VVSR_TAC.TACTIC_ID=" & New_Tactic_id & " and VVSR_TAC.Ref_Prod=" & Active_Product
         End If
 
 
-        Dim myitems As DataTable = BD.queryDataTable("Select * " & Query_JOIN & " where VVSR_TAC.TACTIC_ID=0 And " & lblVar & " is not null and " & lblVar & ">0")
+        Dim myitems As DataTable = BD.queryDataTable("Select * " & Query_JOIN & " where VVSR_TAC.TACTIC_ID is not null" & If(lblVar.Length > 0, " And " & lblVar & " is not null and " & lblVar & ">0", ""))
 
         Dim NumericalVar, str, Query As String, Max, Min As Single
         Dim dttav As DataTable
@@ -69,7 +69,7 @@ Partial Public Module Utilities
             Outlet_Overlay.Markers.Clear()
 
             NumericalVar = lblVar
-            Query = "Select MAX(" & NumericalVar & "), MIN(" & NumericalVar & ")" & Query_JOIN & " where VVSR_TAC.TACTIC_ID=0 And " & NumericalVar & " is not null and " & NumericalVar & ">0"
+            Query = "Select MAX(" & NumericalVar & "), MIN(" & NumericalVar & ")" & Query_JOIN & " where VVSR_TAC.TACTIC_ID is not null And " & NumericalVar & " is not null and " & NumericalVar & ">0"
             dttav = BD.QueryView(Query)
 
             Max = NZ(dttav.Rows(0)(0), 0)
@@ -204,11 +204,11 @@ Partial Public Module Utilities
             End If
             frmThematic1 = New frmThematic1
             frmThematic1.Text = "Theme: " & NumericalVar
-            frmThematic1.lbl1.Text = "> " & Lbl1
-            frmThematic1.lbl2.Text = "> " & Lbl2 & " And <= " & Lbl1
-            frmThematic1.lbl3.Text = "> " & Lbl3 & " And <= " & Lbl2
-            frmThematic1.lbl4.Text = "> " & Lbl4 & " And <= " & Lbl3
-            frmThematic1.lbl5.Text = "<= " & Lbl4
+            frmThematic1.lbl1.Text = ">= " & Lbl1
+            frmThematic1.lbl2.Text = ">= " & Lbl2 & " And < " & Lbl1
+            frmThematic1.lbl3.Text = ">= " & Lbl3 & " And < " & Lbl2
+            frmThematic1.lbl4.Text = ">= " & Lbl4 & " And < " & Lbl3
+            frmThematic1.lbl5.Text = "< " & Lbl4
             frmThematic1.Show()
         Else
             ' With no metric chosen, each outlet shows its brand logo, or the generic station icon
@@ -359,7 +359,7 @@ Partial Public Module Utilities
             With myDORVANEXMap
                 Dist_Overlay.Routes.Clear()
                 Dist_Overlay.Routes.Add(Rte)
-                .Overlays.Add(Dist_Overlay)
+                If Not .Overlays.Contains(Dist_Overlay) Then .Overlays.Add(Dist_Overlay)
             End With
             Rte.Stroke.Width = 5
             Rte.Stroke.Color = System.Drawing.Color.Red
@@ -427,17 +427,17 @@ Partial Public Module Utilities
                 Dim intsec As Double = BitConverter.ToInt32(myItem.Value, 16) / BitConverter.ToInt32(myItem.Value, 20)
 
                 Gcord_Lng = (intDeg + (intmin / 60) + (intsec / 3600))
-                Dim RefLetter As String = System.Text.Encoding.ASCII.GetString(New Byte() {myItem.Value(0)})
+                Dim RefLetter As String = If(Array.IndexOf(myTaggedImg.PropertyIdList, 3) >= 0, System.Text.Encoding.ASCII.GetString(New Byte() {myTaggedImg.GetPropertyItem(3).Value(0)}), "")
                 If RefLetter = "S" OrElse RefLetter = "W" Then
                     Gcord_Lng *= -1
 
                 End If
             End If
         Next
-        ' A point is returned only when both parsed values are positive, and its longitude is
-        ' negated. An image without GPS tags leaves both at 0 and returns vbEmpty.
-        If Gcord_Lat > 0 And Gcord_Lng > 0 Then
-            Return New PointLatLng(Gcord_Lat, Gcord_Lng * -1)
+        ' A point is returned only when latitude is positive and longitude non-zero, and its
+        ' longitude is always returned negative. An image without GPS tags leaves both at 0 and returns vbEmpty.
+        If Gcord_Lat > 0 And Gcord_Lng <> 0 Then
+            Return New PointLatLng(Gcord_Lat, Math.Abs(Gcord_Lng) * -1)
         Else
             Return vbEmpty
         End If
