@@ -52,9 +52,8 @@ Partial Public Module Utilities
         Else
             polygon.Points.Clear()
             polygon.Points.AddRange(myPoints)
-            ' Any polygon already on the overlay, such as a buffer or a KML area, counts as
-            ' present, so the shape is then only repositioned and not added.
-            If polygons.Polygons.Count = 0 Then
+            ' Once the shape is on the overlay it is only repositioned and not added again.
+            If Not polygons.Polygons.Contains(polygon) Then
                 ' TA_Transparency is used as the alpha and must lie between 0 and 255, or FromArgb
                 ' throws.
                 polygon.Fill = New SolidBrush(Color.FromArgb(My.Settings.TA_Transparency, My.Settings.TA_COLOR))
@@ -128,6 +127,7 @@ Partial Public Module Utilities
                 End If
             Catch Ex As Exception
                 MessageBox.Show("Cannot read file from disk. Original error: " + Ex.Message)
+                Return
             Finally
                 ' Check this again, since we need to make sure we didn't throw an exception on open.
                 If (Not (stream) Is Nothing) Then
@@ -175,8 +175,8 @@ Partial Public Module Utilities
                         coordinates_In_String = placemark_children(i).InnerText.Trim
                         Dim coordinates() As String = coordinates_In_String.Trim.Split(",")
                         ' KML writes longitude first, so index 1 is latitude. Parse uses the
-                        ' current culture here.
-                        Create_Marker_WTooltip(mydescrip, New GMap.NET.PointLatLng(Double.Parse(coordinates(1)), Double.Parse(coordinates(0))), bmp, KML_Overlay, "KML|" & placemark_ID)
+                        ' invariant culture here.
+                        Create_Marker_WTooltip(mydescrip, New GMap.NET.PointLatLng(Double.Parse(coordinates(1), System.Globalization.CultureInfo.InvariantCulture), Double.Parse(coordinates(0), System.Globalization.CultureInfo.InvariantCulture)), bmp, KML_Overlay, "KML|" & placemark_ID)
                         Exit Do
                     End If
                 Next
@@ -268,6 +268,7 @@ Partial Public Module Utilities
                 End If
             Catch Ex As Exception
                 MessageBox.Show("Cannot read file from disk. Original error: " + Ex.Message)
+                Return
             Finally
                 ' Check this again, since we need to make sure we didn't throw an exception on open.
                 If (Not (stream) Is Nothing) Then
@@ -338,9 +339,9 @@ Partial Public Module Utilities
 
                 End Try
             End If
-            ' Every placemark needs at least three children, with the geometry third. With fewer,
-            ' this index throws outside any Try and ends the whole load.
-            If detsNodes(2).Name.ToUpper = "MULTIGEOMETRY" Then
+            ' The geometry is read from the third child; placemarks with fewer children are
+            ' skipped.
+            If detsNodes.Count > 2 AndAlso detsNodes(2).Name.ToUpper = "MULTIGEOMETRY" Then
 
                 Dim multigeonodes As System.Xml.XmlNodeList = detsNodes(2).ChildNodes
                 ' Only the first geometry inside MultiGeometry is used. The Point test ignores
@@ -351,16 +352,16 @@ Partial Public Module Utilities
                 If value.Name.ToUpper = "POINT" Then
                     coordinates_In_String = value.LastChild.InnerXml.Trim
                     coordinates = coordinates_In_String.Trim.Split(",")
-                    Create_Marker_WTooltip(mydescrip, New GMap.NET.PointLatLng(Double.Parse(coordinates(1)), Double.Parse(coordinates(0))), bmp, KML_Overlay, "KML|" & placemark_ID)
+                    Create_Marker_WTooltip(mydescrip, New GMap.NET.PointLatLng(Double.Parse(coordinates(1), System.Globalization.CultureInfo.InvariantCulture), Double.Parse(coordinates(0), System.Globalization.CultureInfo.InvariantCulture)), bmp, KML_Overlay, "KML|" & placemark_ID)
                 ElseIf value.Name = "LineString" Then
                     ' A LineString is read but nothing is drawn for it.
                     coordinates_In_String = value.LastChild.InnerXml.Trim
                 ElseIf value.Name = "Polygon" Then
                     ' The ring comes from the polygon's last child as "lon,lat[,alt]" tuples split
-                    ' on single spaces. Empty pieces from repeated spaces are skipped.
+                    ' on any whitespace; empty pieces are dropped.
                     coordinates_In_String = value.LastChild.InnerText
 
-                    polygonco = coordinates_In_String.Trim.Split(" ")
+                    polygonco = coordinates_In_String.Trim.Split(New Char() {" "c, ControlChars.Tab, ControlChars.Cr, ControlChars.Lf}, StringSplitOptions.RemoveEmptyEntries)
 
                     For PT = 0 To polygonco.Length - 1
                         Dim cvert() As String
@@ -373,18 +374,18 @@ Partial Public Module Utilities
                             polypoints.Add(New GMap.NET.PointLatLng(myy, myx))
                         End If
                     Next
-                    Dim mycase As String = mydescrip
-                    ' These compare strings, not numbers, and the first matching case wins.
+                    Dim mycase As Double = Val(mydescrip)
+                    ' The level is compared as a number, and the first matching case wins.
                     Select Case True
-                        Case mycase < CStr(10)
+                        Case mycase < 10
                             mycolor = Drawing.Color.Red
-                        Case mycase >= CStr(10) AndAlso mycase <= CStr(20)
+                        Case mycase <= 20
                             mycolor = Drawing.Color.Orange
-                        Case mycase >= CStr(20) AndAlso mycase <= CStr(40)
+                        Case mycase <= 40
                             mycolor = Drawing.Color.Yellow
-                        Case mycase >= CStr(41) AndAlso mycase <= CStr(50)
+                        Case mycase <= 50
                             mycolor = Drawing.Color.Blue
-                        Case mycase > CStr(51)
+                        Case Else
                             mycolor = Drawing.Color.Gray
                     End Select
                     Dim myLayerpolygon As New GMap.NET.WindowsForms.GMapPolygon(polypoints, "polygons")
@@ -479,7 +480,7 @@ Partial Public Module Utilities
                 If geometryNode.Name = "Point" Then
                     coordinates_In_String = geometryNode.LastChild.InnerXml.Trim
                     coordinates = coordinates_In_String.Trim.Split(",")
-                    Dim mymarker As GMap.NET.WindowsForms.GMapMarker = New GMapMarkerImage(New GMap.NET.PointLatLng(Double.Parse(coordinates(1)), Double.Parse(coordinates(0))), bmp, False)
+                    Dim mymarker As GMap.NET.WindowsForms.GMapMarker = New GMapMarkerImage(New GMap.NET.PointLatLng(Double.Parse(coordinates(1), System.Globalization.CultureInfo.InvariantCulture), Double.Parse(coordinates(0), System.Globalization.CultureInfo.InvariantCulture)), bmp, False)
                     With mymarker
                         .ToolTip = New GMap.NET.WindowsForms.ToolTips.GMapRoundedToolTip(mymarker)
                         .ToolTipMode = GMap.NET.WindowsForms.MarkerTooltipMode.OnMouseOver
@@ -492,10 +493,9 @@ Partial Public Module Utilities
                     Exit Do
                 ElseIf geometryNode.Name = "Polygon" Then
                     coordinates_In_String = geometryNode.LastChild.InnerText
-                    polygonco = coordinates_In_String.Trim.Split(" ")
+                    polygonco = coordinates_In_String.Trim.Split(New Char() {" "c, ControlChars.Tab, ControlChars.Cr, ControlChars.Lf}, StringSplitOptions.RemoveEmptyEntries)
                     For PT = 0 To polygonco.Length - 1
-                        ' Tuples must be separated by exactly one space, because an empty piece
-                        ' makes Parse throw.
+                        ' Tuples are separated by any whitespace; empty pieces are dropped.
                         Dim cvert() As String = polygonco(PT).Trim.Split(",")  'put in case it isn't a number or so
                         Dim myx As Double = Double.Parse(cvert(0), System.Globalization.CultureInfo.InvariantCulture)
                         Dim myy As Double = Double.Parse(cvert(1), System.Globalization.CultureInfo.InvariantCulture)
