@@ -28,28 +28,30 @@ Partial Public Module Utilities
         Dim outfile As String = My.Settings.SettingPermissFolder & "Colombia_HP" & Utilities.AssembleDate(Now) & " .CSV"
         Dim fs As New FileStream(outfile, FileMode.Create, FileAccess.Write)
         Dim sw As New StreamWriter(fs, Encoding.UTF8)
+        Try
+            Dim dt As DataTable = BD.queryDataTable("Select * from OUTL Where outl_id in (2027,227,695,40538,40131,40534,60114,60102,197,168,81205,81314,60411,63109,61103,61110,63105,61108,66324,63314,	63301,64001,20055,81726,64020, 20070,	20123,	415,	67009,	20088,	50110,	80033,	80358,	70215,	10670,	10656,	70201,	10659,	10627,	81064,	81151,	 	81065,	40508,	60101,	10129,	242,	40501,	30039,	20112,	 	60409,	50107,	 300,	61309,	81665 ,80044, 81263, 81758, 81722, 81759, 559 ) Order by  OUTL.OUTL_ID Desc")
 
-        Dim dt As DataTable = BD.queryDataTable("Select * from OUTL Where outl_id in (2027,227,695,40538,40131,40534,60114,60102,197,168,81205,81314,60411,63109,61103,61110,63105,61108,66324,63314,	63301,64001,20055,81726,64020, 20070,	20123,	415,	67009,	20088,	50110,	80033,	80358,	70215,	10670,	10656,	70201,	10659,	10627,	81064,	81151,	 	81065,	40508,	60101,	10129,	242,	40501,	30039,	20112,	 	60409,	50107,	 300,	61309,	81665 ,80044, 81263, 81758, 81722, 81759, 559 ) Order by  OUTL.OUTL_ID Desc")
+            sw.WriteLine("Cod_Unico, Nombre EDS,ROW, E/S ID, Brand, Nombre,  Vol GAS, Vol DSL, ADDRESS_SECONDARY, ADDRESS_PRIMARY, Barrio, Marca GNV , Vol GNV")
 
-        sw.WriteLine("Cod_Unico, Nombre EDS,ROW, E/S ID, Brand, Nombre,  Vol GAS, Vol DSL, ADDRESS_SECONDARY, ADDRESS_PRIMARY, Barrio, Marca GNV , Vol GNV")
+            Dim dt2 As DataTable
+            ' CR.ATCF is compared in miles, so a kilometre setting is converted first, e.g. 5 km /
+            ' 1.609344 ≈ 3.107 miles.
+            Dim Distance__ As Double = If(My.Settings.TA_UNIT = "KM", (My.Settings.TA_Distance / 1.60934400), My.Settings.TA_Distance)
+            For i As Integer = 0 To dt.Rows.Count - 1
+                ' Each CR row links a source site to a nearby competitor. Only competitors within the
+                ' trade-area distance are returned.
+                Dim sqll As String = "Select  OUTL_ID, OUTL_NAME, P1_BR_NAME , Address, ADDRESS_SECONDARY , ADDRESS_PRIMARY,  P1_VOL, P2_VOL,  P4_BR_NAME, P4_VOL, CLIENT_ID,Suburb  From CR inner join OUTL on OUTL.outl_id= CR.TO_OUTL_ID  Where CR.FR_OUTL_ID=  " & dt.Rows(i)("OUTL_ID") & " and CR.ATCF <= (" & Distance__.ToString(System.Globalization.CultureInfo.InvariantCulture) & " );"
 
-        Dim dt2 As DataTable
-        ' CR.ATCF is compared in miles, so a kilometre setting is converted first, e.g. 5 km /
-        ' 1.609344 ≈ 3.107 miles.
-        Dim Distance__ As Double = If(My.Settings.TA_UNIT = "KM", (My.Settings.TA_Distance / 1.60934400), My.Settings.TA_Distance)
-        For i As Integer = 0 To dt.Rows.Count - 1
-            ' Each CR row links a source site to a nearby competitor. Only competitors within the
-            ' trade-area distance are returned.
-            Dim sqll As String = "Select  OUTL_ID, OUTL_NAME, P1_BR_NAME , Address, ADDRESS_SECONDARY , ADDRESS_PRIMARY,  P1_VOL, P2_VOL,  P4_BR_NAME, P4_VOL, CLIENT_ID,Suburb  From CR inner join OUTL on OUTL.outl_id= CR.TO_OUTL_ID  Where CR.FR_OUTL_ID=  " & dt.Rows(i)("OUTL_ID") & " and CR.ATCF <= (" & Distance__ & " );"
-
-            dt2 = BD.queryDataTable(sqll)
-            For j As Integer = 0 To dt2.Rows.Count - 1
-                ' ROW numbers the competitors of each site starting at 1, so it restarts for every
-                ' source site.
-                sw.WriteLine(dt.Rows(i)("CLIENT_ID") & "," & dt.Rows(i)("OUTL_NAME") & ", " & (j + 1) & "," & dt2.Rows(j)("OUTL_ID") & ", " & dt2.Rows(j)("P1_BR_NAME") & ", " & dt2.Rows(j)("OUTL_NAME") & ", " & dt2.Rows(j)("P1_VOL") & ", " & dt2.Rows(j)("P2_VOL") & ", " & dt2.Rows(j)("ADDRESS_SECONDARY") & ", " & dt2.Rows(j)("ADDRESS_PRIMARY") & ", " & dt2.Rows(j)("SUBURB") & ", " & dt2.Rows(j)("P4_BR_NAME") & ", " & dt2.Rows(j)("P4_VOL"))
+                dt2 = BD.queryDataTable(sqll)
+                For j As Integer = 0 To dt2.Rows.Count - 1
+                    ' ROW numbers the competitors of each site starting at 1, so it restarts for every
+                    ' source site.
+                    sw.WriteLine(dt.Rows(i)("CLIENT_ID") & "," & CsvField(dt.Rows(i)("OUTL_NAME")) & ", " & (j + 1) & "," & dt2.Rows(j)("OUTL_ID") & "," & CsvField(" " & dt2.Rows(j)("P1_BR_NAME")) & "," & CsvField(" " & dt2.Rows(j)("OUTL_NAME")) & ", " & dt2.Rows(j)("P1_VOL") & ", " & dt2.Rows(j)("P2_VOL") & "," & CsvField(" " & dt2.Rows(j)("ADDRESS_SECONDARY")) & "," & CsvField(" " & dt2.Rows(j)("ADDRESS_PRIMARY")) & "," & CsvField(" " & dt2.Rows(j)("SUBURB")) & "," & CsvField(" " & dt2.Rows(j)("P4_BR_NAME")) & ", " & dt2.Rows(j)("P4_VOL"))
+                Next
             Next
-        Next
-        sw.Close()
+        Finally
+            sw.Close()
+        End Try
 
         MsgBox("Finished.....")
     End Sub
@@ -57,31 +59,32 @@ Partial Public Module Utilities
         Dim outfile As String = My.Settings.SettingPermissFolder & "points.js"
         Dim fs As New FileStream(outfile, FileMode.Create, FileAccess.Write)
         Dim sw As New StreamWriter(fs, Encoding.UTF8)
+        Try
+            Dim dt As DataTable = BD.queryDataTable("Select * from VVSR_TAC Where Tactic_ID=2776")
 
 
-        Dim dt As DataTable = BD.queryDataTable("Select * from VVSR_TAC Where Tactic_ID=2776")
+            sw.WriteLine("var addressPoints = [")
+            ' Same km-to-miles conversion as the CSV export.
+            Dim Distance__ As Double = If(My.Settings.TA_UNIT = "KM", (My.Settings.TA_Distance / 1.60934400), My.Settings.TA_Distance)
 
 
-        sw.WriteLine("var addressPoints = [")
-        ' Same km-to-miles conversion as the CSV export.
-        Dim Distance__ As Double = If(My.Settings.TA_UNIT = "KM", (My.Settings.TA_Distance / 1.60934400), My.Settings.TA_Distance)
+            For i As Integer = 0 To dt.Rows.Count - 1
+                ' The last point is written without a trailing comma so the array closes cleanly. With
+                ' no rows the file holds an empty array.
+                If i = dt.Rows.Count - 1 Then
+                    ' The chosen column's value is written as a quoted JavaScript string, whatever its
+                    ' type.
+                    sw.WriteLine("[" & InvariantText(dt.Rows(i)("LATY_NUM")) & ", " & InvariantText(dt.Rows(i)("LONX_NUM")) & ", " & JsString(dt.Rows(i)(var_to_use)) & "] ")
+                Else
+                    sw.WriteLine("[" & InvariantText(dt.Rows(i)("LATY_NUM")) & ", " & InvariantText(dt.Rows(i)("LONX_NUM")) & ", " & JsString(dt.Rows(i)(var_to_use)) & "], ")
+                End If
+            Next
+            sw.WriteLine("]; ")
 
 
-        For i As Integer = 0 To dt.Rows.Count - 1
-            ' The last point is written without a trailing comma so the array closes cleanly. With
-            ' no rows the file holds an empty array.
-            If i = dt.Rows.Count - 1 Then
-                ' The chosen column's value is written as a quoted JavaScript string, whatever its
-                ' type.
-                sw.WriteLine("[" & dt.Rows(i)("LATY_NUM") & ", " & dt.Rows(i)("LONX_NUM") & ", """ & dt.Rows(i)(var_to_use) & """] ")
-            Else
-                sw.WriteLine("[" & dt.Rows(i)("LATY_NUM") & ", " & dt.Rows(i)("LONX_NUM") & ", """ & dt.Rows(i)(var_to_use) & """], ")
-            End If
-        Next
-        sw.WriteLine("]; ")
-
-
-        sw.Close()
+        Finally
+            sw.Close()
+        End Try
         MsgBox("Heatmap points were generated.....")
     End Sub
     Public Sub Generate_POWERPOINT(ByVal mymap As GMap.NET.WindowsForms.GMapControl)
@@ -189,5 +192,21 @@ Partial Public Module Utilities
         End Try
 
     End Sub
+
+    ''' <summary>The text as it stands, or in double quotes (its own quotes doubled) when it holds a comma or a quote.
+    ''' The space after a field's comma is passed in with the text, so a quoted field keeps it.</summary>
+    Private Function CsvField(ByVal value As Object) As String
+        Dim text As String = Convert.ToString(value)
+        If text.IndexOfAny({","c, """"c}) < 0 Then Return text
+        Return """" & text.Replace("""", """""") & """"
+    End Function
+
+    Private Function InvariantText(ByVal value As Object) As String
+        Return Convert.ToString(value, System.Globalization.CultureInfo.InvariantCulture)
+    End Function
+
+    Private Function JsString(ByVal value As Object) As String
+        Return """" & Convert.ToString(value).Replace("\", "\\").Replace("""", "\""") & """"
+    End Function
 
 End Module
