@@ -367,12 +367,13 @@ Partial Public Module Utilities
     Public Sub TS_comboBox_Autosize(sender As ToolStripComboBox)
         Dim newWidth As Integer = 0
         For i As Integer = 0 To sender.Items.Count - 1
-            Dim f As New Font("Arial", 9)
+            Using f As New Font("Arial", 9)
 
 
-            ' Width is measured in Arial 9 regardless of the control's font, using ToString rather
-            ' than the display member. An empty list sets DropDownWidth to 0.
-            newWidth = Math.Max(TextRenderer.MeasureText(sender.Items(i).ToString(), f).Width, newWidth)
+                ' Width is measured in Arial 9 regardless of the control's font, using ToString rather
+                ' than the display member. An empty list sets DropDownWidth to 0.
+                newWidth = Math.Max(TextRenderer.MeasureText(sender.Items(i).ToString(), f).Width, newWidth)
+            End Using
         Next
         sender.DropDownWidth = newWidth
     End Sub
@@ -656,9 +657,9 @@ Partial Public Module Utilities
         If FirstEmpty Then
 
             drData = cmbData.NewRow()
-            drData.Item(0) = 0
+            drData.Item(0) = DBNull.Value
             If Text = "" Then
-                drData.Item(1) = ""
+                drData.Item(1) = DBNull.Value
             Else
                 drData.Item(1) = Text
             End If
