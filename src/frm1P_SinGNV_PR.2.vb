@@ -118,6 +118,7 @@ Partial Public Class frm1P_SinGNV_PR
         End If
 
         'DORVANEX3.0
+        If myOutlID <= 0 AndAlso Estacion > 0 Then myOutlID = Estacion
         If Utilities.Web_Exist(Utilities.Photos_Dir & CStr(myOutlID) & "A.JPG") Then
             ' The whole file is downloaded into memory. The MemoryStream is left open because GDI+
             ' needs a bitmap's stream for as long as the bitmap lives.
@@ -130,7 +131,7 @@ Partial Public Class frm1P_SinGNV_PR
         PictureBox3.SizeMode = PictureBoxSizeMode.Zoom
 
         'DORVANEX 3.0 'Modificar Pic L
-        If Utilities.Market_Name.ToLower.Contains("guatemala1") Then
+        If Utilities.Market_Name.ToLower.Contains("guatemala1") AndAlso PictureBox3.Image IsNot Nothing Then
 
             Dim x As Integer = 0
             Dim y As Integer = 320
@@ -150,7 +151,7 @@ Partial Public Class frm1P_SinGNV_PR
             ' The byte size of the L file picks the crop window, checked from the largest
             ' threshold down. A 250 KB file (256000 bytes) is above 204800, so y = 290, wd = 800
             ' and hgt = 325.
-            If FInfo.Length > 1024 * 300 Then
+            If Not FInfo.Exists OrElse FInfo.Length > 1024 * 300 Then
                 y = 320
                 wd = 900
                 hgt = 425
@@ -198,8 +199,8 @@ Partial Public Class frm1P_SinGNV_PR
             .PrinterSettings.PrintRange = PrintRange.Selection
         End With
 
-        ' The photo lookup above runs before this step, so it used myOutlID as it stood when Load
-        ' began. When both ids are zero or less, the message is shown and loading still goes on.
+        ' The photo lookup above already took Estacion when myOutlID was zero or less. When both
+        ' ids are zero or less, the message is shown and loading still goes on.
         If myOutlID <= 0 Then
             If Estacion > 0 Then
                 myOutlID = Estacion
