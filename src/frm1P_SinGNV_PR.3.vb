@@ -35,7 +35,7 @@ Partial Public Class frm1P_SinGNV_PR
                     comboBCGa.SelectedValue = IIf(IsDBNull(dr(comboBCGa.Tag)), 0, (dr(comboBCGa.Tag)))
                 End If
             End If
-            If NZ(dr(comboBCGa.Tag), 0) <> NZ(dr2(comboBCGa.Tag), 0) Then
+            If comboBCGa.Tag <> "" AndAlso NZ(dr(comboBCGa.Tag), 0) <> NZ(dr2(comboBCGa.Tag), 0) Then
                 If IsDBNull(dr2(comboBCGa.Tag)) Then
                     ToolTip1.SetToolTip(comboBCGa, "NULL")
                 Else
@@ -44,7 +44,6 @@ Partial Public Class frm1P_SinGNV_PR
                     comboBCGa.SelectedValue = (dr2(comboBCGa.Tag))
                     ToolTip1.SetToolTip(comboBCGa, comboBCGa.Text)
                 End If
-                ToolTip1.SetToolTip(comboBCGa, comboBCGa.Text)
                 comboBCGa.SelectedValue = IIf(IsDBNull(dr(comboBCGa.Tag)), 0, (dr(comboBCGa.Tag)))
                 comboBCGa.ForeColor = Color.Chocolate
             End If
