@@ -34,6 +34,7 @@ Partial Public Class frm1P_SinGNV_PR
                 End If
             Next
 
+            If PictureBox3.Image IsNot Nothing Then PictureBox3.Image.Dispose()
             PictureBox3.Image = Nothing
 
             If Market_Name.ToLower.Contains("guatemala") Then
@@ -58,7 +59,7 @@ Partial Public Class frm1P_SinGNV_PR
 
                     Dim shift As Integer = 0
                     Dim tamanio As Integer
-                    Dim FI As New System.IO.FileInfo(guatepath & "\Guatemala\L\" & myOutlID & "L.JPG")
+                    Dim FI As New System.IO.FileInfo(guatepath & "\Guatemala\L\" & dr2.Item("OUTL_ID") & "L.JPG")
                     If FI.Length > 300 * 1024 Then
                         tamanio = 320
                         shiftw = 900
@@ -102,8 +103,10 @@ Partial Public Class frm1P_SinGNV_PR
                 myOutlID = dr.Item("OUTL_ID")
 
                 If Web_Exist(Photos_Dir & myOutlID & "A.JPG") Then
-                    Dim webClient As New System.Net.WebClient
-                    Dim result As Byte() = webClient.DownloadData(Photos_Dir & myOutlID & "A.JPG")
+                    Dim result As Byte()
+                    Using webClient As New System.Net.WebClient
+                        result = webClient.DownloadData(Photos_Dir & myOutlID & "A.JPG")
+                    End Using
                     Dim ms As New System.IO.MemoryStream(result)
                     Dim img As Bitmap = Bitmap.FromStream(ms)
 
@@ -284,6 +287,7 @@ Partial Public Class frm1P_SinGNV_PR
         Dim Y As Integer = 100
         Panel1.DrawToBitmap(bmp, Panel1.ClientRectangle)
         Clipboard.SetDataObject(bmp, True)
+        bmp.Dispose()
     End Sub
 
     Private Sub PrintAllToolStripMenuItemxx_Click()
@@ -420,7 +424,7 @@ Partial Public Class frm1P_SinGNV_PR
                 .AllowPrintToFile = True
                 .AllowSelection = True
                 .AllowSomePages = True
-                .PrinterSettings = New PrinterSettings()
+                .PrinterSettings = PrintDocument1.PrinterSettings
 
                 '    'es lo que sale en el selector PAGES FROM x To n
                 With .PrinterSettings
