@@ -383,8 +383,8 @@ Partial Public Class frm1P_SinGNV_PR
 
         If PrintDialog2.ShowDialog = DialogResult.OK Then
             PrintDocument2.Print()
+            MsgBox("Printed...")
         End If
-        MsgBox("Printed...")
     End Sub
     Private Sub PrintAllASToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrintSelected_TS_MenuItem.Click
         formEmpty = False
@@ -437,6 +437,7 @@ Partial Public Class frm1P_SinGNV_PR
 
                 If .ShowDialog() = DialogResult.OK Then
                     PrintDocument1.Print()
+                    MsgBox("Printed...")
                 End If
 
             End With
@@ -445,8 +446,6 @@ Partial Public Class frm1P_SinGNV_PR
             MsgBox(ex.Message)
             Exit Sub
         End Try
-
-        MsgBox("Printed...")
 
     End Sub
 

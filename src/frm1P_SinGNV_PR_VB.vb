@@ -18,8 +18,8 @@ Partial Public Class frm1P_SinGNV_PR
 
         If PrintDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
             PrintDocument1.Print()
+            MsgBox("Printed...", MsgBoxStyle.OkOnly, Nothing)
         End If
-        MsgBox("Printed...", MsgBoxStyle.OkOnly, Nothing)
     End Sub
 
     Private Sub PrintDocument2_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument2.PrintPage
@@ -47,6 +47,7 @@ Partial Public Class frm1P_SinGNV_PR
 
         Panel1.DrawToBitmap(bm, Me.Panel1.ClientRectangle)
         e.Graphics.DrawImage(bm, 20, 20)
+        bm.Dispose()
 
         Me.BackColor = Color.WhiteSmoke
     End Sub
@@ -74,6 +75,7 @@ Partial Public Class frm1P_SinGNV_PR
 
         Panel1.DrawToBitmap(bm, Me.Panel1.ClientRectangle)
         e.Graphics.DrawImage(bm, 20, 20)
+        bm.Dispose()
 
         Me.BackColor = Color.WhiteSmoke
     End Sub
