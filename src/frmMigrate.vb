@@ -248,7 +248,7 @@ Public Class frmMigrate
                 Tac_Outl_list = BD.queryDataTable("Select TACTIC_ID, OUTL_ID, Outl_name, P1_BR_NAME, Suburb, TAC_TYPE, TACTIC_DESC, QC_ERRORS FROM " & _from_BD & ".OUTL_TAC WHERE TACTIC_ID>0 ;")
                 Tactic_Name = ""
                 Dim tabletactics As DataTable = queryDataTable("Select distinct Level1 FROM " & _from_BD & ".TACTIC WHERE TACTIC_ID>0 " & BCGuser & " order by Level1;")
-                Dim tabletacticsSubfolder As DataTable = queryDataTable("Select distinct Level1, Level2,RUN_ERROR FROM " & _from_BD & ".TACTIC WHERE TACTIC_ID>0 " & BCGuser & " order by Level1,Level2;")
+                Dim tabletacticsSubfolder As DataTable = queryDataTable("Select distinct Level1, Level2 FROM " & _from_BD & ".TACTIC WHERE TACTIC_ID>0 " & BCGuser & " order by Level1,Level2;")
 
                 Try
                     For Each rowSources As DataRow In tabletactics.Rows
@@ -256,13 +256,13 @@ Public Class frmMigrate
                         Dim parentNode As New TreeNodeAdv(rowSources("Level1").ToString)
                         With parentNode
                             .Tag = rowSources("Level1").ToString
-                            .OpenImage = imageList1.Images.Item(Key_Num("FOLDER", 0))
+                            .OpenImage = imageList1.Images.Item(Key_Num("FOLDER_OPEN", 0))
                             .Height = 30
-                            .ClosedImage = imageList1.Images.Item(Key_Num("FOLDER_OPEN", 0))
+                            .ClosedImage = imageList1.Images.Item(Key_Num("FOLDER", 0))
                         End With
                         root.Nodes.Add(parentNode)
 
-                        Dim ltactics() As DataRow = tabletacticsSubfolder.Select("level1='" & rowSources("Level1") & "'", "Level2")
+                        Dim ltactics() As DataRow = tabletacticsSubfolder.Select("level1='" & Replace(rowSources("Level1").ToString, "'", "''") & "'", "Level2")
 
 
                         For Each rowTactics As DataRow In ltactics
@@ -279,7 +279,7 @@ Public Class frmMigrate
 
                             ' Tactics come from dt_TacList, so within a subfolder they keep the
                             ' order Load_TREE sorted by, which is TACTIC_DATE on load.
-                            Dim lData() = dt_TacList.Select("level1='" & rowTactics("Level1") & "' and level2='" & rowTactics("Level2") & "'")
+                            Dim lData() = dt_TacList.Select("level1='" & Replace(rowTactics("Level1").ToString, "'", "''") & "' and level2='" & Replace(rowTactics("Level2").ToString, "'", "''") & "'")
                             For Each rowDataTactic2 As DataRow In lData
                                 Dim childNode As New TreeNodeAdv(rowDataTactic2("TACTIC_DESC").ToString)
                                 Dim subItemId, subItemName, subItemType, subItemStatus As TreeNodeAdvSubItem
@@ -313,13 +313,13 @@ Public Class frmMigrate
                                 End With
                                 subItemStatus = New TreeNodeAdvSubItem()
                                 With subItemStatus
-                                    .Text = rowDataTactic2("RUN_ERROR")
+                                    .Text = rowDataTactic2("RUN_ERROR").ToString
                                     .HelpText = subItemId.Text
                                     .Alignment = StringAlignment.Center
                                 End With
                                 ' Subitems fill the columns after the first one, in the order
                                 ' given.
-                                childNode.SubItems.AddRange(New TreeNodeAdvSubItem() {subItemId, subItemName, subItemType, subItemStatus})
+                                childNode.SubItems.AddRange(New TreeNodeAdvSubItem() {subItemId, subItemName, subItemType, New TreeNodeAdvSubItem(), subItemStatus})
 
                                 ' add the outlets of the tactic
                                 Dim lOutlets() As DataRow = Tac_Outl_list.Select("TACTIC_ID=" & rowDataTactic2("TACTIC_ID") & "")
@@ -335,6 +335,7 @@ Public Class frmMigrate
                                         If rowOutlet("QC_ERRORS") > 0 Then
                                             errorImage = TryCast(System.Drawing.Image.FromFile(Logos_Dir & "ERROR2.PNG"), Bitmap)
                                             .RightImage = New Bitmap(errorImage, New System.Drawing.Size(25, 25))
+                                            errorImage.Dispose()
                                             errorImage = Nothing
                                         Else
                                             .RightImage = Nothing
@@ -367,6 +368,7 @@ Public Class frmMigrate
                                     If rowOutlet("QC_ERRORS") > 0 Then
                                         Dim errorIcon As System.Drawing.Image = TryCast(System.Drawing.Image.FromFile(Logos_Dir & "ERROR2.PNG"), Bitmap)
                                         subQC.RightImage = New Bitmap(errorIcon, New System.Drawing.Size(20, 20))
+                                        errorIcon.Dispose()
                                         errorIcon = Nothing
                                         subQC.Text = rowOutlet("QC_ERRORS").ToString & " QC error(s) and/or warning(s) found"
                                         subQC.HelpText = "There are Quality Control Errors and Warnings.  Please fix if possible."
@@ -419,7 +421,7 @@ Public Class frmMigrate
 
     Private Sub GetSelectedNodesOUTL(ByVal nodes As Syncfusion.Windows.Forms.Tools.MultiColumnTreeView.TreeNodeAdvCollection)
         For Each node As TreeNodeAdv In nodes
-            If node.Checked And node.Level = 4 Then
+            If node.Checked And node.Level = 5 Then
                 gTacticCheckNodeWhere = gTacticCheckNodeWhere & " OUTL_ID = " & node.Tag & " Or"
             End If
             GetSelectedNodesOUTL(node.Nodes) ' recursive call in case there are child nodes
@@ -606,15 +608,16 @@ Public Class frmMigrate
                             Case c.DataType.ToString.Contains("Int") Or c.DataType.ToString.Contains("Byte")
                                 lValues = lValues & NZ(r.Item(c.ColumnName), 0) & ","
                             Case c.DataType.ToString.Contains("Double") Or c.DataType.ToString.Contains("Decimal")
-                                lValues = lValues & NZ(r.Item(c.ColumnName), 0) & ","
+                                lValues = lValues & Convert.ToString(NZ(r.Item(c.ColumnName), 0), System.Globalization.CultureInfo.InvariantCulture) & ","
                             Case c.DataType.ToString.Contains("Single")
-                                lValues = lValues & NZ(r.Item(c.ColumnName), 0) & ","
+                                lValues = lValues & Convert.ToString(NZ(r.Item(c.ColumnName), 0), System.Globalization.CultureInfo.InvariantCulture) & ","
                             Case c.DataType.ToString.Contains("String")
                                 lValues = lValues & "'" & SqlText(NZ(r.Item(c.ColumnName), "")) & "',"
                             Case c.DataType.ToString.Contains("DateTime")
                                 lValues = lValues & "'" & AssembleDateTime(NZ(r.Item(c.ColumnName), Now)) & "',"
                             Case Else
                                 MsgBox("This data type isnt set up, please contact admin")
+                                lInsert = lInsert.Substring(0, lInsert.Length - c.ColumnName.Length - 3)
                         End Select
                     End If
                 End If
