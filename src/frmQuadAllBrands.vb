@@ -110,10 +110,10 @@ Public Class frmQuadAllBrands
             Dim Qu1, Qu2, Qu3, Qu4 As String
             If id_Product = 5 Then
                 ' Performance cut-off for the pooled products 1 and 2. It is the average of each
-                ' outlet's summed CALC_AFT_CIERRE, counting only rows above zero. Outlet totals
+                ' outlet's summed Vol_To_Use, counting only rows above zero. Outlet totals
                 ' 100, 300 and 200 give a cut-off of 200.
                 s = "(select Round(avg(sum1)) from " & _
-                    " (Select  outl_id,sum(CALC_AFT_CIERRE) as sum1  From VVSR_TAC Where CALC_AFT_CIERRE>0 And (Ref_prod=1 Or Ref_Prod=2) And TACTIC_ID=" & _Tactic_id & " group by outl_id) as tab1)"
+                    " (Select  outl_id,sum(" & Vol_To_Use & ") as sum1  From VVSR_TAC Where " & Vol_To_Use & ">0 And (Ref_prod=1 Or Ref_Prod=2) And TACTIC_ID=" & _Tactic_id & " group by outl_id) as tab1)"
                 ' Potential cut-off: the same per-outlet average, taken over LOC_VOL.
                 t = "(select Round(avg(sum1)) from " & _
                     " (Select  outl_id,sum(LOC_VOL) as sum1  From VVSR_TAC Where LOC_VOL>0 And (Ref_prod=1 Or Ref_Prod=2) And TACTIC_ID=" & _Tactic_id & " group by outl_id) as tab1)"
@@ -208,8 +208,8 @@ Public Class frmQuadAllBrands
                         " Group by BR_NAME)) as Brand on VVSR_TAC.BR_NAME=Brand.BR_NAME  " & _
                         " WHERE (VVSR_TAC." & Vol_To_Use & ">(select avg(" & Vol_To_Use & ") from VVSR_TAC " & _
                         " where REF_PROD= @R_prod and " & Vol_To_Use & " >0 And Tactic_ID=@T_ID) )  " & _
-                        " AND (VVSR_TAC.LOC_VOL<(select avg(" & Vol_To_Use & ")  from VVSR_TAC " & _
-                        " where REF_PROD=@R_prod and " & Vol_To_Use & " >0 And Tactic_ID=@T_ID) ) " & _
+                        " AND (VVSR_TAC.LOC_VOL<(select avg(LOC_VOL)  from VVSR_TAC " & _
+                        " where REF_PROD=@R_prod and LOC_VOL >0 And Tactic_ID=@T_ID) ) " & _
                         " AND  (VVSR_TAC.REF_PROD=@R_prod And VVSR_TAC.TACTIC_ID=@T_ID    " & _
                         " And Brand.N_Sites>0  and VVSR_TAC." & Vol_To_Use & ">0 ) " & Brands & " " & _
                         " GROUP BY VVSR_TAC.BR_NAME, Brand.N_Sites, Brand.Total_vol  " & _
@@ -227,8 +227,8 @@ Public Class frmQuadAllBrands
                         " Group by BR_NAME)) as Brand on VVSR_TAC.BR_NAME=Brand.BR_NAME  " & _
                         " WHERE (VVSR_TAC." & Vol_To_Use & ">(select avg(" & Vol_To_Use & ") from VVSR_TAC " & _
                         " where REF_PROD= @R_prod and " & Vol_To_Use & " >0 And Tactic_ID=@T_ID) )  " & _
-                        " AND (VVSR_TAC.LOC_VOL>(select avg(" & Vol_To_Use & ")  from VVSR_TAC " & _
-                        " where REF_PROD=@R_prod and " & Vol_To_Use & " >0 And Tactic_ID=@T_ID) ) " & _
+                        " AND (VVSR_TAC.LOC_VOL>(select avg(LOC_VOL)  from VVSR_TAC " & _
+                        " where REF_PROD=@R_prod and LOC_VOL >0 And Tactic_ID=@T_ID) ) " & _
                         " AND  (VVSR_TAC.REF_PROD=@R_prod And VVSR_TAC.TACTIC_ID=@T_ID    " & _
                         " And Brand.N_Sites>0  and VVSR_TAC." & Vol_To_Use & ">0 ) " & Brands & " " & _
                         " GROUP BY VVSR_TAC.BR_NAME, Brand.N_Sites, Brand.Total_vol  " & _
@@ -247,8 +247,8 @@ Public Class frmQuadAllBrands
                         " Group by BR_NAME)) as Brand on VVSR_TAC.BR_NAME=Brand.BR_NAME  " & _
                         " WHERE (VVSR_TAC." & Vol_To_Use & "<(select avg(" & Vol_To_Use & ") from VVSR_TAC " & _
                         " where REF_PROD= @R_prod and " & Vol_To_Use & " >0 And Tactic_ID=@T_ID) )  " & _
-                        " AND (VVSR_TAC.LOC_VOL<(select avg(" & Vol_To_Use & ")  from VVSR_TAC " & _
-                        " where REF_PROD=@R_prod and " & Vol_To_Use & " >0 And Tactic_ID=@T_ID) ) " & _
+                        " AND (VVSR_TAC.LOC_VOL<(select avg(LOC_VOL)  from VVSR_TAC " & _
+                        " where REF_PROD=@R_prod and LOC_VOL >0 And Tactic_ID=@T_ID) ) " & _
                         " AND  (VVSR_TAC.REF_PROD=@R_prod And VVSR_TAC.TACTIC_ID=@T_ID    " & _
                         " And Brand.N_Sites>0  and VVSR_TAC." & Vol_To_Use & ">0 ) " & Brands & " " & _
                         " GROUP BY VVSR_TAC.BR_NAME, Brand.N_Sites, Brand.Total_vol  " & _
@@ -267,8 +267,8 @@ Public Class frmQuadAllBrands
                         " Group by BR_NAME)) as Brand on VVSR_TAC.BR_NAME=Brand.BR_NAME  " & _
                         " WHERE (VVSR_TAC." & Vol_To_Use & "<(select avg(" & Vol_To_Use & ") from VVSR_TAC " & _
                         " where REF_PROD= @R_prod and " & Vol_To_Use & " >0 And Tactic_ID=@T_ID) )  " & _
-                        " AND (VVSR_TAC.LOC_VOL>(select avg(" & Vol_To_Use & ")  from VVSR_TAC " & _
-                        " where REF_PROD=@R_prod and " & Vol_To_Use & " >0 And Tactic_ID=@T_ID) ) " & _
+                        " AND (VVSR_TAC.LOC_VOL>(select avg(LOC_VOL)  from VVSR_TAC " & _
+                        " where REF_PROD=@R_prod and LOC_VOL >0 And Tactic_ID=@T_ID) ) " & _
                         " AND  (VVSR_TAC.REF_PROD=@R_prod And VVSR_TAC.TACTIC_ID=@T_ID    " & _
                         " And Brand.N_Sites>0  and VVSR_TAC." & Vol_To_Use & ">0 ) " & Brands & " " & _
                         " GROUP BY VVSR_TAC.BR_NAME, Brand.N_Sites, Brand.Total_vol  " & _
@@ -310,7 +310,7 @@ Public Class frmQuadAllBrands
             If D.Rows.Count > 0 Then
                 ' Math.Round returns a Double that is turned into a string and parsed back.
                 ' NumberStyles.None accepts digits only, so a negative mean throws here. The outer
-                ' Catch then ends doIt silently, and the formatting loops below never run.
+                ' Catch then shows the message and ends doIt, and the formatting loops below never run.
                 Dim dd As Double = Double.Parse(Math.Round(NZ(D.Rows(0)(0), 0), 0), NumberStyles.None)
                 Me.TextBox1.Text = dd.ToString("N0", CultureInfo.CurrentCulture.NumberFormat)
             End If
@@ -393,7 +393,7 @@ Public Class frmQuadAllBrands
             Next
         End With
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -684,8 +684,8 @@ Public Class frmQuadAllBrands
                            " WHERE TACTIC_ID=" & _Tactic_id & _
                            " and (" & Vol_To_Use & ">(select avg(" & Vol_To_Use & ") from VVSR_TAC  where TACTIC_ID=" & _Tactic_id & _
                            " and REF_PROD= " & Prod & " and " & Vol_To_Use & " >0))  AND (" & _
-                           "LOC_VOL<(select avg(" & Vol_To_Use & ")  from VVSR_TAC  " & _
-                           " where TACTIC_ID=" & _Tactic_id & " and REF_PROD=" & Prod & " and " & Vol_To_Use & " >0)) " & _
+                           "LOC_VOL<(select avg(LOC_VOL)  from VVSR_TAC  " & _
+                           " where TACTIC_ID=" & _Tactic_id & " and REF_PROD=" & Prod & " and LOC_VOL >0)) " & _
                            " AND  (REF_PROD=" & Prod & ")  and VVSR_TAC." & Vol_To_Use & ">0 order by BR_Name, OUTL_ID, OUTL_NAME "
 
         End If
@@ -729,8 +729,8 @@ Public Class frmQuadAllBrands
                            " FROM VVSR_TAC " & _
                            " WHERE TACTIC_ID=" & _Tactic_id & " and (" & Vol_To_Use & ">(select avg(" & Vol_To_Use & ")" & _
                            " from VVSR_TAC  where TACTIC_ID=" & _Tactic_id & " and REF_PROD= " & Prod & " and " & Vol_To_Use & " >0)) " & _
-                           " AND (LOC_VOL>(select avg(" & Vol_To_Use & ")  from VVSR_TAC" & _
-                           "   where TACTIC_ID=" & _Tactic_id & " and REF_PROD=" & Prod & " and " & Vol_To_Use & " >0))  AND  (REF_PROD=" & Prod & ") " & _
+                           " AND (LOC_VOL>(select avg(LOC_VOL)  from VVSR_TAC" & _
+                           "   where TACTIC_ID=" & _Tactic_id & " and REF_PROD=" & Prod & " and LOC_VOL >0))  AND  (REF_PROD=" & Prod & ") " & _
                            " and VVSR_TAC." & Vol_To_Use & ">0 order by BR_Name, OUTL_ID, OUTL_NAME "
 
 
@@ -770,8 +770,8 @@ Public Class frmQuadAllBrands
                            "  (" & Vol_To_Use & ") As `Volume`, (LOC_VOL) As `LocVolume` FROM VVSR_TAC " & _
                            " WHERE TACTIC_ID=" & _Tactic_id & " and (" & Vol_To_Use & "<(select avg(" & Vol_To_Use & ") from VVSR_TAC " & _
                            " where TACTIC_ID=" & _Tactic_id & " and REF_PROD= " & Prod & " and " & Vol_To_Use & " >0)) " & _
-                           " AND (LOC_VOL<(select avg(" & Vol_To_Use & ")  from VVSR_TAC   where TACTIC_ID=" & _Tactic_id & " and REF_PROD=" & Prod & _
-                           " and " & Vol_To_Use & " >0))  AND  (REF_PROD=" & Prod & ")  and VVSR_TAC." & Vol_To_Use & ">0 order by BR_Name, OUTL_ID, OUTL_NAME "
+                           " AND (LOC_VOL<(select avg(LOC_VOL)  from VVSR_TAC   where TACTIC_ID=" & _Tactic_id & " and REF_PROD=" & Prod & _
+                           " and LOC_VOL >0))  AND  (REF_PROD=" & Prod & ")  and VVSR_TAC." & Vol_To_Use & ">0 order by BR_Name, OUTL_ID, OUTL_NAME "
 
         End If
 
@@ -808,8 +808,8 @@ Public Class frmQuadAllBrands
                            "  (" & Vol_To_Use & ") As `Volume`, (LOC_VOL) As `LocVolume`" & _
                            " FROM VVSR_TAC  WHERE TACTIC_ID=" & _Tactic_id & " and (" & Vol_To_Use & "<(select avg(" & Vol_To_Use & ")" & _
                            " from VVSR_TAC  where TACTIC_ID=" & _Tactic_id & " and REF_PROD= " & Prod & " and " & Vol_To_Use & " >0)) " & _
-                           " AND (LOC_VOL>(select avg(" & Vol_To_Use & ")  from VVSR_TAC   where TACTIC_ID=" & _Tactic_id & " and" & _
-                           " REF_PROD=" & Prod & " and " & Vol_To_Use & " >0))  AND  (REF_PROD=" & Prod & ")  and VVSR_TAC." & Vol_To_Use & ">0" & _
+                           " AND (LOC_VOL>(select avg(LOC_VOL)  from VVSR_TAC   where TACTIC_ID=" & _Tactic_id & " and" & _
+                           " REF_PROD=" & Prod & " and LOC_VOL >0))  AND  (REF_PROD=" & Prod & ")  and VVSR_TAC." & Vol_To_Use & ">0" & _
                            " order by BR_Name, OUTL_ID, OUTL_NAME "
         End If
 
@@ -877,5 +877,7 @@ Public Class frmQuadAllBrands
         Dim P2 As New Point(599, 759)
         ' Drawn from P2 to P1 so the arrow head points up.
         e.Graphics.DrawLine(blackpen, P2, P1)
+        redPen.Dispose()
+        blackpen.Dispose()
     End Sub
 End Class
