@@ -83,6 +83,13 @@ Public Class ExecSummaryTests
     Public Sub Combos_show_the_product_and_the_measure_by_name()
         Using main As New frmDORVANEXMain, frm = OpenSummary(main)
             Assert.Equal({"GAS", "Outlet Share"}, {"cbo_Product", "TS_CBO_VARIABLE"}.Select(Function(n) frm.ToolStrip1.Items(n).Text))
+            ' Opened again, it adds no second colour row for a brand.
+            Dim colours = CInt(TacticTests.Value("Select Count(*) From BRAND_COLORS"))
+            frm.Close()
+            main.TSB_ExecSummary.PerformClick()
+            Application.DoEvents()
+            Application.OpenForms.OfType(Of FrmExecSummary)().Single().Close()
+            Assert.Equal(colours, CInt(TacticTests.Value("Select Count(*) From BRAND_COLORS")))
         End Using
     End Sub
 

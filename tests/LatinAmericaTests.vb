@@ -28,6 +28,21 @@ Public Class LatinAmericaTests
             ' one (112: 4 positions, 8500 cars) on gasoline facility and traffic.
             Assert.True(big(1, 1) > small(1, 1), big(1, 1) & " vs " & small(1, 1))
             Assert.True(big(1, 4) > small(1, 4), big(1, 4) & " vs " & small(1, 4))
+
+            ' Self-service open diesel positions count beside a full attended canopy (10 positions).
+            outl.Rows(0)("DSL_ATTD_CANOPY_SFP") = 10
+            outl.Rows(0)("DSL_SELF_CANOPY_SFP") = 0
+            outl.Rows(0)("DSL_SELF_NO_CANOPY_SFP") = 0
+            Dim noSelf = LatinAmerica.Calc_LA_Scores_2012(outl.Rows(0))(2, 1)
+            outl.Rows(0)("DSL_SELF_NO_CANOPY_SFP") = 4
+            Assert.True(LatinAmerica.Calc_LA_Scores_2012(outl.Rows(0))(2, 1) > noSelf, "self open positions add nothing")
+
+            ' CNG ratios of 1 % make a small price weight (0.02), which still scores.
+            BD.QueryUpdate("Update MKT Set PRODUCT_RATIO_CNG=1, SERVICE_RATIO_CNG=1")
+            outl.Rows(0)("CNG_PRICE") = 3100
+            Assert.InRange(LatinAmerica.Calc_LA_Scores_2012(outl.Rows(0))(4, 3), 10, 599)
+            Application.DoEvents()
+            Assert.Empty(dialogs.Seen)
         End Using
     End Sub
 

@@ -90,7 +90,7 @@ Public Class OutletFormTests
     <Fact>
     Public Sub Print_all_empty_after_a_preview_sends_one_empty_sheet_to_the_printer()
         TestDb.Reset()
-        Using main As New frmDORVANEXMain, sheet = OpenSheet(main, 104), answers As New DialogAnswerer()
+        Using main As New frmDORVANEXMain, sheet = OpenSheet(main, 104), answers As New DialogAnswerer("OK", "OK", "OK", "Cancel")
             sheet.PrintPreviewToolStripMenuItem.PerformClick()
             Dim pages = 0, jobs = QueuedJobs()
             AddHandler sheet.PrintDocument1.PrintPage, Sub() pages += 1
@@ -99,6 +99,9 @@ Public Class OutletFormTests
             Assert.Equal(jobs + 1, QueuedJobs())
             Assert.Equal("", sheet.TextBox19.Text)
             Assert.Equal({"DRANENIX | Printed..."}, answers.Seen.Skip(2)) ' after the preview and the print dialog, no error
+            sheet.PrintAllEmptyToolStripMenuItem.PerformClick()      ' cancelled: nothing is printed, nor said to be
+            Assert.Equal(jobs + 1, QueuedJobs())
+            Assert.Equal(4, answers.Seen.Count)
         End Using
     End Sub
 

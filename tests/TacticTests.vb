@@ -168,13 +168,15 @@ Public Class TacticTests
     <Fact>
     Public Sub Outlet_menu_shows_the_changes_copies_the_outlet_to_a_new_tactic_and_deletes_it()
         TestDb.Reset()
-        Using main As New frmDORVANEXMain, tactics = OpenTactics(main), answers As New DialogAnswerer("OK", "text:Copia Ruta Cuba", "", "Yes")
+        Using main As New frmDORVANEXMain, tactics = OpenTactics(main), answers As New DialogAnswerer("OK", "text:Copia Ruta Cuba", "", "No", "Yes")
             RightClick(tactics, Outlet(tactics, 1, 104), "TSM_TAC_CHANGES_RPT")
             Assert.Contains(answers.Seen, Function(seen) seen.Contains("Tactic Changes - 104 / Nueva EDS Av. 30 de Agosto"))
             RightClick(tactics, Outlet(tactics, 1, 104), "TSM_COPY_OUTL")
             Dim id = TacticOutlets(tactics, "Copia Ruta Cuba", 104)
             Assert.Equal(14800, CInt(Value("Select GAS_ATTD_GRD1_PRICE From OUTL_TAC Where TACTIC_ID=@p0 And OUTL_ID=104", id)))
             BD.QueryUpdate("Update TACTIC Set RAN=1 Where TACTIC_ID=1")
+            RightClick(tactics, Outlet(tactics, 1, 104), "TSM_Delete_OUTL")     ' answered No: the tactic keeps its run
+            Assert.Equal(1, CInt(Value("Select RAN From TACTIC Where TACTIC_ID=1")))
             RightClick(tactics, Outlet(tactics, 1, 104), "TSM_Delete_OUTL")
             Assert.Equal(0, CInt(Value("Select Count(*) From OUTL_TAC Where TACTIC_ID=1 And OUTL_ID=104")))
             Assert.Equal(0, CInt(Value("Select RAN From TACTIC Where TACTIC_ID=1")))

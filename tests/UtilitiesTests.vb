@@ -257,6 +257,7 @@ Public Class UtilitiesTests
         BD.QueryInsert("Create Temporary Table T Select * From OUTL Where OUTL_ID=101; Update T Set OUTL_ID=227; Insert Into OUTL Select * From T;")
         BD.QueryInsert("Insert Into CR Select 227, TO_OUTL_ID, TACTIC_ID, ATCF, CONV_RATE From CR Where FR_OUTL_ID=101 And TACTIC_ID=0")
         BD.QueryInsert("Insert Into VVSR_TAC (TACTIC_ID, OUTL_ID, Ref_Prod, LATY_NUM, LONX_NUM, CALC_VOL) Select 2776, OUTL_ID, Ref_Prod, LATY_NUM, LONX_NUM, CALC_VOL From VVSR_TAC Where TACTIC_ID=0 And Ref_Prod=1")
+        BD.QueryUpdate("Update OUTL Set OUTL_NAME='Andina, Av. 30 de Agosto' Where OUTL_ID=103")
         Dim dir = TempFolder()
         DRANENIX.My.Settings.SettingPermissFolder = dir
         Dim map = ShowMap()
@@ -270,6 +271,7 @@ Public Class UtilitiesTests
         Assert.Equal(9, csv.Length)
         Assert.Equal("AND-101,Andina Circunvalar, 2,102, PETROSUR, Petrosur Av. del Rio, 86000, 51000, Calle 8, Av. del Río, Av. del Rio, PETROSUR, 30000", csv(2))
         Assert.Equal(Enumerable.Range(101, 8), csv.Skip(1).Select(Function(l) CInt(l.Split(","c)(3))))
+        Assert.Single(csv, Function(l) l.Contains(","" Andina, Av. 30 de Agosto"",")) ' a name with a comma is one quoted field
         Dim js = File.ReadAllLines(dir & "points.js")
         Assert.Equal({"var addressPoints = [", "[4.8121, -75.6893, ""117962""], "}, js.Take(2).ToArray())
         Assert.Equal({"[4.8731, -75.6185, ""14110""] ", "]; "}, js.Skip(12).ToArray())
