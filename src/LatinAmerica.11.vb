@@ -135,7 +135,7 @@ Partial Public Module LatinAmerica
         Dim m9 = 0
         ' NZ makes a null or zero market average add nothing instead of dividing. The ratio is
         ' doubled, so the cap of 4 is reached at twice the market average.
-        If Class1.NZ(MKT_QSR_SALES_AVG, 0) > 0 Then m9 = 2 * (QSR_SALES / MKT_QSR_SALES_AVG)
+        If AccessFunctions.NZ(MKT_QSR_SALES_AVG, 0) > 0 Then m9 = 2 * (QSR_SALES / MKT_QSR_SALES_AVG)
         If m9 > 4 Then m9 = 4
 
         QSR_Options = QSR_Options + m9

@@ -1,4 +1,4 @@
-Imports DRANENIX.Class1
+Imports DRANENIX.AccessFunctions
 Imports DRANENIX.Utilities
 Imports MySql.Data.MySqlClient
 Imports System.Math

@@ -8,7 +8,7 @@ Partial Module LatinAmerica
         Dim K54, K19, I78, I80, J78, J79, J80, K80, K19a, K20c, J66, K66, J70, K70, access3rdStreet
 
 
-        K52 = Class1.NZ(INTERSTATE_CONVENIENCE_RATING, 0)
+        K52 = AccessFunctions.NZ(INTERSTATE_CONVENIENCE_RATING, 0)
         I68 = NEAR_FAR_CORNER
 
         adr1Barrier = ADDRESS1_BARRIER

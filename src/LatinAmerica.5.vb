@@ -28,7 +28,7 @@ Partial Public Module LatinAmerica
     Total_score = Total_score + val
 
     ' A Null rating counts as 0 and adds no points.
-    Select Case Class1.NZ(GNV_ACCESS_RATE, 0)
+    Select Case AccessFunctions.NZ(GNV_ACCESS_RATE, 0)
       Case 0
         Total_score = Total_score
       Case 1
@@ -170,7 +170,7 @@ Partial Public Module LatinAmerica
 
     Total_score = Total_score + B22
 
-    Select Case Class1.NZ(GNV_FORECOURT_LAYOUT, 0)
+    Select Case AccessFunctions.NZ(GNV_FORECOURT_LAYOUT, 0)
       Case 0
         Total_score = Total_score
       Case 1

@@ -180,7 +180,7 @@ Partial Module LatinAmerica
         'QSR SALES TOTAL
         SalesQSR = 0
 
-        If Class1.NZ(MKT_QSR_SALES_AVG, 0) > 0 Then
+        If AccessFunctions.NZ(MKT_QSR_SALES_AVG, 0) > 0 Then
             ' Scores 2 points per multiple of the market average, capped at 4. For example, sales
             ' of 150 against an average of 100 give 3.
             SalesQSR = 2 * (QSR_SALES / MKT_QSR_SALES_AVG)

@@ -250,7 +250,7 @@ Partial Public Module LatinAmerica
 
 
         '### Sales
-        If Class1.NZ(MKT_QSR_SALES_AVG, 0) > 0 Then
+        If AccessFunctions.NZ(MKT_QSR_SALES_AVG, 0) > 0 Then
             ' Sales are scored as twice the ratio to the market average. Sales of 150 against 100
             ' give 3. A missing or zero average leaves 0 and avoids dividing by zero.
             Adjusted_Sales = 2 * (QSR_SALES / MKT_QSR_SALES_AVG)

@@ -20,7 +20,7 @@ Public Class Streetview_Image
             ' The upload path comes from the first row of SETTINGS. An empty value stops loading,
             ' so no coordinates or image are shown. A query failure shows the same message but
             ' loading continues.
-            Path = Class1.NZ(BD.QueryView("Select PHOTOS_UPLOAD_PATH FROM SETTINGS").Rows(0).Item(0), "")
+            Path = AccessFunctions.NZ(BD.QueryView("Select PHOTOS_UPLOAD_PATH FROM SETTINGS").Rows(0).Item(0), "")
             If Path = "" Then
                 MsgBox("Please set the default path")
                 Exit Sub

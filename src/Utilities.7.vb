@@ -312,22 +312,22 @@ Partial Public Module Utilities
 
                             Dim test As System.Xml.XmlNodeList = nd(0).ChildNodes
                             For t = 0 To test.Count - 1
-                                If Class1.NZ(test(t).Attributes(0).Value, "") = "nivel_pobreza" Then
+                                If AccessFunctions.NZ(test(t).Attributes(0).Value, "") = "nivel_pobreza" Then
                                     mydescrip = test(t).InnerText
                                 End If
-                                If Class1.NZ(test(t).Attributes(0).Value, "") = "g_dpto_desc" Then
+                                If AccessFunctions.NZ(test(t).Attributes(0).Value, "") = "g_dpto_desc" Then
                                     ' g_dpto_desc resets the text, so the other two must come
                                     ' after it. Values "X", "Y" and "Z" in that order give
                                     ' "X/Y/Z".
                                     check_detail = test(t).InnerText
                                 End If
-                                If Class1.NZ(test(t).Attributes(0).Value, "") = "g_dist_desc" Then
+                                If AccessFunctions.NZ(test(t).Attributes(0).Value, "") = "g_dist_desc" Then
                                     check_detail += "/" & test(t).InnerText
                                 End If
-                                If Class1.NZ(test(t).Attributes(0).Value, "") = "g_barloc_desc" Then
+                                If AccessFunctions.NZ(test(t).Attributes(0).Value, "") = "g_barloc_desc" Then
                                     check_detail += "/" & test(t).InnerText
                                 End If
-                                If Class1.NZ(test(t).Attributes(0).Value, "") = "goe_cod_srt" Then
+                                If AccessFunctions.NZ(test(t).Attributes(0).Value, "") = "goe_cod_srt" Then
                                     e_id = test(t).InnerText
                                 End If
 

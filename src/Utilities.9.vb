@@ -136,9 +136,9 @@ Partial Public Module Utilities
                     ' Without a primary address the title is just ID / name - suburb. A blank name
                     ' falls back to the suburb.
                     If dt.Rows(row)("ADDRESS_PRIMARY").ToString.Length = 0 Then
-                        tt = dt.Rows(row)("OUTL_ID") & " / " & Honduras_Var.IIf(Class1.NZ(dt.Rows(row)("outl_name"), "") = "", dt.Rows(row)("SUBURB"), dt.Rows(row)("outl_name")) & " - " & dt.Rows(row)("SUBURB")
+                        tt = dt.Rows(row)("OUTL_ID") & " / " & Honduras_Var.IIf(AccessFunctions.NZ(dt.Rows(row)("outl_name"), "") = "", dt.Rows(row)("SUBURB"), dt.Rows(row)("outl_name")) & " - " & dt.Rows(row)("SUBURB")
                     Else
-                        tt = dt.Rows(row)("OUTL_ID") & " / " & Honduras_Var.IIf(Class1.NZ(dt.Rows(row)("outl_name"), "") = "", dt.Rows(row)("SUBURB"), dt.Rows(row)("outl_name")) & " - " & dt.Rows(row)("ADDRESS_PRIMARY") & " - " & dt.Rows(row)("SUBURB")
+                        tt = dt.Rows(row)("OUTL_ID") & " / " & Honduras_Var.IIf(AccessFunctions.NZ(dt.Rows(row)("outl_name"), "") = "", dt.Rows(row)("SUBURB"), dt.Rows(row)("outl_name")) & " - " & dt.Rows(row)("ADDRESS_PRIMARY") & " - " & dt.Rows(row)("SUBURB")
                     End If
 
                     objSlide.Shapes.Title.TextFrame.TextRange.Text = tt.ToUpper()

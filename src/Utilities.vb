@@ -495,10 +495,10 @@ Partial Public Module Utilities
             X = 0
             While X < tb.Rows.Count
                 drData = cmbData.NewRow()
-                ' Unlike FillStripComboBox, both cells go through Class1.NZ, with 0 and "" as
+                ' Unlike FillStripComboBox, both cells go through AccessFunctions.NZ, with 0 and "" as
                 ' fallbacks.
-                drData.Item(0) = Class1.NZ(tb.Rows(X).Item(0), 0)
-                drData.Item(1) = Class1.NZ(tb.Rows(X).Item(1), "")
+                drData.Item(0) = AccessFunctions.NZ(tb.Rows(X).Item(0), 0)
+                drData.Item(1) = AccessFunctions.NZ(tb.Rows(X).Item(1), "")
 
                 cmbData.Rows.Add(drData)
 
@@ -557,8 +557,8 @@ Partial Public Module Utilities
             X = 0
             While X < tb.Rows.Count
                 drData = cmbData.NewRow()
-                drData.Item(0) = Class1.NZ(tb.Rows(X).Item(0), 0)
-                drData.Item(1) = Class1.NZ(tb.Rows(X).Item(1), "")
+                drData.Item(0) = AccessFunctions.NZ(tb.Rows(X).Item(0), 0)
+                drData.Item(1) = AccessFunctions.NZ(tb.Rows(X).Item(1), "")
 
                 cmbData.Rows.Add(drData)
 
@@ -614,8 +614,8 @@ Partial Public Module Utilities
             X = 0
             While X < tb.Rows.Count
                 drData = cmbData.NewRow()
-                drData.Item(0) = Class1.NZ(tb.Rows(X).Item(0), 0)
-                drData.Item(1) = Class1.NZ(tb.Rows(X).Item(1), "")
+                drData.Item(0) = AccessFunctions.NZ(tb.Rows(X).Item(0), 0)
+                drData.Item(1) = AccessFunctions.NZ(tb.Rows(X).Item(1), "")
 
                 cmbData.Rows.Add(drData)
 
@@ -709,7 +709,7 @@ Partial Public Module Utilities
                 ' Entries of PhotoListName are compared without uppercasing, so they must be
                 ' stored in upper case to match a brand. The first match by .PNG or .BMP returns
                 ' at once.
-                If (Class1.NZ(Marca, "DORVANEX").ToString() & ".PNG").ToUpper = PhotoListName(i) Or (Class1.NZ(Marca, "DORVANEX").ToString() & ".BMP").ToUpper = PhotoListName(i) Then
+                If (AccessFunctions.NZ(Marca, "DORVANEX").ToString() & ".PNG").ToUpper = PhotoListName(i) Or (AccessFunctions.NZ(Marca, "DORVANEX").ToString() & ".BMP").ToUpper = PhotoListName(i) Then
                     Return i
                 End If
                 ' While scanning, the default logo's index is remembered; a later matching entry

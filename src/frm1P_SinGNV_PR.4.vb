@@ -139,7 +139,7 @@ Partial Public Class frm1P_SinGNV_PR
                             Try
                                 radioDORVANEX = CType(cc, RadioButtonDORVANEX)
                                 If radioDORVANEX.BCGfield.Length > 0 Then
-                                    If Class1.NZ(dr.Item(radioDORVANEX.BCGfield), 0) = radioDORVANEX.Tag Then
+                                    If AccessFunctions.NZ(dr.Item(radioDORVANEX.BCGfield), 0) = radioDORVANEX.Tag Then
                                         radioDORVANEX.Checked = False
                                     End If
                                 End If
@@ -153,7 +153,7 @@ Partial Public Class frm1P_SinGNV_PR
                                     Try
                                         radioDORVANEX = CType(cb, RadioButtonDORVANEX)
                                         If radioDORVANEX.BCGfield.Length > 0 Then
-                                            If Class1.NZ(dr.Item(radioDORVANEX.BCGfield), 0) = radioDORVANEX.Tag Then
+                                            If AccessFunctions.NZ(dr.Item(radioDORVANEX.BCGfield), 0) = radioDORVANEX.Tag Then
                                                 radioDORVANEX.Checked = False
                                             End If
                                         End If
@@ -170,14 +170,14 @@ Partial Public Class frm1P_SinGNV_PR
                         Try
                             If Strings.Left(ctl.Tag, 1) = "#" Then
                                 ctl.Text = ""
-                                If Class1.NZ(dr.Item(Strings.Right(ctl.Tag, Len(ctl.Tag) - 1)), 0) <> Class1.NZ(dr2.Item(Strings.Right(ctl.Tag, Len(ctl.Tag) - 1)), 0) Then
-                                    ToolTip1.SetToolTip(ctl, Class1.NZ(dr2.Item(Strings.Right(ctl.Tag, Len(ctl.Tag) - 1)), 0))
+                                If AccessFunctions.NZ(dr.Item(Strings.Right(ctl.Tag, Len(ctl.Tag) - 1)), 0) <> AccessFunctions.NZ(dr2.Item(Strings.Right(ctl.Tag, Len(ctl.Tag) - 1)), 0) Then
+                                    ToolTip1.SetToolTip(ctl, AccessFunctions.NZ(dr2.Item(Strings.Right(ctl.Tag, Len(ctl.Tag) - 1)), 0))
                                     ctl.ForeColor = Color.Chocolate
                                 End If
                             Else
                                 ctl.Text = ""
-                                If Class1.NZ(dr.Item(ctl.Tag), 0) <> Class1.NZ(dr2.Item(ctl.Tag), 0) Then
-                                    ToolTip1.SetToolTip(ctl, Class1.NZ(dr2.Item(ctl.Tag), ""))
+                                If AccessFunctions.NZ(dr.Item(ctl.Tag), 0) <> AccessFunctions.NZ(dr2.Item(ctl.Tag), 0) Then
+                                    ToolTip1.SetToolTip(ctl, AccessFunctions.NZ(dr2.Item(ctl.Tag), ""))
                                     ctl.ForeColor = Color.Chocolate
                                 End If
                             End If
@@ -191,7 +191,7 @@ Partial Public Class frm1P_SinGNV_PR
                                 Try
                                     radioDORVANEX = CType(cb, RadioButtonDORVANEX)
                                     If radioDORVANEX.BCGfield.Length > 0 Then
-                                        If Class1.NZ(dr.Item(radioDORVANEX.BCGfield), 0) = radioDORVANEX.Tag Then
+                                        If AccessFunctions.NZ(dr.Item(radioDORVANEX.BCGfield), 0) = radioDORVANEX.Tag Then
                                             radioDORVANEX.Checked = False
                                         End If
                                     End If
@@ -205,7 +205,7 @@ Partial Public Class frm1P_SinGNV_PR
                             myCheckbox = CType(ctl, CheckBox)
                             Try
 
-                                If Class1.NZ(dr.Item(myCheckbox.Tag), _
+                                If AccessFunctions.NZ(dr.Item(myCheckbox.Tag), _
                                                           0) = 1 Then
 
                                     myCheckbox.CheckState = CheckState.Unchecked

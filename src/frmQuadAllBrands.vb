@@ -1,5 +1,5 @@
 Imports DRANENIX.BD
-Imports DRANENIX.Class1
+Imports DRANENIX.AccessFunctions
 Imports DRANENIX.Utilities
 Imports System.Data.SqlClient
 Imports System.Globalization

@@ -23,7 +23,7 @@ Public Class FoundationTests
 
     <Fact>
     Public Sub NZ_gives_the_default_for_null_only()
-        Assert.Equal(5, Class1.NZ(DBNull.Value, 5))
+        Assert.Equal(5, AccessFunctions.NZ(DBNull.Value, 5))
         Assert.Equal(5, NZ(Nothing, 5))
         Assert.Equal(0, NZ(0, 5))
     End Sub

@@ -1,5 +1,5 @@
-''' <summary>Access-style helpers the program calls as Class1.X or bare.</summary>
-Public Module Class1
+''' <summary>Access-style helpers the program calls as AccessFunctions.X or bare.</summary>
+Public Module AccessFunctions
 
     ''' <summary>ifNull when value is Nothing or DBNull, else value.</summary>
     Public Function NZ(ByVal value As Object, ByVal ifNull As Object) As Object
