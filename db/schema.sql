@@ -78,7 +78,7 @@ CREATE TABLE TACTIC (
   KEY (TACTIC_DESC)
 ) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4;
 
--- Outlets with their survey answers: every column LatinAmerica.InitGlobalVars, Utilities.12.vb
+-- Outlets with their survey answers: every column LatinAmerica.InitGlobalVars, Utilities.PolygonsVarRange.vb
 -- (the OUTL column list of its EDS insert) and the survey form's control Tags read.
 -- Per product n: Pn_BR_NAME (brand), Pn_OFFR_ANS (offered 0/1), Pn_VOL (volume).
 -- TYPE_OF_OPERATION: LK group TYPE_OF_OPERATION (1..4 operating, 5..7 closed / building / out).
@@ -327,7 +327,7 @@ CREATE TABLE BOUNDARY (
   Lon DOUBLE NOT NULL
 ) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4;
 
--- Price zone outlines written by Utilities.8.vb.
+-- Price zone outlines written by Utilities.SurveyListsNetworkDrives.vb.
 CREATE TABLE ZONES_COORDINATES (
   ID INT NOT NULL AUTO_INCREMENT PRIMARY KEY,
   lat DOUBLE NOT NULL,
@@ -336,7 +336,7 @@ CREATE TABLE ZONES_COORDINATES (
   KEY (zone_id)
 ) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4;
 
--- As Utilities.11.vb creates them (CREATE TABLE IF NOT EXISTS), emptied and refilled there.
+-- As Utilities.TypeOpData.vb creates them (CREATE TABLE IF NOT EXISTS), emptied and refilled there.
 CREATE TABLE TYPE_OP_DATA (BRAND Char(40), DATA Char(40), PRODUCT Integer, COCO DOUBLE, CODO DOUBLE,
   DODO DOUBLE, OTHER DOUBLE, `BRAND TOTAL` DOUBLE) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4;
 CREATE TABLE N_OUTLETS_TYPE_OP (BRAND Char(40), DATA Char(40), PRODUCT Integer, `1` DOUBLE, `2` DOUBLE,

@@ -1,6 +1,6 @@
 ' Stand-in for the mshtml interop types (Microsoft.mshtml, the COM type library of Internet
 ' Explorer's document object model). Streetview_Image.vb (WebBrowser1_DocumentCompleted) and
-' Utilities.2.vb (Web_Exist) read WebBrowser.Document.DomDocument through them, on the
+' Utilities.TranslationDemogAreas.vb (Web_Exist) read WebBrowser.Document.DomDocument through them, on the
 ' GET_PHOTOS_WEB_WAY route only. That browser engine does not run here, so these are only the
 ' interfaces and members those callers name, enough for them to compile; nothing implements them.
 Namespace mshtml

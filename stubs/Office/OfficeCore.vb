@@ -1,5 +1,5 @@
 ' Stand-in for Microsoft.Office.Core (office.dll, the Office shared type library): only the
-' MsoTriState values the PowerPoint code in Utilities.9.vb / Utilities.10.vb passes (msoFalse,
+' MsoTriState values the PowerPoint code in Utilities.ExportsPowerPoint.vb / Utilities.TradeAreaPowerPoint.vb passes (msoFalse,
 ' msoCTrue) and msoTrue, the stand-in's own default.
 Namespace Microsoft.Office.Core
 

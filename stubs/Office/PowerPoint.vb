@@ -1,5 +1,5 @@
-' Stand-in for Microsoft PowerPoint, which Utilities.9.vb (Generate_POWERPOINT) and
-' Utilities.10.vb (Generate_TRADE_AREA_POWERPOINT) start with CreateObject("PowerPoint.Application")
+' Stand-in for Microsoft PowerPoint, which Utilities.ExportsPowerPoint.vb (Generate_POWERPOINT) and
+' Utilities.TradeAreaPowerPoint.vb (Generate_TRADE_AREA_POWERPOINT) start with CreateObject("PowerPoint.Application")
 ' and drive late-bound. Only what those two callers use is here: Presentations.Add, Visible,
 ' WindowState, ApplyTemplate, Slides.Add(Index, Layout), PageSetup.SlideWidth/SlideHeight,
 ' Shapes.Title / Shapes(n), TextFrame.TextRange.Text and .Font (Name, Size, Color.RGB, Bold, Shadow),
