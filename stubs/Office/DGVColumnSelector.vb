@@ -1,5 +1,5 @@
 ' Stand-in for DGVColumnSelector.DataGridViewColumnSelector (an outside column chooser for a
-' DataGridView), written from its one caller, OUTLET_REVIEW.2.vb: New(DataGridView), MaxHeight,
+' DataGridView), written from its one caller, OUTLET_REVIEW.Load.vb: New(DataGridView), MaxHeight,
 ' Width. A right-click on a column header opens a pop-up with a checked list of the grid's
 ' columns; ticking or unticking an entry shows or hides that column.
 Namespace DGVColumnSelector
