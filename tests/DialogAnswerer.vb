@@ -18,6 +18,8 @@ Public Class DialogAnswerer
 
     Private Sub Answer(sender As Object, e As EventArgs) Handles _timer.Tick
         For Each f In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal AndAlso x.Visible).ToList()
+            ' A print preview makes its pages when it first paints, so it paints before it is answered.
+            If TypeOf f Is PrintPreviewDialog Then DirectCast(f, PrintPreviewDialog).PrintPreviewControl.Refresh()
             Dim all = Descendants(f).ToList()
             ' Mono's message box draws its text itself and keeps it in a private field.
             Dim boxText = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)?.GetValue(f)
