@@ -251,7 +251,7 @@ Partial Public Class TACTIC_MAIN
         Try
 
             ' The Run button is swapped for the running indicator for the length of the run. It is
-            ' swapped back at the end of the Try, or in the Catch when an error occurs.
+            ' swapped back in the Finally, whether the run ends normally or with an error.
             Ejecutar_Tactic_TSB.Visible = False
             TS_BTN_Running.Visible = True
             If MultiColumnTreeView1.SelectedNode Is Nothing Then
@@ -292,18 +292,15 @@ Partial Public Class TACTIC_MAIN
             Else
                 MsgBox("You must select a tactic folder to execute a simulation...")
             End If
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        Finally
             ' Shared progress references are cleared so later code does not update this form's
             ' controls.
             MyProgessBarTactic = Nothing
             mystatusStripTactic = Nothing
             Ejecutar_Tactic_TSB.Visible = True
             TS_BTN_Running.Visible = False
-        Catch ex As Exception
-            MyProgessBarTactic = Nothing
-            mystatusStripTactic = Nothing
-            Ejecutar_Tactic_TSB.Visible = True
-            TS_BTN_Running.Visible = False
-            MsgBox(ex.Message)
         End Try
         Me.Cursor = Cursors.Default
     End Sub
@@ -341,7 +338,6 @@ Partial Public Class TACTIC_MAIN
             _mymainForm.TS_TXT_ACTIVE_CASE.Text = BD.QueryView("Select TACTIC.TACTIC_DESC From(TACTIC) Where TACTIC.TACTIC_ID=" & Local_Active_TACTIC_ID.ToString).Rows(0).Item(0).ToString
             Visualize_Markers(Active_Product, _tbAutoComplete, _combEds, _imagelist, "", Local_Active_TACTIC_ID)
 
-            Me.Cursor = Cursors.Default
         Catch ex As Exception
             MsgBox(ex.Message)
         Finally
