@@ -199,15 +199,9 @@ Partial Public Class frm1P_SinGNV_PR
             .PrinterSettings.PrintRange = PrintRange.Selection
         End With
 
-        ' The photo lookup above already took Estacion when myOutlID was zero or less. When both
-        ' ids are zero or less, the message is shown and loading still goes on.
-        If myOutlID <= 0 Then
-            If Estacion > 0 Then
-                myOutlID = Estacion
-            Else
-                MsgBox("Store Id missing...")
-            End If
-        End If
+        ' Before the photo lookup above, myOutlID already took Estacion when it was zero or less.
+        ' When both ids are zero or less, the message is shown and loading still goes on.
+        If myOutlID <= 0 Then MsgBox("Store Id missing...")
         ' The caption is built in Spanish here and translated at the end of Load, so it has to be
         ' set before that call.
         Me.Text = "Atributos de la Estación - " & CStr(myOutlID)
