@@ -92,8 +92,8 @@ Partial Public Module Utilities
                         ' Types 1 to 4 go into CODO, COCO, DODO and OTHER in that order.
                         QV = " INSERT INTO TYPE_OP_DATA (Brand, Data, Product, CODO,COCO, DODO, OTHER, `Brand Total`) " & _
                                 " VALUES ('" & dr(0).ToString().Replace("\", "\\").Replace("'", "''") & "', 'Outlet Share', " & Val & " , " & _
-                                SqlNum(NZ(dr(2), 0) / tot_vol) & ", " & SqlNum(NZ(dr(3), 0) / tot_vol) & ", " & SqlNum(NZ(dr(4), 0) / tot_vol) & ", " & _
-                                SqlNum(NZ(dr(5), 0) / tot_vol) & ", " & SqlNum(NZ(dr(6), 0) / tot_vol) & ") ;"
+                                InvariantText(NZ(dr(2), 0) / tot_vol) & ", " & InvariantText(NZ(dr(3), 0) / tot_vol) & ", " & InvariantText(NZ(dr(4), 0) / tot_vol) & ", " & _
+                                InvariantText(NZ(dr(5), 0) / tot_vol) & ", " & InvariantText(NZ(dr(6), 0) / tot_vol) & ") ;"
                         BD.QueryUpdate(QV)
                     End If
                 Next
@@ -124,8 +124,8 @@ Partial Public Module Utilities
                         dr = dt.Rows(k)
                         QV = " INSERT INTO TYPE_OP_DATA (Brand, Data, Product, CODO,COCO, DODO, OTHER, `Brand Total`) " & _
                                 " VALUES ('" & dr(0).ToString().Replace("\", "\\").Replace("'", "''") & "', '" & Data(i) & "', " & Val & " , " & _
-                                SqlNum(NZ(dr(2), 0)) & ", " & SqlNum(NZ(dr(3), 0)) & ", " & SqlNum(NZ(dr(4), 0)) & ", " & _
-                                SqlNum(NZ(dr(5), 0)) & ", " & SqlNum(NZ(dr(6), 0)) & ") ;"
+                                InvariantText(NZ(dr(2), 0)) & ", " & InvariantText(NZ(dr(3), 0)) & ", " & InvariantText(NZ(dr(4), 0)) & ", " & _
+                                InvariantText(NZ(dr(5), 0)) & ", " & InvariantText(NZ(dr(6), 0)) & ") ;"
                         BD.QueryUpdate(QV)
                         ' Only the volume pass (i = 3) also derives Market Share, from the per-type
                         ' volume sums, and Market Effectiveness, from the per-type average volumes. Effectiveness
@@ -135,8 +135,8 @@ Partial Public Module Utilities
                             Dim tot_vol As Double = BD.QueryView("Select Sum(Calc_VOL) From VVSR_TAC Where CALC_VOL>0 And Ref_Prod=" & Val & " And TACTIC_ID=0").Rows(0)(0)
                             QV = " INSERT INTO TYPE_OP_DATA (Brand, Data, Product, CODO,COCO, DODO, OTHER, `Brand Total`) " & _
                                    " VALUES ('" & dr(0).ToString().Replace("\", "\\").Replace("'", "''") & "', 'Market Share', " & Val & " , " & _
-                                   SqlNum(NZ(dr(7), 0) / tot_vol) & ", " & SqlNum(NZ(dr(8), 0) / tot_vol) & ", " & SqlNum(NZ(dr(9), 0) / tot_vol) & ", " & _
-                                   SqlNum(NZ(dr(10), 0) / tot_vol) & ", " & SqlNum(NZ(dr(11), 0) / tot_vol) & ") ;"
+                                   InvariantText(NZ(dr(7), 0) / tot_vol) & ", " & InvariantText(NZ(dr(8), 0) / tot_vol) & ", " & InvariantText(NZ(dr(9), 0) / tot_vol) & ", " & _
+                                   InvariantText(NZ(dr(10), 0) / tot_vol) & ", " & InvariantText(NZ(dr(11), 0) / tot_vol) & ") ;"
                             BD.QueryUpdate(QV)
 
                             ' Assigning to Integer rounds the average to a whole number before it
@@ -144,8 +144,8 @@ Partial Public Module Utilities
                             Dim avg_vol As Integer = BD.QueryView("Select Avg(Calc_VOL) From VVSR_TAC Where CALC_VOL>0 And Ref_Prod=" & Val & " And TACTIC_ID=0").Rows(0)(0)
                             QV = " INSERT INTO TYPE_OP_DATA (Brand, Data, Product, CODO,COCO, DODO, OTHER, `Brand Total`) " & _
                                    " VALUES ('" & dr(0).ToString().Replace("\", "\\").Replace("'", "''") & "', 'Market Effectiveness', " & Val & " , " & _
-                                   SqlNum(NZ(dr(2), 0) / avg_vol) & ", " & SqlNum(NZ(dr(3), 0) / avg_vol) & ", " & SqlNum(NZ(dr(4), 0) / avg_vol) & ", " & _
-                                   SqlNum(NZ(dr(5), 0) / avg_vol) & ", " & SqlNum(NZ(dr(6), 0) / avg_vol) & ") ;"
+                                   InvariantText(NZ(dr(2), 0) / avg_vol) & ", " & InvariantText(NZ(dr(3), 0) / avg_vol) & ", " & InvariantText(NZ(dr(4), 0) / avg_vol) & ", " & _
+                                   InvariantText(NZ(dr(5), 0) / avg_vol) & ", " & InvariantText(NZ(dr(6), 0) / avg_vol) & ") ;"
                             BD.QueryUpdate(QV)
                         End If
                     Next
@@ -159,10 +159,6 @@ Partial Public Module Utilities
         MsgBox("All Tables have been populated successfully. Thanks for your patience")
         Cursor.Current = Cursors.Default
     End Sub
-
-    Private Function SqlNum(ByVal v As Object) As String
-        Return Convert.ToDouble(v).ToString(System.Globalization.CultureInfo.InvariantCulture)
-    End Function
 
 #End Region
 
