@@ -8,7 +8,8 @@ Partial Public Class FrmExecSummary
     Public Function ByBrandQueryGenerator(ByVal prod_code As Integer, ByVal var_code As Integer)
         Dim vals(20)
         Dim i
-        Dim X(10)
+        ' Doubles, so they stay 0 when the product has no rows under the active tactic.
+        Dim X(10) As Double
         Dim DT As New DataTable
         ' Val reads only a leading number and yields 0 for non-numeric text, so a blank box lists
         ' every brand with at least one outlet.
@@ -56,7 +57,7 @@ Partial Public Class FrmExecSummary
             Case 2
                 ' X(0) is written into the text as a constant, so every brand row shows the same
                 ' market average.
-                vals(2) = "SELECT  `BR_NAME` AS Brand, format(Sum(" & Vol_TO_USE & "),0) AS `Total_Vol`, " & Val(X(0) & "") & "  As `Mkt Avg`," & " Count(*)  As `Outlets`" & " FROM VVSR_TAC WHERE  " & Vol_TO_USE & " >0  And Ref_Prod= " & prod_code & " And TACTIC_ID=" & Active_TACTIC_ID & " GROUP BY BR_NAME " & " Having Count(*)>" & Min_Outlets_Per_Brand & "  "
+                vals(2) = "SELECT  `BR_NAME` AS Brand, format(Sum(" & Vol_TO_USE & "),0) AS `Total_Vol`, " & X(0) & "  As `Mkt Avg`," & " Count(*)  As `Outlets`" & " FROM VVSR_TAC WHERE  " & Vol_TO_USE & " >0  And Ref_Prod= " & prod_code & " And TACTIC_ID=" & Active_TACTIC_ID & " GROUP BY BR_NAME " & " Having Count(*)>" & Min_Outlets_Per_Brand & "  "
                 If NZ(BD.QueryView("Select Sum(`N_Sites`) FROM(Brand) WHERE  `Total_Vol` >0 And Ref_Prod= " & prod_code & "  And `N_Sites`<=" & Min_Outlets_Per_Brand & ";").Rows(0).Item(0), 0) > 0 Then
                     vals(2) = vals(2).ToString & " Union  Select  """ & IIf(Language = "Spanish", "Otros", "Other") & """ As X, " & " format(Sum(`Total_Vol`),0) As `TOTAL VOL`," & " Round( ((Select Avg(" & Vol_TO_USE & ") As AvgCalc_VOL FROM VVSR_TAC WHERE CALC_VOL>0 And TACTIC_ID=" & Active_TACTIC_ID & " GROUP BY Ref_Prod HAVING (Ref_Prod)=" & prod_code & ")) ,0) As `Mkt Avg` , " & " SUM(`N_Sites`) As `Outlets` " & " FROM Brand WHERE  `Total_Vol` >0 And Ref_Prod= " & prod_code & "  And `N_Sites`<=" & Min_Outlets_Per_Brand & " Order By cast(replace(`Total_Vol`, ',', '') as unsigned) Desc"
                 Else
@@ -65,7 +66,7 @@ Partial Public Class FrmExecSummary
             Case 3
                 ' Brand average volume divided by the market average: 1200 against 1000 gives 1.2,
                 ' so the fixed market value is 1.
-                vals(3) = "Select BR_NAME, Round(Avg(" & Vol_TO_USE & "),0)/" & Val(X(0) & "") & " As `Market Effectiveness`, '" & Format(1, "###,###") & "' As `Market Average - " & Format(1, "###,###") & "`, Count(" & Vol_TO_USE & ") As `# Outlets` " & " FROM VVSR_TAC WHERE (" & Vol_TO_USE & ">0 And  Ref_Prod=" & prod_code & " )  And TACTIC_ID=" & Active_TACTIC_ID & " GROUP BY BR_NAME " & " HAVING (Count(CALC_VOL)>" & Min_Outlets_Per_Brand & ")" & " Order By Avg(CALC_VOL) Desc Limit 0," & N_brands & ";"
+                vals(3) = "Select BR_NAME, Round(Avg(" & Vol_TO_USE & "),0)/" & X(0) & " As `Market Effectiveness`, '" & Format(1, "###,###") & "' As `Market Average - " & Format(1, "###,###") & "`, Count(" & Vol_TO_USE & ") As `# Outlets` " & " FROM VVSR_TAC WHERE (" & Vol_TO_USE & ">0 And  Ref_Prod=" & prod_code & " )  And TACTIC_ID=" & Active_TACTIC_ID & " GROUP BY BR_NAME " & " HAVING (Count(CALC_VOL)>" & Min_Outlets_Per_Brand & ")" & " Order By Avg(CALC_VOL) Desc Limit 0," & N_brands & ";"
             Case 4
                 vals(4) = "Select BR_NAME, Round(Avg(" & Vol_TO_USE & "),0) As `Calculated Vol`, '" & Format(X(0), "###,###") & "' As `Market Average - " & Format(X(0), "###,###") & "`, Count(" & Vol_TO_USE & ") As `# Outlets` " & " FROM VVSR_TAC WHERE (" & Vol_TO_USE & ">0 And  Ref_Prod=" & prod_code & " )  And TACTIC_ID=" & Active_TACTIC_ID & " GROUP BY BR_NAME " & " HAVING (Count(CALC_VOL)>" & Min_Outlets_Per_Brand & ") Order By Avg(CALC_VOL) Desc Limit 0," & N_brands & ";"
             Case 5
@@ -95,7 +96,7 @@ Partial Public Class FrmExecSummary
                 ' Breakdown of volume parts per brand, ordered by outlet count rather than by
                 ' volume.
                 vals(12) = "Select  BR_NAME, format(Avg(loc_VOL),'###,###') AS `LOC`, format(Avg(FL_VOL),'###,###')  AS `FAC/LOC`, format(Avg(BRD_VOL),0) AS `Brand`, format(Avg(PRICE_VOL),0) AS `Price`, format(Avg(OPER_VOL),0) AS `OPER`, " _
-                    & " format(Avg(" & Vol_TO_USE & "),0) AS `CALC`, " & Format(Val(X(1) & ""), 0) & " AS `Mkt Avg - " & Format(X(1), "###,###") _
+                    & " format(Avg(" & Vol_TO_USE & "),0) AS `CALC`, " & Format(X(1), 0) & " AS `Mkt Avg - " & Format(X(1), "###,###") _
                     & "` , count(loc_VOL)  FROM VVSR_TAC WHERE (((" & Vol_TO_USE & ") > 0) And ((Ref_Prod) = " & prod_code & ")) And TACTIC_ID = " & Active_TACTIC_ID & " GROUP BY BR_NAME" & _
                     " HAVING Count(" & Vol_TO_USE & ")>" & Min_Outlets_Per_Brand & " order by count(loc_VOL) desc" & " Limit 0," & N_brands & ";"
         End Select
