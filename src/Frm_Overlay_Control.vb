@@ -149,7 +149,9 @@ Public Class Frm_Overlay_Control
         ElseIf DataGridView1.Rows(e.RowIndex).Cells(1).Value = "Polygons" Then
             myBCGmap.Overlays(DataGridView1.Rows(e.RowIndex).Cells(5).Value).Polygons.Clear()
         End If
+        loading = True
         Call Load_Grid()
+        loading = False
     End Sub
 
     Private Sub dataGridView1_CellValueChanged(ByVal sender As Object, _

@@ -115,6 +115,7 @@ Public Class StreetViewAndLayersTests
                                Next
                            End Sub
                 Dim redrawn = 0
+                Dim last As GMap.NET.WindowsForms.GMapOverlay = Nothing
                 AddHandler main.GMapControl1.Invalidated, Sub() redrawn += 1
                 Try
                     tick("markers") ' unticked
@@ -128,12 +129,18 @@ Public Class StreetViewAndLayersTests
                     Assert.Same(main.GMapControl1, Traffic_Overlay.Control)
                     Assert.True(Traffic_Overlay.IsVisibile)
 
+                    last = main.GMapControl1.Overlays(CInt(grid.Rows(grid.Rows.Count - 1).Cells(5).Value))
+                    last.IsVisibile = False ' the last row's layer, hidden: the reload after the Clear leaves the other layers as they are
+
                     ' The Clear button of the traffic row.
                     GetType(DataGridView).GetMethod("OnCellContentClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, {New DataGridViewCellEventArgs(3, 1)})
                     Assert.Empty(Traffic_Overlay.Markers)
+                    Assert.True(Outlet_Overlay.IsVisibile)
+                    Assert.False(last.IsVisibile)
                     Assert.Equal("traffic 0", $"{grid.Rows(1).Cells(0).Value} {grid.Rows(1).Cells(4).Value}")
                 Finally
                     Outlet_Overlay.IsVisibile = True ' the overlays outlive the test
+                    If last IsNot Nothing Then last.IsVisibile = True
                     Traffic_Overlay.Markers.Clear()
                 End Try
             End Using
