@@ -433,11 +433,10 @@ Partial Public Class FrmExecSummary
             myPie10.LabelType = PieLabelType.Name_Percent
             myPie11.LabelType = PieLabelType.Name_Percent
 
-        Else
+        ElseIf dtPie.Rows.Count > 12 Then
 
-            ' This branch is reached with zero rows or with more than twelve. It always reads
-            ' indexes 0 to 11, so every array must hold at least twelve entries, even for an empty
-            ' table, or indexing fails. Rows past the twelfth are never drawn.
+            ' More than twelve rows: the first twelve as in the branch above, then the rest, one
+            ' slice each, up to the size of the arrays. An empty table draws no slice.
             Dim myPie As PieItem = mypane.AddPieSlice(pie_val(0), Brand_Color(Pie_Title(0)), Brand_Color(Pie_Title(0)), 45, Displacement(0), Pie_Title(0) & " - " & Format(pie_val(0), "###,###"))
             Dim myPie1 As PieItem = mypane.AddPieSlice(pie_val(1), Brand_Color(Pie_Title(1)), Brand_Color(Pie_Title(1)), 45, Displacement(1), Pie_Title(1) & " - " & Format(pie_val(1), "###,###"))
             Dim myPie2 As PieItem = mypane.AddPieSlice(pie_val(2), Brand_Color(Pie_Title(2)), Brand_Color(Pie_Title(2)), 45, Displacement(2), Pie_Title(2) & " - " & Format(pie_val(2), "###,###"))
@@ -462,6 +461,9 @@ Partial Public Class FrmExecSummary
             myPie9.LabelType = PieLabelType.Name_Percent
             myPie10.LabelType = PieLabelType.Name_Percent
             myPie11.LabelType = PieLabelType.Name_Percent
+            For i As Integer = 12 To Math.Min(dtPie.Rows.Count, pie_val.Length) - 1
+                mypane.AddPieSlice(pie_val(i), Brand_Color(Pie_Title(i)), Brand_Color(Pie_Title(i)), 30, Displacement(i), Pie_Title(i) & " - " & Format(pie_val(i), "###,###")).LabelType = PieLabelType.Name_Percent
+            Next
 
         End If
     End Sub

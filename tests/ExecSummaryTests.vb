@@ -65,6 +65,14 @@ Public Class ExecSummaryTests
             Next
             Draw(frm, 2)
             Assert.Equal({772999.0, 347000.0}, frm.zg1.MasterPane.PaneList.Select(Function(p) p.CurveList.OfType(Of PieItem)().Sum(Function(s) s.Value)))
+
+            ' Fourteen brands give fourteen slices; a product with no brand rows gives none.
+            BD.queryDataTable("Insert Into Brand (BR_NAME, Ref_Prod, N_Sites, Total_Vol, AVG_VOL, OS, MS) Select concat('B', OUTL_ID), 1, 3, 1000, 500, 1, 1 From OUTL Where OUTL_ID<=110")
+            Draw(frm, 1)
+            Assert.Equal({14, 14}, frm.zg1.MasterPane.PaneList.Select(Function(p) p.CurveList.Count))
+            BD.queryDataTable("Delete From Brand Where Ref_Prod=1")
+            Draw(frm, 1)
+            Assert.Equal({0, 0}, frm.zg1.MasterPane.PaneList.Select(Function(p) p.CurveList.Count))
         End Using
     End Sub
 
