@@ -41,8 +41,8 @@ Public Class frm_TacticReportSyncNew
 "FL_VOL - LOC_VOL As 'Fac Gap'," & _
 "BRD_VOL - FL_VOL As 'Brand Gap'," & _
 "Price_VOL - BRD_VOL As 'Price Gap'," & _
-"OPER_VOL - Price_VOL As 'Price Gap'," & _
-"CALC_AFT_CIERRE - Oper_VOL As 'Oper Gap'" & _
+"OPER_VOL - Price_VOL As 'Oper Gap'," & _
+"CALC_AFT_CIERRE - Oper_VOL As 'Calc Gap'" & _
 " From VVSR_TAC Where VVSR_TAC.TACTIC_ID=" & _TACTIC_ID & " And (REF_PROD=1 Or REF_PROD=2) And VVSR_TAC.Diff>0 " & _
 "Order by BR_NAME, TM, OUTL_ID"
 
@@ -97,7 +97,7 @@ Public Class frm_TacticReportSyncNew
 
             ' These names must match the SQL aliases exactly; a renamed alias silently loses the
             ' thousands format.
-            If column.Name = "Loc Vol" Or column.Name = "Calc Vol" Or column.Name = "Fac Vol" Or column.Name = "Brand Vol" Or column.Name = "Price Vol" Or column.Name = "Oper Vol" Or column.Name = "Loc Gap" Or column.Name = "Fac Gap" Or column.Name = "Brand Gap" Or column.Name = "Price Gap" Or column.Name = "Oper Gap" Then
+            If column.Name = "Loc Vol" Or column.Name = "Calc Vol" Or column.Name = "Fac Vol" Or column.Name = "Brand Vol" Or column.Name = "Price Vol" Or column.Name = "Oper Vol" Or column.Name = "Loc Gap" Or column.Name = "Fac Gap" Or column.Name = "Brand Gap" Or column.Name = "Price Gap" Or column.Name = "Oper Gap" Or column.Name = "Calc Gap" Then
                 column.Appearance.AnyCell.Format = "##,###"
             End If
 

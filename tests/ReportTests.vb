@@ -67,6 +67,9 @@ Public Class ReportTests
                 Dim grid = CType(frm.GridGroupingControl2.Controls(0), DataGridView)
                 Dim total = CDbl(Rows("Select Sum(DIFF) From VVSR_TAC Where TACTIC_ID=1 And DIFF>0").Rows(0)(0))
                 Assert.Equal(total.ToString("##,###", Globalization.CultureInfo.InvariantCulture), grid.Rows(grid.RowCount - 1).Cells("Tac Diff").Value)
+                ' Each gap has its own name and the thousands format: Oper Gap is Oper Vol - Price Vol, Calc Gap Calc Vol - Oper Vol.
+                Dim columns = frm.GridGroupingControl2.TableDescriptor.Columns
+                Assert.Equal({"Fac Gap ##,###", "Brand Gap ##,###", "Price Gap ##,###", "Oper Gap ##,###", "Calc Gap ##,###"}, Enumerable.Range(14, 5).Select(Function(i) columns(i).Name & " " & columns(i).Appearance.AnyCell.Format))
             End Using
             Using never = Open(Of frm_TacticReportSyncNew)(tactics, "TS_NEW_TAC_SYNC_REPORT", TT.Tactic(tactics, 2))
                 Assert.Equal(0, Data(never.GridGroupingControl2).Rows.Count)
