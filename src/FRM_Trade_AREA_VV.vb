@@ -278,7 +278,7 @@ Public Class FRM_Trade_AREA_VV
             SQLStrg(3, 3) =
             "SELECT 1 as `Row`, VVSR_TAC.OUTL_ID as `STORE ID`, VVSR_TAC.BR_Name AS `Brand`, VVSR_TAC.OUTL_NAME AS Name, PRODS.Abreviacion AS Prod, " _
   & " VVSR_TAC.CALC_VOL AS `Vol Actual`, VVSR_TAC.Price_SCR AS `Var Price`, OUTL.GAS_ATTD_GRD1_PRICE AS Corriente, OUTL.GAS_ATTD_GRD2_PRICE AS Super, " _
-  & " OUTL.GAS_Self_GRD1_PRICE AS `Corr AS`, OUTL.GAS_Self_GRD3_PRICE AS `Super AS`, " _
+  & " OUTL.GAS_Self_GRD1_PRICE AS `Corr AS`, OUTL.GAS_Self_GRD2_PRICE AS `Super AS`, " _
  & " OUTL.DSL_ATTD_GRD1_PRICE AS ACPM, OUTL.DSL_SELF_GRD1_PRICE AS `ACPM AS`, OUTL.CNG_PRICE AS GNV,  " _
   & "Round(" & If(My.Settings.TA_UNIT = "KM", "1.609344*", "1*") & "CR." & Cual & " ,2) AS Dist " _
    & " FROM ((VVSR_TAC INNER JOIN CR ON VVSR_TAC.OUTL_ID = CR.TO_OUTL_ID) " _
@@ -569,6 +569,7 @@ Public Class FRM_Trade_AREA_VV
             If Not Me.Entornos.SelectedIndex = -1 Then
                 ' The Entornos index picks the report and the product's selected value picks the
                 ' product slot in SQLStrg.
+                IndiceI = Me.Entornos.SelectedIndex
                 Populate_Grid(Entornos.SelectedIndex, Product.ComboBox.SelectedValue)
             End If
         Catch ex As Exception
@@ -589,9 +590,8 @@ Public Class FRM_Trade_AREA_VV
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles ToolStripButton2.Click
         Try
             If Not Me.Entornos.SelectedIndex = -1 Then
-                ' IndiceI is set only here. After another report is chosen from Entornos, the
-                ' header-click colouring keeps using the index from the last refresh, which is 0
-                ' until the first one.
+                ' IndiceI, the report that the header-click colouring follows, is also set when
+                ' another report is chosen from Entornos.
                 IndiceI = Me.Entornos.SelectedIndex
                 Populate_Grid(Entornos.SelectedIndex, Product.ComboBox.SelectedValue)
             End If
@@ -630,6 +630,15 @@ Public Class FRM_Trade_AREA_VV
     End Sub
     Private Sub DataGridView1_ColumnHeaderMouseClick(sender As Object, e As DataGridViewCellMouseEventArgs) Handles DataGridView1.ColumnHeaderMouseClick
         Try
+            ' The click has sorted the bound table, which moves the averages row among the
+            ' stations. The rows are put back in the sorted order with the averages row last.
+            Dim tabla As DataTable = DataGridView1.DataSource
+            Dim ordenadas As DataTable = tabla.DefaultView.ToTable()
+            tabla.DefaultView.Sort = ""
+            tabla.Rows.Clear()
+            For Each fila As DataRow In ordenadas.Rows.Cast(Of DataRow).OrderBy(Function(f) f("Brand").ToString = "Averages")
+                tabla.ImportRow(fila)
+            Next
             'Pintar las celdas si es Invers 
             If IndiceI = 0 Then
                 With DataGridView1

@@ -22,6 +22,15 @@ Public Class OutletReviewTests
         Return grid.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not IsDBNull(r.Cells(0).Value)).Select(Function(r) CInt(r.Cells(0).Value)).ToArray()
     End Function
 
+    ''' <summary>A click on the grid's column header: the mouse goes down, clicks and goes up in the middle of it.</summary>
+    Private Shared Sub ClickHeader(grid As DataGridView, column As String)
+        Dim box = grid.GetCellDisplayRectangle(grid.Columns(column).Index, -1, False)
+        Dim at = New MouseEventArgs(MouseButtons.Left, 1, box.X + box.Width \ 2, box.Y + box.Height \ 2, 0)
+        For Each m In {"OnMouseDown", "OnMouseClick", "OnMouseUp"}
+            GetType(Control).GetMethod(m, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, {at})
+        Next
+    End Sub
+
     Private Shared Function BarValues(curve As ZedGraph.CurveItem) As Double()
         Return Enumerable.Range(0, curve.Points.Count).Select(Function(i) curve.Points(i).Y).ToArray()
     End Function
@@ -149,6 +158,12 @@ Public Class OutletReviewTests
                     Assert.Equal("Averages", averages.Cells("Brand").Value)
                     Assert.Equal(66935.0, CDbl(averages.Cells("Vol Real").Value))
 
+                    ' A header click sorts the stations and numbers them again; the averages row stays last.
+                    ClickHeader(grid, "Vol Ubic")
+                    Assert.Equal({105, 107, 102, 101}, ids())
+                    Assert.Equal({"1", "2", "3", "4", ""}, grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) $"{r.Cells(0).Value}"))
+                    Assert.Equal("Averages", grid.Rows(grid.Rows.Count - 1).Cells("Brand").Value)
+
                     DRANENIX.My.Settings.TA_UNIT = "Miles"
                     frm.ToolStripButton2.PerformClick()
                     Assert.Equal({101, 105, 107, 102, 106}, ids()) ' 106 at 0.625 miles
@@ -163,6 +178,9 @@ Public Class OutletReviewTests
     <Fact>
     Public Sub Trade_area_reports_give_the_distance_in_the_general_reports_unit()
         TestDb.Reset()
+        BD.queryDataTable("Update PRODS Set modeled=1 Where Ref_Prod=3")
+        BD.queryDataTable("Insert Into VVSR_TAC (TACTIC_ID, OUTL_ID, Ref_Prod, OUTL_NAME, BR_NAME, Price_SCR, CALC_VOL) Select TACTIC_ID, OUTL_ID, 3, OUTL_NAME, BR_NAME, Price_SCR, CALC_VOL From VVSR_TAC Where TACTIC_ID=0 And Ref_Prod=1")
+        BD.queryDataTable("Update OUTL Set GAS_Self_GRD2_PRICE=13500, GAS_Self_GRD3_PRICE=16500 Where OUTL_ID=103")
         Using main As New frmDORVANEXMain
             main.Show()
             Application.DoEvents()
@@ -179,6 +197,15 @@ Public Class OutletReviewTests
                         Assert.Equal($"{product} {report} 2.34", $"{product} {report} {dist()}")
                     Next
                 Next
+                ' The Price report of product 3 shows the grade 2 self-service price as Super AS. A header click colours
+                ' a price under the average blue, as the Price report does, not as the General report chosen first.
+                frm.Product.SelectedIndex = 2
+                Dim grid = frm.DataGridView1
+                Dim row103 = grid.Rows.Cast(Of DataGridViewRow).Single(Function(r) "103".Equals($"{r.Cells(1).Value}"))
+                Assert.Equal(13500.0, CDbl(row103.Cells("Super AS").Value))
+                ClickHeader(grid, "Dist")
+                Dim cheap = grid.Rows.Cast(Of DataGridViewRow).First(Function(r) CDbl(r.Cells("Corriente").Value) < CDbl(grid.Rows(grid.Rows.Count - 1).Cells("Corriente").Value))
+                Assert.Equal(Color.Blue, cheap.Cells("Corriente").Style.ForeColor)
                 Assert.Empty(answers.Seen)
             End Using
         End Using
