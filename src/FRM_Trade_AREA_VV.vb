@@ -66,6 +66,8 @@ Public Class FRM_Trade_AREA_VV
             ' below hold a query. General and Location are filled only at the slot of the
             ' currently selected product, so LAPROd must equal that selected value.
             Dim SQLStrg(5, 4) As String
+            ' The report shown, which the header-click colouring follows.
+            IndiceI = Indice
             Me.Text = "Trade Area - EDS: " & myOutlID & " - " & Me.Product.Text
             Dim Km As Single = 0
             If My.Settings.TA_UNIT = "KM" Then
@@ -569,7 +571,6 @@ Public Class FRM_Trade_AREA_VV
             If Not Me.Entornos.SelectedIndex = -1 Then
                 ' The Entornos index picks the report and the product's selected value picks the
                 ' product slot in SQLStrg.
-                IndiceI = Me.Entornos.SelectedIndex
                 Populate_Grid(Entornos.SelectedIndex, Product.ComboBox.SelectedValue)
             End If
         Catch ex As Exception
@@ -590,9 +591,6 @@ Public Class FRM_Trade_AREA_VV
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles ToolStripButton2.Click
         Try
             If Not Me.Entornos.SelectedIndex = -1 Then
-                ' IndiceI, the report that the header-click colouring follows, is also set when
-                ' another report is chosen from Entornos.
-                IndiceI = Me.Entornos.SelectedIndex
                 Populate_Grid(Entornos.SelectedIndex, Product.ComboBox.SelectedValue)
             End If
         Catch ex As Exception
