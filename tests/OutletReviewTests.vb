@@ -22,13 +22,9 @@ Public Class OutletReviewTests
         Return grid.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not IsDBNull(r.Cells(0).Value)).Select(Function(r) CInt(r.Cells(0).Value)).ToArray()
     End Function
 
-    ''' <summary>A click on the grid's column header: the mouse goes down, clicks and goes up in the middle of it.</summary>
+    ''' <summary>A click on the grid's column header.</summary>
     Private Shared Sub ClickHeader(grid As DataGridView, column As String)
-        Dim box = grid.GetCellDisplayRectangle(grid.Columns(column).Index, -1, False)
-        Dim at = New MouseEventArgs(MouseButtons.Left, 1, box.X + box.Width \ 2, box.Y + box.Height \ 2, 0)
-        For Each m In {"OnMouseDown", "OnMouseClick", "OnMouseUp"}
-            GetType(Control).GetMethod(m, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, {at})
-        Next
+        StreetViewAndLayersTests.ClickCell(grid, grid.Columns(column).Index, -1)
     End Sub
 
     Private Shared Function BarValues(curve As ZedGraph.CurveItem) As Double()

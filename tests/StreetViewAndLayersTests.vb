@@ -93,6 +93,15 @@ Public Class StreetViewAndLayersTests
         End Try
     End Sub
 
+    ''' <summary>A click on a grid cell (row -1: the column header): the mouse goes down, clicks and goes up in the middle of it.</summary>
+    Friend Shared Sub ClickCell(grid As DataGridView, column As Integer, row As Integer)
+        Dim box = grid.GetCellDisplayRectangle(column, row, False)
+        Dim at = New MouseEventArgs(MouseButtons.Left, 1, box.X + box.Width \ 2, box.Y + box.Height \ 2, 0)
+        For Each m In {"OnMouseDown", "OnMouseClick", "OnMouseUp"}
+            GetType(Control).GetMethod(m, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, {at})
+        Next
+    End Sub
+
     <Fact>
     Public Sub Layers_lists_the_overlays_follows_the_visible_tick_at_once_and_clears_a_layer()
         TestDb.Reset()
@@ -106,14 +115,8 @@ Public Class StreetViewAndLayersTests
                 Assert.Superset(New HashSet(Of String)({"markers 12", "traffic 0", "demographics 0", "tmp_Layer 0", "objectsSquare 12"}),
                                 New HashSet(Of String)(grid.Rows.Cast(Of DataGridViewRow)().Select(Function(r) $"{r.Cells(0).Value} {r.Cells(4).Value}")))
 
-                ' A click on the layer's Visible box: the mouse goes down, clicks and goes up in the middle of it.
-                Dim tick = Sub(layer As String)
-                               Dim box = grid.GetCellDisplayRectangle(2, grid.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells(0).Value) = layer).Index, False)
-                               Dim at = New MouseEventArgs(MouseButtons.Left, 1, box.X + box.Width \ 2, box.Y + box.Height \ 2, 0)
-                               For Each m In {"OnMouseDown", "OnMouseClick", "OnMouseUp"}
-                                   GetType(Control).GetMethod(m, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, {at})
-                               Next
-                           End Sub
+                ' A click on the layer's Visible box.
+                Dim tick = Sub(layer As String) ClickCell(grid, 2, grid.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells(0).Value) = layer).Index)
                 Dim redrawn = 0
                 Dim last As GMap.NET.WindowsForms.GMapOverlay = Nothing
                 AddHandler main.GMapControl1.Invalidated, Sub() redrawn += 1
